@@ -1,0 +1,24 @@
+Imports System.IO
+Imports Microsoft.VisualBasic
+Imports System.Drawing
+Namespace Compression
+    Public Class JpegCompressor
+        Implements Selnero.FileUpdater.Compression.FileCompressor
+
+        Public Function compress(ByVal streamToCompress As System.IO.Stream) As System.IO.Stream Implements Selnero.FileUpdater.Compression.FileCompressor.compress
+            Dim bmp As New Bitmap(streamToCompress)
+            Dim memStream As New MemoryStream
+            bmp.Save(memStream, System.Drawing.Imaging.ImageFormat.Jpeg)
+
+            Return memStream
+        End Function
+
+        Public Function decompress(ByVal streamToDecompress As System.IO.Stream) As System.IO.Stream Implements Selnero.FileUpdater.Compression.FileCompressor.decompress
+            Dim bmp As New Bitmap(streamToDecompress)
+            Dim memStream As New MemoryStream
+            bmp.Save(memStream, System.Drawing.Imaging.ImageFormat.Bmp)
+
+            Return memStream
+        End Function
+    End Class
+End Namespace
