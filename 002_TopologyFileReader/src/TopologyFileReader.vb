@@ -1,4 +1,4 @@
-Imports TopologyFileReader.Org.Mentalis.Files ' bibliothek zum lesen der Ini-datei
+Imports Org.Mentalis.Files ' bibliothek zum lesen der Ini-datei
 ''' <summary>
 ''' Holds the path to a topology file and collects its devices into the devices list when Read is
 ''' called.

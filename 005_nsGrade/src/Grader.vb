@@ -3,6 +3,7 @@ Option Strict On
 
 Public Class Grader  'Instance of grader
     Const IsCaseSensitive As Boolean = False    'Should case be checked in grading
+    Const vbEOT As Char = ChrW(4)    'End-of-transmission character that separates the files
 
     ''' <summary>
     ''' Both inputs are ASCII text with files separated by vbEOT. The result lists "Device n", each

@@ -19,6 +19,7 @@ Public Class Window1
             ' whitespace-only paths are skipped too.
             If My.Settings.DocumentPath IsNot Nothing AndAlso My.Settings.DocumentPath.Trim <> String.Empty Then
                 Me.labViewer.LoadDocument(System.IO.File.ReadAllBytes(My.Settings.DocumentPath))
+                Me.labViewer.CreateAnnotationService(Me.labViewer, My.Settings.DocumentPath & ".annotations.xml")
             End If
         Catch ex As Exception
             System.Windows.Forms.MessageBox.Show(ex.ToString)
@@ -30,6 +31,8 @@ Public Class Window1
         Me.labViewer.LoadDocument(Me._ofdLabDoc.FileName)
 
         Me.labViewer.LoadDocument(System.IO.File.ReadAllBytes(Me._ofdLabDoc.FileName))
+        ' Annotations are kept in a file beside the document.
+        Me.labViewer.CreateAnnotationService(Me.labViewer, Me._ofdLabDoc.FileName & ".annotations.xml")
     End Sub
 
 
@@ -65,6 +68,10 @@ Public Class Window1
 
     Private Sub miViewer_RemoveHighlightsAndNotes_Click(sender As Object, e As System.Windows.RoutedEventArgs)
         Me.labViewer.DeleteSelectedNotesAndHighlights(sender, e)
+    End Sub
+
+    Private Sub Window1_Closed(sender As Object, e As System.EventArgs) Handles Me.Closed
+        Me.labViewer.ShutdownAnnotationService()
     End Sub
 
     Private Sub miFile_Print_Click(sender As Object, e As System.Windows.RoutedEventArgs)

@@ -147,7 +147,7 @@ Namespace Compression
 
 
             streamToCompress.Seek(0, SeekOrigin.Begin)
-            Dim fileReader As BinaryReader = New BinaryReader(streamToCompress, System.Text.Encoding.Default)
+            Dim fileReader As BinaryReader = New BinaryReader(streamToCompress, System.Text.Encoding.GetEncoding(28591))
 
 
             Dim varString As New System.Text.StringBuilder(65535)
@@ -156,7 +156,7 @@ Namespace Compression
 
             Dim fileChars(fileReader.BaseStream.Length) As Char
             fileChars = fileReader.ReadChars(fileReader.BaseStream.Length)
-            Dim byteToWrite(fileReader.BaseStream.Length) As Byte
+            Dim byteToWrite(fileReader.BaseStream.Length * 4) As Byte
             Dim findBytes As Boolean
 
             Dim localIndex As Integer
@@ -252,7 +252,7 @@ Namespace Compression
         End Function
 
         Public Function decompress(ByVal streamToDecompress As System.IO.Stream) As System.IO.Stream Implements Selnero.FileUpdater.Compression.FileCompressor.decompress
-            Dim tempFile As New System.IO.StreamWriter(File.Create(Environment.GetFolderPath(Environment.SpecialFolder.Desktop) & "\testing\decomp-debug" & Now.Ticks))
+            Dim tempFile As System.IO.StreamWriter = System.IO.StreamWriter.Null
 
             Dim StartTime As DateTime = Now
             Dim cBitLen As Integer = StartBitLength
@@ -272,7 +272,7 @@ Namespace Compression
             tempFile.WriteLine("Initializing stringTable took " & t.ToString())
 
             Dim decompressedFile As New MemoryStream
-            Dim decompressedWriter As New BinaryWriter(decompressedFile, System.Text.Encoding.Default)
+            Dim decompressedWriter As New BinaryWriter(decompressedFile, System.Text.Encoding.GetEncoding(28591))
 
             Dim binaryReader As New BinaryReader(streamToDecompress)
 

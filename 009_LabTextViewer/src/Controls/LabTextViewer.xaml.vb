@@ -40,6 +40,7 @@ Partial Public Class LabTextViewer
         MyBase.OnIncreaseZoomCommand()
     End Sub
     Public Sub LoadDocument(ByVal data As Byte())
+        ShutdownAnnotationService()
         Document = GetDocumentSequence(data)
     End Sub
     ''' <summary>
@@ -145,6 +146,7 @@ Partial Public Class LabTextViewer
         End Try
     End Function
     Public Sub UnloadDocument()
+        ShutdownAnnotationService()
         If (_xpsDoc IsNot Nothing) Then
             _xpsDoc.Close()
             _package.Close()
