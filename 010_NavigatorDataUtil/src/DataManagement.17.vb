@@ -128,12 +128,6 @@ Partial Public Class DataManagement
         End Set
     End Property
 
-    Public ReadOnly Property Linq As NavigatorData_custom
-        Get
-            Return _linq
-        End Get
-    End Property
-
     Friend Enum ErrorDialogMessageType As Integer
         None = 0
         Basic = 1

@@ -248,9 +248,9 @@ Partial Public Class DataManagement
                 ' Each file takes two lines: the indented name with RA_Files, then RA_LabFiles on
                 ' the next line.
                 sb.Append(" RA_Files:")
-                sb.AppendLine(CStr(file.RowsAffected_Files()))
+                sb.AppendLine(CStr(file.RowsAffected_Files))
                 sb.Append(" RA_LabFiles: ")
-                sb.Append(file.RowsAffected_LabFiles())
+                sb.Append(file.RowsAffected_LabFiles)
 
                 'End File
 
@@ -305,7 +305,7 @@ Partial Public Class DataManagement
             End Select
         Next
 
-        For Each fileRes As NavigatorFileValidationResult In labXResult.FileResults()
+        For Each fileRes As NavigatorFileValidationResult In labXResult.FileResults
             ' A file gets a header when it has more than one result or its first result is not
             ' VALID.
             If fileRes.ValidationResults.Count > 1 Or Not fileRes.ValidationResults(0) = NavigatorFileValidationResultType.VALID Then

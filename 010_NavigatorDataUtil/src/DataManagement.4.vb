@@ -226,7 +226,7 @@ Partial Public Class DataManagement
                         Dim loadingnwcfile As NavigatorFile = New NavigatorFile(ini_lab.loadingNwcFile.value, NavigatorFile.FileType.LoadingNWC)
                         files.Add(loadingnwcfile)
                         ' Import the RTR files and add them under the lab
-                        files.AddRange(GetRTRFiles(ini_lab.loadingNwcFile.value, NavigatorFile.FileType.StartSaveRTR, Nothing).ToArray(), Nothing)
+                        files.AddRange(GetRTRFiles(ini_lab.loadingNwcFile.value, NavigatorFile.FileType.LoadingRTR, Nothing).ToArray(), Nothing)
                     End If
 
                     ' The count includes the RTR files. For example, lab text, topology, one
@@ -267,6 +267,8 @@ Partial Public Class DataManagement
             ' Runs on both success and failure. The transaction is already committed or rolled
             ' back by this point.
             CloseConnection(_linq.Connection)
+            ' A new context, so a following read sees the rows and files written here.
+            Me.Reset()
 
         End Try
 

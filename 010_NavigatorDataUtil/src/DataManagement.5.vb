@@ -170,7 +170,7 @@ Partial Public Class DataManagement
 	''' Otherwise this method begins, commits or rolls back, and resets its own transaction.
 	''' </summary>
 	Public Function Insert_LabPack(ByVal labPackSKU As String, ByVal name As String, ByVal description As String, ByVal ordinal As Integer, ByRef outerTrans As DbTransaction) As LabPackOperationResult
-		Dim newLabPack As Global.LabPacks = Nothing
+		Dim newLabPack As Global.NavigatorDataUtil.LabPacks = Nothing
 		Dim reader As DbDataReader = Nothing
 		Dim result As LabPackOperationResult = Nothing
 
@@ -196,7 +196,7 @@ Partial Public Class DataManagement
 
 			result = New LabPackOperationResult()
 
-			newLabPack = New Global.LabPacks()
+			newLabPack = New Global.NavigatorDataUtil.LabPacks()
 			' Stored upper-cased and trimmed, while the pattern was checked against the raw value.
 			newLabPack.SKU = labPackSKU.ToUpper().Trim()
 			newLabPack.Name = name

@@ -459,6 +459,9 @@ Partial Public Class DataManagement
                     ' A failure here is not rethrown. rowsEffected stays 0, and when this
                     ' method owns the transaction it still commits.
                     rowsEffected = cmd.ExecuteNonQuery()
+                    ' The row now holds the entity's values, so the context stops counting them as
+                    ' pending changes that a later SubmitChanges would send again as a conflict.
+                    Me._linq.Refresh(RefreshMode.OverwriteCurrentValues, lab)
                 Catch ex As Exception
                     Dim sbx As New StringBuilder()
                     For Each mergeConflict As ObjectChangeConflict In Me._linq.ChangeConflicts

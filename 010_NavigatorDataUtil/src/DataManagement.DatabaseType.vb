@@ -7,7 +7,7 @@ Partial Public Class DataManagement
 
     Private _configFileName As String = "NavigatorData.dll.config"
     Private _pwd As String = ""
-    Private _databaseType As DatabaseType = DatabaseType.None
+    Private _databaseType As DatabaseType = NavigatorDataUtil.DatabaseType.None
 
     ''' <summary>
     ''' Seven digits, nonzero first pair, rest zero, e.g. "1200000".

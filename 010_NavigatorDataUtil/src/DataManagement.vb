@@ -21,8 +21,8 @@ Partial Public Class DataManagement
         Dim sb2 As System.Text.StringBuilder = Nothing
         Try
             ' Both contexts wrap the caller's connections and share the one logger.
-            dm1 = New DataManagement(DatabaseType.Custom, conn1, logger)
-            dm2 = New DataManagement(DatabaseType.Custom, conn2, logger)
+            dm1 = New DataManagement(NavigatorDataUtil.DatabaseType.Custom, conn1, logger)
+            dm2 = New DataManagement(NavigatorDataUtil.DatabaseType.Custom, conn2, logger)
 
             Dim lq1 = (From lp In dm1.Linq.LabPacks
                        Select lp)

@@ -21,6 +21,7 @@ Partial Public Class DataManagement
 
             ' Read the ini
             Dim GradingIni As New LabPackConversion.INILabPackage(iniPath)
+            GradingIni.ReadLabsFromIniFile()
 
             ' Find the package
             Dim labPack As LabPacks = (From labPack2 In _linq.LabPacks Where labPack2.SKU = GradingIni.SKU Select labPack2).FirstOrDefault

@@ -194,7 +194,6 @@ Public Class DataOperations
     ''' </summary>
     Public Shared Sub DisplayDataTable(ByVal table As DataTable, ByVal outStream As IO.TextWriter)
 
-        Dim lblx As Windows.Controls.TextBlock = Nothing
         Dim left As Integer = 0
         Dim top As Integer = 0
         For Each dr As DataRow In table.Rows

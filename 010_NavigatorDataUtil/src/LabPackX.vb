@@ -174,7 +174,7 @@ Public Class LabPackX
         End Get
     End Property
     <XmlIgnore()> _
-    Default Public Property Labs(ByVal i As Integer) As LabX
+    Public Property Labs(ByVal i As Integer) As LabX
         Get
             Return MyBase.Items(i)
         End Get

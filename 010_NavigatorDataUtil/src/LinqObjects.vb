@@ -889,3 +889,187 @@ Public Class LabSections
 		End If
 	End Sub
 End Class
+
+''' <summary>
+''' A section of a lab pack, linked to its labs through LabSections.
+''' </summary>
+<Table()>  _
+Public Class Sections
+	Implements System.ComponentModel.INotifyPropertyChanging, System.ComponentModel.INotifyPropertyChanged
+	
+	Private _ID As Integer
+	
+	Private _LabPackID As Integer
+	
+	Private _SKU As String
+	
+	Private _Name As String
+	
+	Private _Ordinal As Global.System.Nullable(Of Integer)
+	
+	Private _ModifiedUTC As Date
+	
+	Private _LabSections As EntitySet(Of LabSections)
+	
+	Private _LabPacks As EntityRef(Of LabPacks)
+	
+	Public Event PropertyChanging As System.ComponentModel.PropertyChangingEventHandler Implements System.ComponentModel.INotifyPropertyChanging.PropertyChanging
+	
+	Public Event PropertyChanged As System.ComponentModel.PropertyChangedEventHandler Implements System.ComponentModel.INotifyPropertyChanged.PropertyChanged
+	
+	Private Shared emptyChangingEventArgs As PropertyChangingEventArgs = New PropertyChangingEventArgs(String.Empty)
+	
+	Public Sub New()
+		MyBase.New
+		Me._LabSections = New EntitySet(Of LabSections)(AddressOf Me.attach_LabSections, AddressOf Me.detach_LabSections)
+		Me._LabPacks = New EntityRef(Of LabPacks)
+	End Sub
+	
+	<Column(Storage:="_ID", AutoSync:=AutoSync.OnInsert, DbType:="Int NOT NULL IDENTITY", IsPrimaryKey:=true, IsDbGenerated:=true)>  _
+	Public Property ID() As Integer
+		Get
+			Return Me._ID
+		End Get
+		Set
+			If ((Me._ID = value)  _
+						= false) Then
+				Me.SendPropertyChanging
+				Me._ID = value
+				Me.SendPropertyChanged("ID")
+			End If
+		End Set
+	End Property
+	
+	<Column(Storage:="_LabPackID", DbType:="Int NOT NULL")>  _
+	Public Property LabPackID() As Integer
+		Get
+			Return Me._LabPackID
+		End Get
+		Set
+			If ((Me._LabPackID = value)  _
+						= false) Then
+				If Me._LabPacks.HasLoadedOrAssignedValue Then
+					Throw New ForeignKeyReferenceAlreadyHasValueException
+				End If
+				Me.SendPropertyChanging
+				Me._LabPackID = value
+				Me.SendPropertyChanged("LabPackID")
+			End If
+		End Set
+	End Property
+	
+	<Column(Storage:="_SKU", DbType:="NVarChar(14) NOT NULL", CanBeNull:=false)>  _
+	Public Property SKU() As String
+		Get
+			Return Me._SKU
+		End Get
+		Set
+			If (String.Equals(Me._SKU, value) = false) Then
+				Me.SendPropertyChanging
+				Me._SKU = value
+				Me.SendPropertyChanged("SKU")
+			End If
+		End Set
+	End Property
+	
+	<Column(Storage:="_Name", DbType:="NVarChar(100) NOT NULL", CanBeNull:=false)>  _
+	Public Property Name() As String
+		Get
+			Return Me._Name
+		End Get
+		Set
+			If (String.Equals(Me._Name, value) = false) Then
+				Me.SendPropertyChanging
+				Me._Name = value
+				Me.SendPropertyChanged("Name")
+			End If
+		End Set
+	End Property
+	
+	<Column(Storage:="_Ordinal", DbType:="Int")>  _
+	Public Property Ordinal() As Global.System.Nullable(Of Integer)
+		Get
+			Return Me._Ordinal
+		End Get
+		Set
+			If (Me._Ordinal.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._Ordinal = value
+				Me.SendPropertyChanged("Ordinal")
+			End If
+		End Set
+	End Property
+	
+	<Column(Storage:="_ModifiedUTC", DbType:="DateTime NOT NULL")>  _
+	Public Property ModifiedUTC() As Date
+		Get
+			Return Me._ModifiedUTC
+		End Get
+		Set
+			If ((Me._ModifiedUTC = value)  _
+						= false) Then
+				Me.SendPropertyChanging
+				Me._ModifiedUTC = value
+				Me.SendPropertyChanged("ModifiedUTC")
+			End If
+		End Set
+	End Property
+	
+	<Association(Name:="Sections_LabSections", Storage:="_LabSections", ThisKey:="ID", OtherKey:="SectionID")>  _
+	Public Property LabSections() As EntitySet(Of LabSections)
+		Get
+			Return Me._LabSections
+		End Get
+		Set
+			Me._LabSections.Assign(value)
+		End Set
+	End Property
+	
+	<Association(Name:="LabPacks_Sections", Storage:="_LabPacks", ThisKey:="LabPackID", OtherKey:="ID", IsForeignKey:=true)>  _
+	Public Property LabPacks() As LabPacks
+		Get
+			Return Me._LabPacks.Entity
+		End Get
+		Set
+			Dim previousValue As LabPacks = Me._LabPacks.Entity
+			If ((Object.Equals(previousValue, value) = false)  _
+						OrElse (Me._LabPacks.HasLoadedOrAssignedValue = false)) Then
+				Me.SendPropertyChanging
+				If (Not (previousValue) Is Nothing) Then
+					Me._LabPacks.Entity = Nothing
+					previousValue.Sections.Remove(Me)
+				End If
+				Me._LabPacks.Entity = value
+				If (Not (value) Is Nothing) Then
+					value.Sections.Add(Me)
+					Me._LabPackID = value.ID
+				Else
+					Me._LabPackID = Nothing
+				End If
+				Me.SendPropertyChanged("LabPacks")
+			End If
+		End Set
+	End Property
+	
+	Protected Overridable Sub SendPropertyChanging()
+		If (Not (Me.PropertyChangingEvent Is Nothing)) Then
+			RaiseEvent PropertyChanging(Me, emptyChangingEventArgs)
+		End If
+	End Sub
+	
+	Protected Overridable Sub SendPropertyChanged(propertyName As [String])
+		If (Not (Me.PropertyChangedEvent Is Nothing)) Then
+			RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(propertyName))
+		End If
+	End Sub
+	
+	Private Sub attach_LabSections(entity As LabSections)
+		Me.SendPropertyChanging
+		entity.Sections = Me
+	End Sub
+	
+	Private Sub detach_LabSections(entity As LabSections)
+		Me.SendPropertyChanging
+		entity.Sections = Nothing
+	End Sub
+End Class

@@ -628,4 +628,36 @@ Public Class Files
 	End Sub
 End Class
 
+''' <summary>
+''' A recently opened item. Only the ID and ModifiedUTC columns are named by the code.
+''' </summary>
+<Global.System.Data.Linq.Mapping.TableAttribute()> _
+Public Class RecentItems
+
+    Private _ID As Integer
+
+    Private _ModifiedUTC As Date
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_ID", AutoSync:=AutoSync.OnInsert, DbType:="Int NOT NULL IDENTITY", IsPrimaryKey:=True, IsDbGenerated:=True)> _
+    Public Property ID() As Integer
+        Get
+            Return Me._ID
+        End Get
+        Set(ByVal value As Integer)
+            Me._ID = value
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_ModifiedUTC", DbType:="DateTime NOT NULL")> _
+    Public Property ModifiedUTC() As Date
+        Get
+            Return Me._ModifiedUTC
+        End Get
+        Set(ByVal value As Date)
+            Me._ModifiedUTC = value
+        End Set
+    End Property
+
+End Class
+
 #End Region

@@ -1,0 +1,165 @@
+Imports System.Data.Common
+Imports System.Data.SqlServerCe
+Imports System.IO
+Imports NUnit.Framework
+Imports NavigatorDataUtil
+
+<TestFixture>
+Public Class NavigatorDataTests
+    Private _dir As String
+    Private ReadOnly _log As log4net.ILog = log4net.LogManager.GetLogger("test")
+
+    <SetUp>
+    Public Sub SetUp()
+        _dir = Path.Combine(Path.GetTempPath(), "nd" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(_dir)
+    End Sub
+
+    <TearDown>
+    Public Sub TearDown()
+        Directory.Delete(_dir, True)
+    End Sub
+
+    ''' <summary>A new database made from the schema that ships with 010.</summary>
+    Private Function NewDb(ByVal name As String) As DbConnection
+        Dim file As String = Path.Combine(_dir, name & ".sdf")
+        IO.File.WriteAllBytes(file, New Byte() {})
+        Dim conn As New SqlCeConnection("Data Source=" & file & ";Password=x")
+        conn.Open()
+        Dim cmd As DbCommand = conn.CreateCommand()
+        For Each sql As String In IO.File.ReadAllText(Path.Combine(TestContext.CurrentContext.TestDirectory, "NavigatorData.sql")).Split(";"c)
+            If sql.Trim <> "" Then
+                cmd.CommandText = sql
+                cmd.ExecuteNonQuery()
+            End If
+        Next
+        conn.Close()
+        Return conn
+    End Function
+
+    ''' <summary>A lab pack INI with one section holding two labs, and their files.</summary>
+    Private Function WriteLabPack() As String
+        Dim f = Function(n As String, text As String)
+                    Dim p As String = Path.Combine(_dir, n)
+                    IO.File.WriteAllText(p, text)
+                    Return p
+                End Function
+        Dim ini As String = "[General]" & vbLf & "tabtitle=Pack One" & vbLf & "sku=1200000" & vbLf & "NumOfSections=1" & vbLf &
+            "[SECTION0]" & vbLf & "numberofentries=2" & vbLf & "sectionname=Routing" & vbLf & "sku=1201000" & vbLf
+        For i As Integer = 0 To 1
+            ini &= "sku" & i & "=120100" & (i + 1) & vbLf & "lab" & i & "=Lab " & i & vbLf & "description" & i & "=Desc " & i & vbLf &
+                "link" & i & "=" & f("lab" & i & ".pdf", "text of lab " & i) & vbLf &
+                "topfile" & i & "=" & f("lab" & i & ".top", "topology " & i) & vbLf
+        Next
+        Return f("pack.ini", ini)
+    End Function
+
+    <Test>
+    Public Sub ImportLabPack_ThenReadBack()
+        Dim dm As New DataManagement(DatabaseType.Custom, NewDb("a"), _log)
+        dm.Import_LabPack(WriteLabPack())
+        Dim lpx As LabPackX = dm.DbToLabPackX("1200000")
+        Assert.AreEqual("Pack One", lpx.LabPackName)
+        Assert.AreEqual(2, lpx.Count)
+        Assert.AreEqual("1201001", lpx.Labs(0).LabSKU)
+        Assert.AreEqual("Routing", lpx.Labs(0).SectionName)
+        Assert.AreEqual("text of lab 0", Text.Encoding.UTF8.GetString(lpx.Labs(0).LabDocumentation.Data))
+        Assert.AreEqual("topology 1", Text.Encoding.UTF8.GetString(lpx.Labs(1).TopologyFile.Data))
+    End Sub
+
+    Private Shared Function Files(ByVal top As String) As NavigatorFileCollection
+        Dim c As New NavigatorFileCollection
+        c.Add(New NavigatorFile("net.top", Text.Encoding.UTF8.GetBytes(top), NavigatorFile.FileType.Topology))
+        Return c
+    End Function
+
+    <Test>
+    Public Sub LabPackAndLabFiles_LoadIntoAnotherDatabase()
+        Dim dm As New DataManagement(DatabaseType.Custom, NewDb("a"), _log)
+        dm.Import_LabPack(WriteLabPack())
+        Dim lpx As LabPackX = dm.DbToLabPackX("1200000")
+        Dim lpxPath As String = lpx.ToFile(_dir, "pack.lpx")
+        Dim labPath As String = lpx.Labs(1).ToFile(_dir, "lab.labx")
+
+        Dim dm2 As New DataManagement(DatabaseType.Custom, NewDb("b"), _log)
+        dm2.LabXToDb(LabX.FromFile(labPath, _log), DatabaseType.Custom, False, Nothing)
+        Dim loaded As LabPackX = LabPackX.FromFile(lpxPath, _log)
+        Assert.AreEqual(2, loaded.Count)
+        dm2.LabPackXToDb(loaded, DatabaseType.Custom, True, Nothing)
+        Dim back As LabPackX = dm2.DbToLabPackX("1200000")
+        Assert.AreEqual(2, back.Count)
+        Assert.IsTrue(DataManagement.LabPacksAreEqual(lpx, back))
+    End Sub
+
+    <Test>
+    Public Sub InsertUpdateShareDelete()
+        Dim dm As New DataManagement(DatabaseType.Custom, NewDb("a"), _log)
+        dm.Insert_LabPack("1300000", "Pack", "d", 1, Nothing)
+        dm.Insert_Section("1300000", "1301000", "Sect", 1, Nothing)
+        dm.Insert_Section("1300000", "1302000", "Other", 2, Nothing)
+        dm.Insert_Lab("1301000", "1301001", "Lab", "d", "None", 0, 0, 1, Date.UtcNow, Files("old"), Nothing)
+
+        dm.Update_LabPack("1300000", "Pack2", "", 2, Nothing)
+        dm.Update_Section("1301000", "Sect2", 3, Nothing)
+        dm.Update_Lab("1301001", "Lab2", "d2", "None", 4, 0, 5, Files("new"), Nothing)
+        Dim lpx As LabPackX = dm.DbToLabPackX("1300000")
+        Assert.AreEqual("Pack2", lpx.LabPackName)
+        Assert.AreEqual("Sect2", lpx.Labs(0).SectionName)
+        Assert.AreEqual("Lab2", lpx.Labs(0).LabName)
+        Assert.AreEqual(4, lpx.Labs(0).StartPage)
+        Assert.AreEqual("new", Text.Encoding.UTF8.GetString(lpx.Labs(0).TopologyFile.Data))
+
+        dm.Share_Lab("1301001", "1302000", Nothing)
+        Assert.IsTrue(dm.IsLabShared("1301001"))
+        dm.Unshare_Lab("1301001", "1302000", Nothing)
+        Assert.IsFalse(dm.IsLabShared("1301001"))
+
+        dm.Delete_Lab("1301000", "1301001", Nothing)
+        dm.Delete_Section("1302000", Nothing)
+        dm.Delete_LabPack("1300000", Nothing)
+        Assert.IsNull(dm.GetLabPack("1300000"))
+        Assert.IsTrue(DataManagement.GetDbTableCounts(dm.Linq.Connection).Values.All(Function(v) v = 0))
+    End Sub
+
+    <Test>
+    Public Sub ValidateLabAndFile()
+        Dim dm As New DataManagement(DatabaseType.Custom, NewDb("a"), _log)
+        dm.Import_LabPack(WriteLabPack())
+        Dim lab As LabX = dm.DbToLabPackX("1200000").Labs(0)
+        Assert.IsTrue(DataManagement.ValidateLabX(lab, _log).IsValid())
+        Assert.AreEqual(NavigatorFileValidationResultType.VALID, DataManagement.ValidateNavigatorFile(lab.TopologyFile, _log).ValidationResults.Single())
+        lab.LabSKU = "12"
+        Assert.Contains(LabXValidationResultType.InvalidLabSKU, DataManagement.ValidateLabX(lab, _log).ObjectResults)
+        Dim wrongName As New NavigatorFile("net.txt", New Byte() {1}, NavigatorFile.FileType.Topology)
+        Assert.Contains(NavigatorFileValidationResultType.NameAndTypeMismatch, DataManagement.ValidateNavigatorFile(wrongName, _log).ValidationResults)
+    End Sub
+
+    <Test>
+    Public Sub AppSettingsAndActivationCredentials()
+        Dim dm As New DataManagement(DatabaseType.Custom, NewDb("a"), _log)
+        dm.Upsert_AppSetting("PROXYPORT", "8080", "PROXY")
+        dm.Upsert_AppSetting("PROXYPORT", "3128", "PROXY")
+        Assert.AreEqual("3128", dm.Get_AppSetting("PROXYPORT", "PROXY").Value)
+        dm.Insert_ActivationCredentials(New KeyValuePair(Of String, String)("CustomerEmail", "a@b.c"),
+                                        New KeyValuePair(Of String, String)("CustomerPass", "pw"),
+                                        New KeyValuePair(Of String, String)("CustomerKey", "KEY"))
+        Assert.AreEqual("KEY", dm.Get_AppSetting("CustomerKey", "ACTIVATION").Value)
+        Dim std As New DataManagement(DatabaseType.Standard, NewDb("b"), _log)
+        std.Upsert_AppSetting("PROXYPORT", "8080", "PROXY")
+        Assert.IsNull(std.Get_AppSetting("PROXYPORT", "PROXY"))
+    End Sub
+
+    <Test>
+    Public Sub CompareDatabasesAndCountTables()
+        Dim a As DbConnection = NewDb("a"), b As DbConnection = NewDb("b")
+        Dim ini As String = WriteLabPack()
+        Call New DataManagement(DatabaseType.Custom, a, _log).Import_LabPack(ini)
+        StringAssert.Contains("count", DataManagement.CompareData(a, b, _log))
+        Call New DataManagement(DatabaseType.Custom, b, _log).Import_LabPack(ini)
+        Dim counts = DataManagement.GetDbTableCounts(b)
+        Assert.AreEqual(1, counts(NavigatorTable.LabPack))
+        Assert.AreEqual(2, counts(NavigatorTable.Lab))
+        Assert.AreEqual(4, counts(NavigatorTable.File))
+        Assert.AreEqual(DataManagement.CompareData(b, b, _log), DataManagement.CompareData(a, b, _log))
+    End Sub
+End Class
