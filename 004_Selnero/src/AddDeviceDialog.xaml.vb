@@ -181,6 +181,25 @@ Partial Public Class AddDeviceDialog
         Return Nothing
     End Function
 
+    ''' <summary>
+    ''' Offers the selected model's device type numbered after the ones already in the topology,
+    ''' e.g. "Router3", as the default name. A selected group node changes nothing.
+    ''' </summary>
+    Public Sub UpdateTheNameChooser()
+        Dim modelInformation As ModelInformationForGUI = GetInformationOnThisModel(CType(trvDevicesAndConnectors.SelectedItem, TreeViewItem).Header.ToString())
+        If modelInformation Is Nothing Then Return
+        Dim numberOfDevices As Integer
+        Select Case modelInformation.DeviceType
+            Case DeviceTypes.Router.ToString()
+                numberOfDevices = callingTopology.NumberOfRouters
+            Case DeviceTypes.Switch.ToString()
+                numberOfDevices = callingTopology.NumberOfSwitches
+            Case DeviceTypes.PC.ToString()
+                numberOfDevices = callingTopology.NumberOfPCs
+        End Select
+        optDefaultCaption.Content = modelInformation.DeviceType & (numberOfDevices + 1)
+    End Sub
+
     Private Sub btnCreateDevice_Click(ByVal sender As Object, ByVal e As System.Windows.RoutedEventArgs) Handles btnCreateDevice.Click
         Dim model As String = CType(trvDevicesAndConnectors.SelectedItem, TreeViewItem).Header.ToString()
         Dim deviceName As String

@@ -464,6 +464,13 @@ Public Class PathManager
 
     End Sub
     ''' <summary>
+    ''' The ID from a path's name, "path" followed by the ID.
+    ''' </summary>
+    Public Shared Function GetPathId(ByVal _PathName As String) As Integer
+        Return CInt(_PathName.Substring("path".Length))
+    End Function
+
+    ''' <summary>
     ''' Compares the full type name without regard to case. System.Windows.Shapes.Path gives True
     ''' and SerialLink gives False. The argument must not be Nothing, because GetType is called on
     ''' it.

@@ -68,7 +68,7 @@ Namespace NetworkDesigner.Devices
             m_ID = m_ParentTopology.AddChild(Me)
 
             m_txbModel.Text = "Model: " & _Model
-            m_txbDeviceType.Text = "Device Type: " & DeviceType
+            m_txbDeviceType.Text = "Device Type: " & DeviceType.ToString
 
             m_TrafficGenerator = _TrafficGenerator
             m_AaaServer = _AaaServer

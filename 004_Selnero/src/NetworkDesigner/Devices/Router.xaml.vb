@@ -168,7 +168,7 @@ Namespace NetworkDesigner.Devices
 
             m_txbSeries.Text = "Series: " & Series
             m_txbModel.Text = "Model: " & Model
-            m_txbDeviceType.Text = "Device Type: " & DeviceType
+            m_txbDeviceType.Text = "Device Type: " & DeviceType.ToString
 
             GetCommandManager().InsertCommand(New Command_AddDevice(Me))
         End Sub

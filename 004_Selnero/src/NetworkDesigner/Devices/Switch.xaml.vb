@@ -55,7 +55,7 @@ Namespace NetworkDesigner.Devices
 
             m_txbSeries.Text = "Series: " & Series
             m_txbModel.Text = "Model: " & Model
-            m_txbDeviceType.Text = "DeviceType: " & DeviceType
+            m_txbDeviceType.Text = "DeviceType: " & DeviceType.ToString
 
             GetCommandManager().InsertCommand(New Command_AddDevice(Me))
         End Sub
