@@ -159,7 +159,7 @@ Public Class Window2
     Private Sub DeterminePorts()
         Dim navPort As String = ""
         Dim pathSetupini As String = ""
-        Dim iniSetup As IandO.IniReader = Nothing
+        Dim iniSetup As IniReader = Nothing
         Try
 
             ' Get the install .ini 
@@ -170,7 +170,7 @@ Public Class Window2
                 Return
             End If
 
-            iniSetup = New IandO.IniReader(pathSetupini)
+            iniSetup = New IniReader(pathSetupini)
             _navigatorPort = CInt(iniSetup.ReadString("portnumbers", "navigator", ""))
             _nsEnginePort = CInt(iniSetup.ReadString("portnumbers", "netsim_engine", ""))
             _sdmPort = CInt(iniSetup.ReadString("portnumbers", "sdm", ""))

@@ -194,7 +194,8 @@ namespace CytaFen
 		public enum HashAlgorithmEnum
 		{
 			md5,
-			sha2
+			sha2,
+			SHA1
 		}
 
 		public System.IO.Stream decryptfiles(System.IO.Stream streamToDecrypt, byte[] keyToDecryptWith, HashAlgorithmEnum hashingAlgorithm)
@@ -227,6 +228,11 @@ namespace CytaFen
 					hashAlg.Initialize();
 					nowCalledHash = hashAlg.ComputeHash(inputBytes);
 
+				}
+				else if (hashingAlgorithm == HashAlgorithmEnum.SHA1)
+				{
+					hashAlg = System.Security.Cryptography.SHA1.Create();
+					nowCalledHash = hashAlg.ComputeHash(inputBytes);
 				}
 
 				byte[] hashBytes = new byte[32];
@@ -329,6 +335,11 @@ namespace CytaFen
 
                     HashAlgorithm hashAlg = sha256;
                      hashAlg.Initialize();
+                    nowCalledHash = hashAlg.ComputeHash(inputBytes);
+                }
+                else if (hashingAlgorithm == HashAlgorithmEnum.SHA1)
+                {
+                    HashAlgorithm hashAlg = System.Security.Cryptography.SHA1.Create();
                     nowCalledHash = hashAlg.ComputeHash(inputBytes);
                 }
 

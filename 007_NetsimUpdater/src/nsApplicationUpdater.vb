@@ -4,7 +4,7 @@ Imports System.IO
 Imports System.Windows.Forms
 Imports log4net
 
-Public Class nsApplicationUpdater
+Partial Public Class nsApplicationUpdater
     Private Shared ReadOnly log As ILog = log4net.LogManager.GetLogger(GetType(nsApplicationUpdater))
     Public Delegate Sub FileDownloadProgressChangedEventHandler(ByVal percentProgress As Integer)
     Public Event FileDownloadProgressChanged As FileDownloadProgressChangedEventHandler

@@ -1,5 +1,8 @@
 Namespace My
 
     Partial Friend Class MyApplication
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.NetsimUpdater.Form1
+        End Sub
     End Class
 End Namespace

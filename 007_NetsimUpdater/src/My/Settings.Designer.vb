@@ -45,7 +45,7 @@ Namespace My
         End Property
 
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.ComponentModel.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.ApplicationScopedSettingAttribute(), _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl), _
          Global.System.Configuration.DefaultSettingValueAttribute("http://services.example/netsimaccess.asmx")> _
         Public ReadOnly Property Updater_netsimaccess_NetsimAccess() As String
@@ -55,7 +55,7 @@ Namespace My
         End Property
 
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.ComponentModel.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.ApplicationScopedSettingAttribute(), _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl), _
          Global.System.Configuration.DefaultSettingValueAttribute("http://services.example/helpers.asmx")> _
         Public ReadOnly Property Updater_helpers_Helpers() As String
@@ -65,7 +65,7 @@ Namespace My
         End Property
 
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.ComponentModel.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.ApplicationScopedSettingAttribute(), _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl), _
          Global.System.Configuration.DefaultSettingValueAttribute("http://dev-services.example/netsimservices/labaccess.asmx")> _
         Public ReadOnly Property Updater_labaccess_LabAccess() As String
@@ -75,7 +75,7 @@ Namespace My
         End Property
 
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.ComponentModel.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.ApplicationScopedSettingAttribute(), _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl), _
          Global.System.Configuration.DefaultSettingValueAttribute("http://dev-services.example/netsimservices/ApplicationUpdates.asmx")> _
         Public ReadOnly Property Updater_applicationupdates_ApplicationUpdates() As String
