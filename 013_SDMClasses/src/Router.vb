@@ -116,6 +116,37 @@ Public Class Router
         End Get
     End Property
 
+    Private DhcpPoolsObj As List(Of DhcpPool) = New List(Of DhcpPool)
+    Public ReadOnly Property DhcpPools() As List(Of DhcpPool)
+        Get
+            Return DhcpPoolsObj
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The position of the first pool called poolName, or -1 when there is none.
+    ''' </summary>
+    Public Function GetIndexOfDhcpPoolByName(ByVal poolName As String) As Integer
+        Return DhcpPoolsObj.FindIndex(Function(pool) pool.Name = poolName)
+    End Function
+
+    Private MOTDObj As String = ""
+    Public ReadOnly Property MOTD() As String
+        Get
+            Return MOTDObj
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Stores the banner text as IOS reads it: up to the closing delimiter, or all of it when the
+    ''' delimiter does not occur.
+    ''' </summary>
+    Public Sub SetMOTD(ByVal delimiter As String, ByVal text As String)
+        Dim endIndex As Integer = text.IndexOf(delimiter)
+        If endIndex < 0 Then endIndex = text.Length
+        MOTDObj = text.Substring(0, endIndex)
+    End Sub
+
     Private _AppSecPolicies As New Dictionary(Of System.String, AppSec.Policy)
     Public Property AppSecPolicies() As Dictionary(Of System.String, AppSec.Policy)
         Get

@@ -1,0 +1,90 @@
+''' <summary>
+''' An address pool for remote clients ("ip local pool NAME RANGE").
+''' </summary>
+<System.Serializable()> _
+Public Class LocalPool
+
+    Public Property Name() As String = ""
+    Public Property IPRange() As String = ""
+
+    ''' <summary>Compares the lists as multisets through LocalPoolEqualityComparer.</summary>
+    Public Shared Function UnorderedEquals(ByVal listA As IList(Of LocalPool), ByVal listB As IList(Of LocalPool)) As Boolean
+        Return ListUtil.UnorderedEquals(listA, listB, New EqualityComparers.LocalPoolEqualityComparer)
+    End Function
+
+End Class
+
+''' <summary>
+''' A DHCP server pool. Addresses not yet set read "0.0.0.0". The lease lasts one day unless set.
+''' </summary>
+<ComClass(), System.Serializable()> _
+Public Class DhcpPool
+
+    Public Property Name() As String = ""
+    Public Property PoolNetwork() As String = "0.0.0.0"
+    Public Property PoolMask() As String = "0.0.0.0"
+    Public Property StartingIP() As String = "0.0.0.0"
+    Public Property EndingIP() As String = "0.0.0.0"
+    Public Property DefaultRouter() As String = ""
+    Public Property DnsServer1() As String = ""
+    Public Property DnsServer2() As String = ""
+    Public Property WinsServer1() As String = ""
+    Public Property WinsServer2() As String = ""
+    Public Property DomainName() As String = ""
+    Public Property ImportEnabled() As Boolean
+    Public Property IsLeaseDefined() As Boolean = True
+    Public Property LeaseExpiration() As TimeSpan = New TimeSpan(1, 0, 0, 0)
+
+    Public Function Clone() As DhcpPool
+        Return CType(MemberwiseClone(), DhcpPool)
+    End Function
+
+    ''' <summary>
+    ''' The pool's configuration. The addresses of the subnet outside StartingIP-EndingIP are
+    ''' excluded first, so the pool hands out only that range.
+    ''' </summary>
+    Public Function GetCommands(ByVal thisItem As DhcpPool) As ArrayList
+        Dim ar As New ArrayList
+        With thisItem
+            Dim first As Double = IPAddress.IPToDecimal(IPAddress.GetNetwork(.PoolMask, .PoolNetwork)) + 1
+            Dim last As Double = IPAddress.IPToDecimal(IPAddress.GetBroadcast(.PoolMask, .PoolNetwork)) - 1
+            Dim start As Double = IPAddress.IPToDecimal(.StartingIP)
+            Dim finish As Double = IPAddress.IPToDecimal(.EndingIP)
+            If start > first Then ar.Add("ip dhcp excluded-address " & IPAddress.ToText(CLng(first)) & " " & IPAddress.ToText(CLng(start - 1)))
+            If finish > 0 AndAlso finish < last Then ar.Add("ip dhcp excluded-address " & IPAddress.ToText(CLng(finish + 1)) & " " & IPAddress.ToText(CLng(last)))
+            ar.Add("ip dhcp pool " & .Name)
+            If .ImportEnabled Then ar.Add(" import all")
+            ar.Add(" network " & .PoolNetwork & " " & .PoolMask)
+            If .DefaultRouter <> "" Then ar.Add(" default-router " & .DefaultRouter)
+            If .DnsServer1 <> "" OrElse .DnsServer2 <> "" Then ar.Add((" dns-server " & .DnsServer1 & " " & .DnsServer2).TrimEnd)
+            If .WinsServer1 <> "" OrElse .WinsServer2 <> "" Then ar.Add((" netbios-name-server " & .WinsServer1 & " " & .WinsServer2).TrimEnd)
+            If .DomainName <> "" Then ar.Add(" domain-name " & .DomainName)
+            If .IsLeaseDefined Then
+                ar.Add(" lease " & .LeaseExpiration.Days & " " & .LeaseExpiration.Hours & " " & .LeaseExpiration.Minutes)
+            Else
+                ar.Add(" lease infinite")
+            End If
+            ar.Add("exit")
+        End With
+        Return ar
+    End Function
+
+End Class
+
+''' <summary>
+''' The router-wide inspection timeouts and thresholds. None are modelled yet, so any two are
+''' equal and no commands result.
+''' </summary>
+<ComClass(), System.Serializable()> _
+Public Class GlobalTimeouts
+
+    Public Function ValueEquals(ByVal obj As GlobalTimeouts) As Boolean
+        Return obj IsNot Nothing
+    End Function
+
+    ''' <summary>The commands that take oldTimeouts to these.</summary>
+    Public Function getDifferences(ByVal oldTimeouts As GlobalTimeouts) As List(Of String)
+        Return New List(Of String)
+    End Function
+
+End Class
