@@ -34,7 +34,7 @@ Partial Public Class nsApplicationUpdater
     Public Sub RetrieveUpdates(ByVal updateList As List(Of NetsimUpdaterShared.nsFileInfo))
         Dim isCritical As Boolean = False
         If updateList IsNot Nothing Then
-            RaiseEvent FilesToUpdateCountChanged(updateList.Count - 1)
+            RaiseEvent FilesToUpdateCountChanged(updateList.Count)
             For Each currentFile As NetsimUpdaterShared.nsFileInfo In updateList
                 Try
                     Application.DoEvents()

@@ -12,7 +12,7 @@ Public Class UpdaterTests
     Public Sub MakeDir()
         _dir = Path.Combine(Path.GetTempPath(), "nsupd" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(_dir, "app"))
-        Directory.CreateDirectory(Path.Combine(_dir, "appdata", "labs"))
+        Directory.CreateDirectory(Path.Combine(_dir, "appdata"))
     End Sub
 
     <TearDown>
@@ -43,7 +43,7 @@ Public Class UpdaterTests
 
         au.RetrieveUpdates(updates)
         Assert.AreEqual(ServerFile(Path.Combine("programfiles", "readme.txt")), File.ReadAllText(Path.Combine(_dir, "app", "readme.txt")))
-        Assert.AreEqual(ServerFile(Path.Combine("appdata", "labs", "lab1.txt")), File.ReadAllText(Path.Combine(_dir, "appdata", "labs", "lab1.txt")))
+        Assert.AreEqual(ServerFile(Path.Combine("appdata", "lab1.txt")), File.ReadAllText(Path.Combine(_dir, "appdata", "lab1.txt")))
         Assert.IsEmpty(au.CreateUpdateList())
     End Sub
 
