@@ -29,7 +29,9 @@ namespace CytaFen
 
 		private IWebProxy _proxy;
 
-		private readonly string _netsimAccessUrl = System.Configuration.ConfigurationManager.AppSettings["NetsimAccessUrl"] ?? DefaultNetsimAccessUrl;
+		// Read from the config file itself: under Mono the first SOAP client hands ConfigurationManager's
+		// sections to System.Web, which doesn't see a config file other than the entry program's.
+		private readonly string _netsimAccessUrl = (System.Configuration.ConfigurationManager.OpenExeConfiguration(System.Configuration.ConfigurationUserLevel.None).AppSettings.Settings["NetsimAccessUrl"] ?? new System.Configuration.KeyValueConfigurationElement("", DefaultNetsimAccessUrl)).Value;
 
 		/// <summary>
 		/// An empty host clears the proxy. Returns false when the host is not a valid address.

@@ -1,5 +1,5 @@
 Imports NavigatorDataUtil
-Imports LabPackUtilities.NetsimServices
+Imports NetsimUpdater.labaccess
 Imports CytaFen
 Imports System.Data.SqlServerCe
 Imports System.Data.Linq
@@ -398,7 +398,7 @@ Public Class Updater
 
         If Not labPack Is Nothing Then
             Try
-                _dataManagement.LabPackXToDb(labPack, DatabaseType.navigator, True, Nothing)
+                _dataManagement.LabPackXToDb(labPack, DatabaseType.Standard, True, Nothing)
                 success = True
             Catch ex As Exception
                 log.Error(ex.ToString)
@@ -466,7 +466,7 @@ Public Class Updater
             If byteArray.Length > 1 Then
                 labPack = CType(bf.Deserialize(ms), LabPackX)
                 ms.Close()
-                _dataManagement.LabPackXToDb(labPack, DatabaseType.netsim, True, Nothing)
+                _dataManagement.LabPackXToDb(labPack, DatabaseType.Standard, True, Nothing)
             End If
         Catch ex As Exception
             log.Error("Problem deserializing labpack: " & ex.ToString)
@@ -624,7 +624,7 @@ Public Class Updater
         _dbConnectionString.PersistSecurityInfo = True
         _dataOp = New DataOperations()
         _dbConn = New SqlCeConnection(_dbConnectionString.ToString)
-        _dataManagement = New DataManagement(DatabaseType.netsim, _dbConn, log)
+        _dataManagement = New DataManagement(DatabaseType.Standard, _dbConn, log)
     End Sub
 
 End Class

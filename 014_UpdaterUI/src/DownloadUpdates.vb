@@ -73,9 +73,9 @@ Public Class DownloadUpdates
 
         If _nsCommandUpdater.NewCommandSetAvailable() Then
             txtDownloadStatus.Text += "Attempting to authenticate and download new command set..." + System.Environment.NewLine
-            ' The download is attempted only on IsAuthorized; every other return code produces the
+            ' The download is attempted only on SUCCESS; every other return code produces the
             ' same failure message.
-            If _nsCommandUpdater.IsAuthorizedForContent = NetsimUpdater.nsCommandSetUpdater.IsAuthorizedReturnCodesEnum.IsAuthorized Then
+            If _nsCommandUpdater.IsAuthorizedForContent = NetsimUpdater.nsCommandSetUpdater.IsAuthorizedReturnCodesEnum.SUCCESS Then
                 If _nsCommandUpdater.DownloadCommandSet(_nsCommandUpdater.ActivationCredentials.Username, _nsCommandUpdater.ActivationCredentials.Password, _nsCommandUpdater.ProductSku, _nsCommandUpdater.PathToCommandSet) = True Then
                     txtDownloadStatus.Text += "Command set successfully updated." + System.Environment.NewLine
                 Else
@@ -155,15 +155,15 @@ Public Class DownloadUpdates
         Select Case status
             Case NetsimUpdater.nsLabUpdater.LabUpdateStatusEnum.Initialized
                 txtDownloadStatus.Text = txtDownloadStatus.Text + "Lab Updater initialized.  Requesting lab updates from server..." + System.Environment.NewLine
-            Case NetsimUpdater.nsLabUpdater.LabUpdateStatusEnum.DownloadingCommandSet 'note that we leverage command & lab updates through the same lab 
+            Case NetsimUpdater.nsLabUpdater.LabUpdateStatusEnum.PREPARE_UPDATE_LIST_FOR_SERVER
                 txtDownloadStatus.Text = txtDownloadStatus.Text + "Downloading lab updates..." + System.Environment.NewLine
-            Case NetsimUpdater.nsLabUpdater.LabUpdateStatusEnum.UnzippingCommandSet 'note that we leverage command & lab updates through the same lab 
+            Case NetsimUpdater.nsLabUpdater.LabUpdateStatusEnum.DESERIALIZED
                 txtDownloadStatus.Text = txtDownloadStatus.Text + "Unpacking lab updates..." + System.Environment.NewLine
-            Case NetsimUpdater.nsLabUpdater.LabUpdateStatusEnum.WritingToDatabase
+            Case NetsimUpdater.nsLabUpdater.LabUpdateStatusEnum.DOWNLOADED
                 txtDownloadStatus.Text = txtDownloadStatus.Text + "Writing updates to local database..." + System.Environment.NewLine
-            Case NetsimUpdater.nsLabUpdater.LabUpdateStatusEnum.UpdatesComplete
+            Case NetsimUpdater.nsLabUpdater.LabUpdateStatusEnum.DATABASE_UPDATED
                 txtDownloadStatus.Text = txtDownloadStatus.Text + "Lab updates complete." + System.Environment.NewLine
-            Case NetsimUpdater.nsLabUpdater.LabUpdateStatusEnum.Error
+            Case NetsimUpdater.nsLabUpdater.LabUpdateStatusEnum.ERR
                 txtDownloadStatus.Text = txtDownloadStatus.Text + "An error occurred during lab updates.  More information is available in the Updates.log file." + System.Environment.NewLine
         End Select
     End Sub

@@ -370,7 +370,7 @@ Public Class frmUpdates
             Case UpdaterStateEnum.listingUpdates
                 ShowListUpdatesControl()
                 btnNext.Enabled = True
-                ctrlListUpdates.VerifyPermissions()
+                ctrlListUpdates.populateList()
                 If ctrlListUpdates.UpdatesAvailable Then
                     btnNext.Text = "Download Updates"
                 Else

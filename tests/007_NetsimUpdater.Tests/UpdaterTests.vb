@@ -4,6 +4,9 @@ Imports System.Data.SqlServerCe
 Imports NUnit.Framework
 Imports NetsimUpdater
 
+' Form1 and the critical-update step show modal dialogs: one that blocks a test fails it instead.
+<Assembly: Timeout(120000)>
+
 <TestFixture>
 Public Class UpdaterTests
     Private _dir As String
