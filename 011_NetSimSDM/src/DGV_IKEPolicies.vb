@@ -89,7 +89,6 @@ Public Class DGV_IKEPolicies
             ' Columns were already generated from the IKEPolicy property names when the list was
             ' bound. Each lookup below depends on those names, and one missing column skips the
             ' remaining steps through the empty catch.
-            DataGridView.AutoGenerateColumns = False
 
             DataGridView.Columns.Item("Priority").DisplayIndex = 0
             DataGridView.Columns.Item("Encryption").DisplayIndex = 1

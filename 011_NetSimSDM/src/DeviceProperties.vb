@@ -26,7 +26,7 @@ Public Class DeviceProperties
                                       Handles MyBase.Load
         Me.Icon = My.Resources.netsim
         LiveRouter = SDMRouter
-        LoadLiveRouter()
+        LoadRealData()
         MyUserControls.Add(ConfigDevice)
         MyUserControls.Add(ConfigPassword)
         AddNewControls(MyUserControls, Panel6, 0, 0)
@@ -94,7 +94,7 @@ Public Class DeviceProperties
         GlobalCommandList = New List(Of String)
         GlobalCommandList.Clear()
         If BuildOutput() Then
-            Delivery.ShowConfiguration(AddressOf ChangeMyRouter)
+            Delivery.ShowConfiguration(AddressOf ChangeMyRouter, GlobalCommandList)
         End If
 
     End Sub

@@ -145,11 +145,14 @@ Public Class Form_EditSignature
 
     End Class
 
+    Private EditedSignature As ISignatureEngine
+
     Public Sub LoadForm(ByVal theSignature As ISignatureEngine)
 
         If theSignature Is Nothing Then
             Return
         End If
+        EditedSignature = theSignature
 
         Label_SIGID.Text = theSignature.SigID.ToString
         Label_SigName.Text = theSignature.SigName
@@ -687,6 +690,13 @@ Public Class Form_EditSignature
     End Sub
 
     Private Sub Button_Ok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Ok.Click
+        ' An unlocked text field is an edited one: its text goes back into the signature's property.
+        For Each theControl As Control In Me.Panel_Edit.Controls
+            If TypeOf theControl Is TextBox AndAlso theControl.Enabled Then
+                EditedSignature.GetType().GetProperty(theControl.Name.Substring(8)).SetValue(EditedSignature, theControl.Text, Nothing)
+                EditedSignature.Changed = True
+            End If
+        Next
         Me.Close()
     End Sub
 

@@ -147,7 +147,7 @@ Public Class RoutingNetworkDGV
                 Dim temp As New OSPFView
                 temp.Area = row.Area.ToString
                 temp.Network = row.IPAddress.Network
-                temp.Mask = row.IPAddress.SubnetMask
+                temp.Mask = row.IPAddress.WildCard
                 list.Add(temp)
             Next
 
@@ -158,7 +158,7 @@ Public Class RoutingNetworkDGV
             For Each row In Me.NetworkList
                 Dim temp As New EIGRPView
                 temp.Network = row.IPAddress.Network
-                temp.Mask = row.IPAddress.SubnetMask
+                temp.Mask = row.IPAddress.WildCard
                 list.Add(temp)
             Next
             Me.NetworkDGV.DataSource = list

@@ -24,7 +24,7 @@ Public Class intandcon_edit
     ''' <summary>
     ''' A name the router cannot resolve leaves the previous selection and details unchanged.
     ''' </summary>
-    Private Sub DgV_InterfaceList1_InterfaceClicked(ByVal interfaceName As String)
+    Private Sub DgV_InterfaceList1_InterfaceClicked(ByVal interfaceName As String) Handles DgV_InterfaceList1.InterfaceClicked
         CurrentInterface = SDMRouter.GetInterface(interfaceName)
         If CurrentInterface IsNot Nothing Then
             Label_InterfaceName.Text = "Details about Interface: " & CurrentInterface.Name

@@ -487,7 +487,7 @@ Public Class intprev_edit
     ''' </summary>
     Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
         Dim MyNode = TreeView1.SelectedNode.Text
-        Dim ListOfUnique As List(Of Integer) = MySignatureTree.GetListOfSignatures(MyNode)
+        Dim ListOfUnique As List(Of SDMClasses.ISignatureEngine) = MySignatureTree.GetListOfSignatures(MyNode)
         Sig.RefreshSignatureSource(MySignatureTree.GetUnique(ListOfUnique))
     End Sub
 End Class

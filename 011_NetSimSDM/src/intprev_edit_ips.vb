@@ -15,11 +15,17 @@ Public Class intprev_edit_ips
     End Sub
 
     ''' <summary>
-    ''' Returns a new empty list each call, so the grid shows no rows.
+    ''' Returns a new list each call, one row per interface of the router.
     ''' </summary>
     Private Function CreateSource() As List(Of IPSPoliciesDGV)
 
         Dim ipsSource As New List(Of IPSPoliciesDGV)
+        For Each iface As SDMClasses.InterfaceZ In SDMRouter.Interfaces
+            Dim row As New IPSPoliciesDGV
+            row.InterfaceName = iface.Name
+            row.IP = iface.IPAddress.IP
+            ipsSource.Add(row)
+        Next
 
         Return ipsSource
 

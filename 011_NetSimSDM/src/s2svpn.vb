@@ -1,10 +1,4 @@
 Imports SDMClasses
-Public Interface IDelivery
-    Sub LoadRealData()
-    Function BuildOutput() As Boolean
-    Function ChangeMyRouter() As Boolean
-End Interface
-
 Public Class s2svpn
     Inherits BaseWizard
     Implements IDelivery

@@ -60,7 +60,6 @@ Public Class vpn_site2site_edit
 
     Private Sub FormatColumns()
         Try
-            DataGridView2.AutoGenerateColumns = False
             DataGridView2.Columns("Status").DisplayIndex = 0
             DataGridView2.Columns("TheInterface").DisplayIndex = 1
             DataGridView2.Columns("Description").DisplayIndex = 2

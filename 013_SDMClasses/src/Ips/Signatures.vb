@@ -27,7 +27,7 @@ Public Class ISignatureEngine
     Public Property Enabled() As Boolean
     Public Property Changed() As Boolean
     Public Property AlarmSeverity() As AlarmSeverityType
-    Public Property EventAction() As New List(Of EventActionType)
+    Public Property EventAction() As New List(Of EventActionType) From {EventActionType.alarm}
 
     ''' <summary>The name of the IPS engine that runs the signature.</summary>
     Public Overridable ReadOnly Property Engine() As String

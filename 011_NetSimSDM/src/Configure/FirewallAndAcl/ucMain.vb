@@ -27,6 +27,7 @@ Public  Class ucMain
 
 
         Dim hostPanel As Panel = Panel6
+        createwall.EditPage = editwall
 
         ' Registers the three pages in the global search tree under the Firewall group.
         GlobalFunctions.MySearchTree.addNode(CType(createwall, UserControl), "CreateFirewall", "Firewall", "Create Firewall")

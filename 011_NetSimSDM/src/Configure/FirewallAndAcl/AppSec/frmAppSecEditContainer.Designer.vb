@@ -28,7 +28,7 @@ Partial Class frmAppSecEditContainer
         Me.btnOK = New System.Windows.Forms.Button()
         Me.btnCancel = New System.Windows.Forms.Button()
         Me.btnHelp = New System.Windows.Forms.Button()
-        Me.UserControl_SunkenTable_Buttons = New NetSimSDM.Configure.FirewallAndAcl.AppSec.UserControl_SunkenTable()
+        Me.UserControl_SunkenTable_Buttons = New NetSimSDM.UserControl_SunkenTable()
         Me.SuspendLayout()
         '
         'pnlAppSec
@@ -104,7 +104,7 @@ Partial Class frmAppSecEditContainer
 
     End Sub
     Friend WithEvents pnlAppSec As System.Windows.Forms.Panel
-    Friend WithEvents UserControl_SunkenTable_Buttons As NetSimSDM.Configure.FirewallAndAcl.AppSec.UserControl_SunkenTable
+    Friend WithEvents UserControl_SunkenTable_Buttons As NetSimSDM.UserControl_SunkenTable
     Friend WithEvents btnHelp As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents btnOK As System.Windows.Forms.Button

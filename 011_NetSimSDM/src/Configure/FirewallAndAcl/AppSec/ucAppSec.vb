@@ -51,6 +51,7 @@ Public Class ucAppSec
     Private Sub btnApplyChanges_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplyChanges.Click
         'this should be at the beginning of every panel's btnApply form button
         If Not m_workingRouter.ValueEquals(SDMRouter) Then
+            BuildOutput()
             Delivery.ShowConfiguration(AddressOf ChangeMyRouter, m_DeliveryCommands)
             ' ChangeMyRouter is meant to make both routers equal; if they still differ, the panel
             ' reloads from SDMRouter and the unapplied edits are dropped.
@@ -234,6 +235,7 @@ Public Class ucAppSec
         ' Only "apply" and "discard" act; any other way of closing the dialog leaves the changes
         ' pending and returns True.
         If frm.ButtonClicked = "apply" Then
+            BuildOutput()
             Delivery.ShowConfiguration(AddressOf ChangeMyRouter, m_DeliveryCommands)
         ElseIf frm.ButtonClicked = "discard" Then
             Reset()
@@ -254,8 +256,10 @@ Public Class ucAppSec
         Try
             ' Timeout commands are queued before policy commands, so they are delivered first. On
             ' an exception False is returned, and commands added before it stay in the list.
+            m_DeliveryCommands.Clear()
             m_DeliveryCommands.AddRange(m_workingRouter.TimeoutsAndThresholds.getDifferences(SDMRouter.TimeoutsAndThresholds))
             m_DeliveryCommands.AddRange(SDMClasses.AppSec.Policy.getDifferences(m_workingRouter.AppSecPolicies, SDMRouter.AppSecPolicies))
+            m_DeliveryCommands.AddRange(EditFirewall.ucEdit.GetBindingCommands(m_workingRouter, SDMRouter))
             Return True
         Catch ex As Exception
             Return False

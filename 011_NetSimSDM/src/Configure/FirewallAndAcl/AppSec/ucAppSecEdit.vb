@@ -591,7 +591,12 @@ Public Class ucAppSecEdit
         ' release.
         hNode = Marshal.AllocHGlobal(Marshal.SizeOf(item))
         Marshal.StructureToPtr(item, hNode, False)
-        SendMessage(trvApplications.Handle, TVM_SETITEM, IntPtr.Zero, hNode)
+        Try
+            SendMessage(trvApplications.Handle, TVM_SETITEM, IntPtr.Zero, hNode)
+        Catch ex As DllNotFoundException
+            ' Without user32 (Mono on Linux) the Root node keeps its checkbox.
+        Catch ex As EntryPointNotFoundException
+        End Try
         ' SendMessage returns only after the control has processed the message, so the buffer can
         ' be freed straight after it.
         Marshal.FreeHGlobal(hNode)

@@ -227,6 +227,7 @@ Partial Public Class ucEdit
         ' ShowConfiguration receives ChangeMyRouter, which copies the working router into
         ' SDMRouter.
         If Not m_workingRouter.ValueEquals(SDMRouter) Then
+            BuildOutput()
             Delivery.ShowConfiguration(AddressOf ChangeMyRouter, m_deliveryCommands)
             ' If the two routers still differ after the dialog, the configuration was not
             ' delivered. Pending edits are then thrown away by recloning from SDMRouter.
@@ -258,6 +259,19 @@ Partial Public Class ucEdit
             m_inboundInterface.AppSecPolicyIn = createFirewallInboundAppSecPolicy()
             RaiseEvent InterfacesChanged(m_inboundInterface, m_outboundInterface)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The Create Firewall page's job: the default firewall on the inside and outside interfaces
+    ''' named, then Apply.
+    ''' </summary>
+    Friend Sub CreateFirewall(ByVal insideInterface As String, ByVal outsideInterface As String)
+        Reset()
+        boxFrom.SelectedItem = insideInterface
+        boxTo.SelectedItem = outsideInterface
+        updateCurrentInterfaces()
+        btnApplyFirewall_Click(Me, EventArgs.Empty)
+        btnApplyChanges_Click(Me, EventArgs.Empty)
     End Sub
 
     Private Sub btnDiscardChanges_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDiscardChanges.Click
@@ -438,6 +452,18 @@ Partial Public Class ucEdit
     Private Sub cmsServicesPaste_Opened(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmsServicesPaste.Opened
         cmsServicesPaste.Left = Cursor.Position.X
         cmsServicesPaste.Top = Cursor.Position.Y
+    End Sub
+
+    Private Sub cmsServicesPaste_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles cmsServicesPaste.ItemClicked
+        If dgvServices.CurrentRow Is Nothing Then Exit Sub
+        ' A copy of the held line goes in, so pasting it twice gives two separate entries.
+        Select Case e.ClickedItem.Text
+            Case "Paste Before"
+                bindServices.Insert(dgvServices.CurrentRow.Index, m_cutLine.Clone())
+            Case "Paste After"
+                bindServices.Insert(dgvServices.CurrentRow.Index + 1, m_cutLine.Clone())
+        End Select
+        RaiseEvent InterfacesChanged(m_inboundInterface, m_outboundInterface)
     End Sub
 
     Private Sub cmsViewOption_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles cmsViewOption.ItemClicked
@@ -632,6 +658,7 @@ Partial Public Class ucEdit
         ' other choice return True.
         If waVar.ButtonClicked = "apply" Then
             ' Whether delivery succeeded is not checked here.
+            BuildOutput()
             Delivery.ShowConfiguration(AddressOf ChangeMyRouter, m_deliveryCommands)
         ElseIf waVar.ButtonClicked = "discard" Then
             Reset()
@@ -674,8 +701,68 @@ Partial Public Class ucEdit
         SDMRouter = m_workingRouter.Clone
     End Function
 
+    ''' <summary>
+    ''' The commands that take SDMRouter to the working router: timeouts, access rules, inspection
+    ''' rules, then their bindings on the interfaces. Rules that so far stand only on an interface
+    ''' join the router's lists first, an unnamed rule under the next free number.
+    ''' </summary>
     Public Function BuildOutput() As Boolean Implements IDelivery.BuildOutput
+        Try
+            m_deliveryCommands.Clear()
+            For Each iface As InterfaceZ In m_workingRouter.Interfaces
+                For Each acl As AccessList In New AccessList() {iface.AccessRuleIn, iface.AccessRuleOut}
+                    If acl.ACLLines.Count > 0 Then
+                        If acl.Name = "" Then acl.Number = AccessList.GetNextACLNumber(m_workingRouter.AccessLists)
+                        Dim index As Integer = acl.Exists(m_workingRouter.AccessLists)
+                        If index < 0 Then m_workingRouter.AccessLists.Add(acl) Else m_workingRouter.AccessLists(index) = acl
+                    End If
+                Next
+                For Each policy As SDMClasses.AppSec.Policy In New SDMClasses.AppSec.Policy() {iface.AppSecPolicyIn, iface.AppSecPolicyOut}
+                    If Not String.IsNullOrEmpty(policy.Name) Then m_workingRouter.AppSecPolicies(policy.Name) = policy
+                Next
+            Next
+            m_deliveryCommands.AddRange(m_workingRouter.TimeoutsAndThresholds.getDifferences(SDMRouter.TimeoutsAndThresholds))
+            m_deliveryCommands.AddRange(aTog(New AccessList().GetCommands(m_workingRouter.AccessLists, SDMRouter.AccessLists)))
+            m_deliveryCommands.AddRange(SDMClasses.AppSec.Policy.getDifferences(m_workingRouter.AppSecPolicies, SDMRouter.AppSecPolicies))
+            m_deliveryCommands.AddRange(GetBindingCommands(m_workingRouter, SDMRouter))
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
 
+    ''' <summary>
+    ''' The "ip access-group" and "ip inspect" lines of each interface whose rules differ from the
+    ''' same interface in oldRouter.
+    ''' </summary>
+    Friend Shared Function GetBindingCommands(ByVal newRouter As Router, ByVal oldRouter As Router) As List(Of String)
+        Dim commands As New List(Of String)
+        For Each iface As InterfaceZ In newRouter.Interfaces
+            Dim oldIface As InterfaceZ = oldRouter.GetInterface(iface.Name)
+            If oldIface Is Nothing Then oldIface = New InterfaceZ
+            Dim lines As New List(Of String)
+            addBinding(lines, "ip access-group {0} in", iface.AccessRuleIn.Name, oldIface.AccessRuleIn.Name)
+            addBinding(lines, "ip access-group {0} out", iface.AccessRuleOut.Name, oldIface.AccessRuleOut.Name)
+            addBinding(lines, "ip inspect {0} in", policyName(iface.AppSecPolicyIn), policyName(oldIface.AppSecPolicyIn))
+            addBinding(lines, "ip inspect {0} out", policyName(iface.AppSecPolicyOut), policyName(oldIface.AppSecPolicyOut))
+            If lines.Count > 0 Then
+                commands.Add("interface " & iface.Name)
+                commands.AddRange(lines)
+                commands.Add("exit")
+            End If
+        Next
+        Return commands
+    End Function
+
+    Private Shared Sub addBinding(ByVal lines As List(Of String), ByVal command As String, ByVal newName As String, ByVal oldName As String)
+        If newName = oldName Then Exit Sub
+        If oldName <> "" Then lines.Add(" no " & String.Format(command, oldName))
+        If newName <> "" Then lines.Add(" " & String.Format(command, newName))
+    End Sub
+
+    Private Shared Function policyName(ByVal policy As SDMClasses.AppSec.Policy) As String
+        If policy Is Nothing OrElse policy.ValueEquals(New SDMClasses.AppSec.Policy) OrElse policy.Name Is Nothing Then Return ""
+        Return policy.Name
     End Function
 
 #End Region

@@ -125,7 +125,7 @@ Partial Public Class ucEdit
         ' HTTPS inspections
         tmpPolicy.Http.HTTPSInspectionIsChecked = True
         ' Instant messaging
-        Dim app As AppSec.Application, p2pApp As AppSec.Application
+        Dim app As SDMClasses.AppSec.Application, p2pApp As SDMClasses.AppSec.Application
         For Each app In tmpPolicy.IM.Protocols
             app.IsChecked = True
         Next
