@@ -72,19 +72,65 @@ Public Class DhcpPool
 End Class
 
 ''' <summary>
-''' The router-wide inspection timeouts and thresholds. None are modelled yet, so any two are
-''' equal and no commands result.
+''' The router-wide inspection timeouts (in seconds) that the Global Settings dialog edits;
+''' each starts at its IOS default.
 ''' </summary>
 <ComClass(), System.Serializable()> _
 Public Class GlobalTimeouts
 
+    Private _TcpSynwaitTime As Integer = 30
+    Private _TcpFinwaitTime As Integer = 5
+    Private _TcpIdleTime As Integer = 3600
+    Private _UdpIdleTime As Integer = 30
+
+    Public Property TcpSynwaitTime() As Integer
+        Get
+            Return _TcpSynwaitTime
+        End Get
+        Set(ByVal value As Integer)
+            _TcpSynwaitTime = value
+        End Set
+    End Property
+
+    Public Property TcpFinwaitTime() As Integer
+        Get
+            Return _TcpFinwaitTime
+        End Get
+        Set(ByVal value As Integer)
+            _TcpFinwaitTime = value
+        End Set
+    End Property
+
+    Public Property TcpIdleTime() As Integer
+        Get
+            Return _TcpIdleTime
+        End Get
+        Set(ByVal value As Integer)
+            _TcpIdleTime = value
+        End Set
+    End Property
+
+    Public Property UdpIdleTime() As Integer
+        Get
+            Return _UdpIdleTime
+        End Get
+        Set(ByVal value As Integer)
+            _UdpIdleTime = value
+        End Set
+    End Property
+
     Public Function ValueEquals(ByVal obj As GlobalTimeouts) As Boolean
-        Return obj IsNot Nothing
+        Return obj IsNot Nothing AndAlso getDifferences(obj).Count = 0
     End Function
 
     ''' <summary>The commands that take oldTimeouts to these.</summary>
     Public Function getDifferences(ByVal oldTimeouts As GlobalTimeouts) As List(Of String)
-        Return New List(Of String)
+        Dim commands As New List(Of String)
+        If _TcpSynwaitTime <> oldTimeouts.TcpSynwaitTime Then commands.Add("ip inspect tcp synwait-time " & _TcpSynwaitTime)
+        If _TcpFinwaitTime <> oldTimeouts.TcpFinwaitTime Then commands.Add("ip inspect tcp finwait-time " & _TcpFinwaitTime)
+        If _TcpIdleTime <> oldTimeouts.TcpIdleTime Then commands.Add("ip inspect tcp idle-time " & _TcpIdleTime)
+        If _UdpIdleTime <> oldTimeouts.UdpIdleTime Then commands.Add("ip inspect udp idle-time " & _UdpIdleTime)
+        Return commands
     End Function
 
 End Class
