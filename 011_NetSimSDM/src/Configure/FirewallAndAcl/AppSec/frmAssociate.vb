@@ -24,8 +24,8 @@ Public Class frmAssociate
 
         For Each intIf In SDMRouter.Interfaces
             If intIf.IPAddress.IP <> "0.0.0.0" Then
-                bInbound = CBool(IIf(intIf.AppSecPolicyIn Is Nothing, False, True))
-                bOutbound = CBool(IIf(intIf.AppSecPolicyOut Is Nothing, False, True))
+                bInbound = CBool(IIf(intIf.AppSecPolicyIn Is Nothing OrElse intIf.AppSecPolicyIn.ValueEquals(New SDMClasses.AppSec.Policy), False, True))
+                bOutbound = CBool(IIf(intIf.AppSecPolicyOut Is Nothing OrElse intIf.AppSecPolicyOut.ValueEquals(New SDMClasses.AppSec.Policy), False, True))
                 Me.dgvAssociate.Rows.Add(intIf.Name, bInbound, bOutbound)
             End If
         Next
@@ -50,9 +50,8 @@ Public Class frmAssociate
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        associatePolicy()
-        ' The OK button has no DialogResult of its own, so setting it here is what closes the
-        ' dialog after the policy is attached.
+        ' The caller attaches the policy to its working router, which Apply then delivers. The
+        ' OK button has no DialogResult of its own, so setting it here is what closes the dialog.
         DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
