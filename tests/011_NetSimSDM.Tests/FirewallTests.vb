@@ -21,21 +21,9 @@ Public Class FirewallTests
 
     <OneTimeSetUp>
     Public Sub StartHost()
-        _dir = Path.Combine(Path.GetTempPath(), "fw" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(_dir)
-        Dim routerFile As String = Path.Combine(_dir, "router.txt")
-        File.WriteAllLines(routerFile, New String() {"hostname R1", "interface FastEthernet0/0 192.168.1.1 255.255.255.0 up up",
-            "interface FastEthernet0/1 10.1.1.1 255.255.255.0 up up", "acl 10 standard permit 192.168.1.0 0.0.0.255"})
-        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        probe.Start()
-        Dim port As Integer = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
-        probe.Stop()
         Console.SetOut(TextWriter.Synchronized(_hostOutput))
-        Dim host As New Thread(Sub() SimulatorHost.Main(New String() {routerFile, port.ToString()}))
-        host.IsBackground = True
-        host.Start()
-        Thread.Sleep(500)
-        Global.NetSimSDM.My.MySettings.Default.SimulatorPort = port
+        _dir = StartSimulator(New String() {"hostname R1", "interface FastEthernet0/0 192.168.1.1 255.255.255.0 up up",
+            "interface FastEthernet0/1 10.1.1.1 255.255.255.0 up up", "acl 10 standard permit 192.168.1.0 0.0.0.255"})
         Global.NetSimSDM.My.MySettings.Default.Preferences_Preview = True
         Main.DataGateway = New IPCGateway
         _ticker.Start()
@@ -307,13 +295,4 @@ Public Class FirewallTests
     Private Shared Sub Pick(ByVal menu As ContextMenuStrip, ByVal item As String)
         GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(menu, New Object() {New ToolStripItemClickedEventArgs(menu.Items(item))})
     End Sub
-
-    Private Shared Function Find(Of T As Control)(ByVal root As Control) As T
-        For Each child As Control In root.Controls
-            If TypeOf child Is T Then Return CType(child, T)
-            Dim found As T = Find(Of T)(child)
-            If found IsNot Nothing Then Return found
-        Next
-        Return Nothing
-    End Function
 End Class

@@ -22,22 +22,10 @@ Public Class InterfacesQosRoutingTests
 
     <OneTimeSetUp>
     Public Sub LoadRouterAndPages()
-        _dir = Path.Combine(Path.GetTempPath(), "sdm" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(_dir)
-        Dim routerFile As String = Path.Combine(_dir, "router.txt")
-        File.WriteAllLines(routerFile, New String() {"hostname R1",
+        _dir = StartSimulator(New String() {"hostname R1",
             "interface FastEthernet0/0 192.168.1.1 255.255.255.0 up up", "interface FastEthernet0/1 10.1.1.1 255.255.255.0 up up",
             "qos P1 FastEthernet0/1 10.1.1.1", "class P1 Voice Real-Time priority 70 0 ef", "class P1 Signaling Real-Time bandwidth 5 0 cs3",
             "eigrp 1 192.168.1.0 0.0.0.255"})
-        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        probe.Start()
-        Dim port As Integer = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
-        probe.Stop()
-        Dim host As New Thread(Sub() SimulatorHost.Main(New String() {routerFile, port.ToString()}))
-        host.IsBackground = True
-        host.Start()
-        Thread.Sleep(500)
-        Global.NetSimSDM.My.MySettings.Default.SimulatorPort = port
         ' Pages of a window closed by an earlier fixture must not be refreshed.
         RefreshFuncList.Clear()
         Assert.IsTrue(New IPCGateway().LoadRouter())
@@ -84,15 +72,6 @@ Public Class InterfacesQosRoutingTests
             End If
         Next
     End Sub
-
-    Private Shared Function Find(Of T As Control)(ByVal root As Control) As T
-        For Each child As Control In root.Controls
-            If TypeOf child Is T Then Return CType(child, T)
-            Dim found As T = Find(Of T)(child)
-            If found IsNot Nothing Then Return found
-        Next
-        Return Nothing
-    End Function
 
     Private Shared Function Cells(ByVal grid As DataGridView, ByVal column As Integer) As List(Of String)
         Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(column).Value)).ToList()

@@ -44,15 +44,6 @@ Public Class IpsTests
         Next
     End Sub
 
-    Private Shared Function FindAll(Of T As Control)(ByVal root As Control) As List(Of T)
-        Dim found As New List(Of T)
-        For Each child As Control In root.Controls
-            If TypeOf child Is T Then found.Add(CType(child, T))
-            found.AddRange(FindAll(Of T)(child))
-        Next
-        Return found
-    End Function
-
     ''' <summary>Shows the signatures of a category of the tree, found by its text.</summary>
     Private Function ShowCategory(ByVal text As String) As DataGridView
         _task.Button_EditIPS.PerformClick()

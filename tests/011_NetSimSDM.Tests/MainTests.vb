@@ -19,20 +19,9 @@ Public Class MainTests
 
     <OneTimeSetUp>
     Public Sub StartHostAndMain()
-        _dir = Path.Combine(Path.GetTempPath(), "sdm" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(_dir)
-        _routerFile = Path.Combine(_dir, "router.txt")
-        WriteRouter("R1")
-        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        probe.Start()
-        Dim port As Integer = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
-        probe.Stop()
         Console.SetOut(TextWriter.Synchronized(_hostOutput))
-        Dim host As New Thread(Sub() SimulatorHost.Main(New String() {_routerFile, port.ToString()}))
-        host.IsBackground = True
-        host.Start()
-        Thread.Sleep(500)
-        Global.NetSimSDM.My.MySettings.Default.SimulatorPort = port
+        _dir = StartSimulator(RouterLines("R1"))
+        _routerFile = Path.Combine(_dir, "router.txt")
         Global.NetSimSDM.My.MySettings.Default.Preferences_Preview = True
         ' Other fixtures may have started Main's gateway on their own host and left their pages'
         ' refresh methods behind.
@@ -53,10 +42,14 @@ Public Class MainTests
     End Sub
 
     Private Sub WriteRouter(ByVal hostname As String)
-        File.WriteAllLines(_routerFile, New String() {"hostname " & hostname, "domain lab.local", "secret cisco", "motd Hello",
-            "interface FastEthernet0/0 192.168.1.1 255.255.255.0 up up", "acl 10 standard permit 192.168.1.0 0.0.0.255",
-            "acl 101 extended deny tcp any any any any 23", "pool VPNPOOL 10.10.10.1 10.10.10.50"})
+        File.WriteAllLines(_routerFile, RouterLines(hostname))
     End Sub
+
+    Private Shared Function RouterLines(ByVal hostname As String) As String()
+        Return New String() {"hostname " & hostname, "domain lab.local", "secret cisco", "motd Hello",
+            "interface FastEthernet0/0 192.168.1.1 255.255.255.0 up up", "acl 10 standard permit 192.168.1.0 0.0.0.255",
+            "acl 101 extended deny tcp any any any any 23", "pool VPNPOOL 10.10.10.1 10.10.10.50"}
+    End Function
 
     ''' <summary>Queues a handler for the next dialog of type T; it runs until it returns True.</summary>
     Private Sub OnDialog(Of T As Form)(ByVal handler As Func(Of T, Boolean))
@@ -93,19 +86,6 @@ Public Class MainTests
     Private Sub ClickTool(ByVal text As String)
         _main.ToolBar.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = text).PerformClick()
     End Sub
-
-    Private Shared Function FindAll(Of T As Control)(ByVal root As Control) As List(Of T)
-        Dim found As New List(Of T)
-        For Each child As Control In root.Controls
-            If TypeOf child Is T Then found.Add(CType(child, T))
-            found.AddRange(FindAll(Of T)(child))
-        Next
-        Return found
-    End Function
-
-    Private Shared Function Find(Of T As Control)(ByVal root As Control) As T
-        Return FindAll(Of T)(root).First()
-    End Function
 
     Private Function DeliverAndClose() As Func(Of Delivery, Boolean)
         Return Function(d)

@@ -20,20 +20,8 @@ Public Class VpnTests
 
     <OneTimeSetUp>
     Public Sub StartHostAndVpnPage()
-        _dir = Path.Combine(Path.GetTempPath(), "vpn" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(_dir)
-        Dim routerFile As String = Path.Combine(_dir, "router.txt")
-        File.WriteAllLines(routerFile, New String() {"hostname R1", "interface FastEthernet0/0 192.168.1.1 255.255.255.0 up up", _
+        _dir = StartSimulator(New String() {"hostname R1", "interface FastEthernet0/0 192.168.1.1 255.255.255.0 up up", _
             "interface Serial0/0 10.0.0.1 255.255.255.252 up up"})
-        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        probe.Start()
-        Dim port As Integer = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
-        probe.Stop()
-        Dim host As New Thread(Sub() SimulatorHost.Main(New String() {routerFile, port.ToString()}))
-        host.IsBackground = True
-        host.Start()
-        Thread.Sleep(500)
-        NetSimSDM.My.Settings.SimulatorPort = port
         NetSimSDM.My.Settings.Preferences_Preview = False
         Main.DataGateway = New IPCGateway
         Main.DataGateway.LoadRouter()
