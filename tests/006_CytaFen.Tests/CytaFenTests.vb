@@ -51,7 +51,7 @@ Public Class CytaFenTests
 
     <Test>
     Public Sub VersionXmlElementIsReadFromEncryptedFile()
-        Dim enc As String = EncryptToFile("<version><sku>NS-PRO</sku><licensetype>full</licensetype></version>", "KEY-42")
+        Dim enc As String = EncryptToFile("<version><sku>NS-PRO</sku></version>", "KEY-42")
         Dim act As New Activation()
         Assert.AreEqual("NS-PRO", act.getVersionXmlElement(enc, "sku", "KEY-42"))
         Assert.IsNull(act.getVersionXmlElement(enc, "expires", "KEY-42"))
