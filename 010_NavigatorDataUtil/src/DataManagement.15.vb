@@ -177,7 +177,7 @@ Partial Public Class DataManagement
 
 #Region "File Validation"
     Public Shared Function ValidateLabDirectoryFile(ByVal labDir As String, ByRef logger As ILog) As ValidateLabFilesResult
-        Dim rtnval As ValidateLabFilesResult
+        Dim rtnval As ValidateLabFilesResult = ValidateLabFilesResult.Okay
 
         ' With a three-letter extension pattern, GetFiles also returns longer extensions that
         ' start with those letters, such as ".xpsx".
@@ -223,7 +223,7 @@ Partial Public Class DataManagement
                 rtnval = ValidateLabFilesResult.Okay_WithForeignFiles
             End If
         End If
-        ' If no check set rtnval, it keeps the default value of the ValidateLabFilesResult enum.
+        ' rtnval stays Okay when every check passes.
         Return rtnval
     End Function
 #End Region

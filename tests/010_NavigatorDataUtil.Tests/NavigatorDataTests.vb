@@ -135,6 +135,14 @@ Public Class NavigatorDataTests
     End Sub
 
     <Test>
+    Public Sub ValidLabFolderIsOkay()
+        For Each n As String In {"lab.xps", "lab.top", "lab.nwc", "r1.rtr", "r2.rtr"}
+            File.WriteAllText(Path.Combine(_dir, n), "Devices: 2")
+        Next
+        Assert.AreEqual(ValidateLabFilesResult.Okay, DataManagement.ValidateLabDirectoryFile(_dir, _log))
+    End Sub
+
+    <Test>
     Public Sub AppSettingsAndActivationCredentials()
         Dim dm As New DataManagement(DatabaseType.Custom, NewDb("a"), _log)
         dm.Upsert_AppSetting("PROXYPORT", "8080", "PROXY")
