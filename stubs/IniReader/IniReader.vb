@@ -11,7 +11,7 @@ Namespace Org.Mentalis.Files
         Public Sub New(ByVal file As String)
             Dim parser As New FileIniDataParser()
             parser.Parser.Configuration.CaseInsensitive = True
-            _data = parser.ReadFile(file)
+            _data = If(IO.File.Exists(file), parser.ReadFile(file), New IniData())
         End Sub
 
         Public Function ReadString(ByVal section As String, ByVal key As String, ByVal defVal As String) As String

@@ -26,4 +26,11 @@ Public Class TopologyFileReaderTests
         Next
         Assert.AreEqual({"ROUTER R1 2600 2621", "ROUTER R2 1700 1721", "PC PC1  "}, found.ToArray())
     End Sub
+
+    <Test>
+    Public Sub Read_OfAMissingFileFindsNoDevices()
+        Dim reader As New TopologyFileReader.TopologyFileReader(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".top"))
+        reader.Read()
+        Assert.IsEmpty(reader.devices)
+    End Sub
 End Class
