@@ -305,6 +305,7 @@ Partial Public Class nsApplicationUpdater
             'Set a name for the file that is downloaded
             downloadFileName = Path.GetFileNameWithoutExtension(PathToLocalFile)
             RaiseEvent FileDownloadNameChanged(downloadFileName)
+            Directory.CreateDirectory(Path.GetDirectoryName(PathToLocalFile))
             'Create the file stream object
             downloadFilestream = New FileStream(PathToLocalFile, _
                                                  FileMode.Create)

@@ -46,7 +46,7 @@ Public Class UpdaterTests
 
         au.RetrieveUpdates(updates)
         Assert.AreEqual(ServerFile(Path.Combine("programfiles", "readme.txt")), File.ReadAllText(Path.Combine(_dir, "app", "readme.txt")))
-        Assert.AreEqual(ServerFile(Path.Combine("appdata", "lab1.txt")), File.ReadAllText(Path.Combine(_dir, "appdata", "lab1.txt")))
+        Assert.AreEqual(ServerFile(Path.Combine("appdata", "labs", "lab1.txt")), File.ReadAllText(Path.Combine(_dir, "appdata", "labs", "lab1.txt")))
         Assert.IsEmpty(au.CreateUpdateList())
     End Sub
 
