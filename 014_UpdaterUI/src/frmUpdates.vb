@@ -94,7 +94,7 @@ Public Class frmUpdates
         Dim fileDirectory As String = My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData.Replace(My.Application.Info.CompanyName, "Selnero Software")
         _pathToAppDataFolder = fileDirectory.Substring(0, fileDirectory.IndexOf("Selnero Software") + "Selnero Software".Length)
         _navigatorDirectory = _pathToAppDataFolder & "\Navigator"
-        _selneroSharedDirectory = _pathToAppDataFolder & "\Selnero Netsim 8.0"
+        _selneroSharedDirectory = Path.Combine(_pathToAppDataFolder, "Selnero Netsim 8.0")
 
         Dim sqlStockCustomPath As String = _navigatorDirectory & "\NavigatorData.sdf"
         Dim sqlCustomerCustomPath As String = _navigatorDirectory & "\NavigatorData_custom.sdf"
@@ -170,8 +170,8 @@ Public Class frmUpdates
 
 
         ' Set the location of the version file and the command set dll
-        _nscu.PathToCommandSet = _selneroSharedDirectory & "\mscon43.dll"
-        _nscu.PathToVersionXMLFile = _selneroSharedDirectory & "\version.xml.enc"
+        _nscu.PathToCommandSet = Path.Combine(_selneroSharedDirectory, "mscon43.dll")
+        _nscu.PathToVersionXMLFile = Path.Combine(_selneroSharedDirectory, "version.xml.enc")
 
 
         ' Now initialize the updater user controls

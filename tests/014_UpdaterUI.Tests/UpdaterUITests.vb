@@ -18,6 +18,7 @@ Public Class UpdaterUITests
     Private _server As UpdateServer.Server
     Private _dir As String
     Private _navigator As String
+    Private _netsim As String
 
     <OneTimeSetUp>
     Public Sub StartServer()
@@ -42,7 +43,7 @@ Public Class UpdaterUITests
     End Sub
 
     ''' <summary>
-    ''' Empty lab and custom databases where frmUpdates looks for them: the all-users data folder
+    ''' Empty databases and a command set where frmUpdates looks for them: the all-users data folder
     ''' cut at "Selnero Software" (in a test host the program's company name isn't in that path).
     ''' </summary>
     <SetUp>
@@ -53,6 +54,9 @@ Public Class UpdaterUITests
         Dim data As String = FileIO.SpecialDirectories.AllUsersApplicationData.Replace(UpdaterUI.My.Application.Info.CompanyName, "Selnero Software")
         _navigator = Path.Combine(data.Substring(0, data.IndexOf("Selnero Software") + "Selnero Software".Length), "Navigator")
         Directory.CreateDirectory(_navigator)
+        _netsim = Path.Combine(Path.GetDirectoryName(_navigator), "Selnero Netsim 8.0")
+        Directory.CreateDirectory(_netsim)
+        File.WriteAllText(Path.Combine(_netsim, "mscon43.dll"), "old command set")
         For Each db As String In New String() {"NavigatorData.sdf", "NavigatorData_custom.sdf"}
             File.WriteAllBytes(Path.Combine(_navigator, db), New Byte() {})
             Sql(db, File.ReadAllText(Path.Combine(Base, "data", "NavigatorData.sql")))
@@ -63,6 +67,7 @@ Public Class UpdaterUITests
     Public Sub RemoveDatabases()
         Directory.Delete(_dir, True)
         Directory.Delete(_navigator, True)
+        Directory.Delete(_netsim, True)
     End Sub
 
     Private Function Sql(ByVal db As String, ByVal text As String) As Object
@@ -159,6 +164,7 @@ Public Class UpdaterUITests
             Dim status As String = frm.ctrlDownloadUpdates.txtDownloadStatus.Text
             Assert.AreEqual("Exit", frm.btnNext.Text)
             StringAssert.Contains("Authorization check failed for command set update", status)
+            Assert.AreEqual(NetsimUpdater.nsCommandSetUpdater.IsAuthorizedReturnCodesEnum.User_Not_Found, frm.ctrlDownloadUpdates.CommandUpdater.IsAuthorizedForContent)
             StringAssert.Contains("Lab updates complete.", status)
         End Using
         Assert.AreEqual(File.ReadAllText(Path.Combine(Base, "data", "programfiles", "readme.txt")), File.ReadAllText(Path.Combine(_dir, "bin", "readme.txt")))
