@@ -153,9 +153,7 @@ Public Class AddNetwork
     End Sub
 
     Private Sub Button_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Cancel.Click
-        ' Cancel clears every entry in the caller's list, including entries added before this
-        ' dialog opened.
-        NetworkList.Clear()
+        ' Cancel leaves the caller's list as it was.
         Me.Close()
     End Sub
 

@@ -252,7 +252,7 @@ Public Class RoutingNetworkDGV
     End Sub
 
     Private Sub DeleteButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Delete_Button.Click
-        ' These handlers only rebuild the grid from the current list.
+        NetworkList.Remove(SelectedNetwork)
         RefreshData()
     End Sub
 

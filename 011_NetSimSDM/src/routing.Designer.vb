@@ -22,6 +22,7 @@ Partial Class routing
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.Label_Process = New System.Windows.Forms.Label
         Me.RoutingNetworkUC1 = New NetSimSDM.RoutingNetworkUC
+        Me.Button_Apply = New System.Windows.Forms.Button
         Me.Panel1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -30,6 +31,7 @@ Partial Class routing
         Me.Panel1.BackColor = System.Drawing.Color.FromArgb(CType(CType(212, Byte), Integer), CType(CType(208, Byte), Integer), CType(CType(200, Byte), Integer))
         Me.Panel1.Controls.Add(Me.Label_Process)
         Me.Panel1.Controls.Add(Me.RoutingNetworkUC1)
+        Me.Panel1.Controls.Add(Me.Button_Apply)
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Panel1.Location = New System.Drawing.Point(0, 20)
         Me.Panel1.Name = "Panel1"
@@ -53,6 +55,14 @@ Partial Class routing
         Me.RoutingNetworkUC1.Size = New System.Drawing.Size(450, 100)
         Me.RoutingNetworkUC1.TabIndex = 1
         '
+        'Button_Apply
+        '
+        Me.Button_Apply.Location = New System.Drawing.Point(316, 141)
+        Me.Button_Apply.Name = "Button_Apply"
+        Me.Button_Apply.Size = New System.Drawing.Size(112, 23)
+        Me.Button_Apply.TabIndex = 2
+        Me.Button_Apply.Text = "Apply Changes"
+        '
         'routing
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -68,5 +78,6 @@ Partial Class routing
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents Label_Process As System.Windows.Forms.Label
     Friend WithEvents RoutingNetworkUC1 As NetSimSDM.RoutingNetworkUC
+    Friend WithEvents Button_Apply As System.Windows.Forms.Button
 
 End Class

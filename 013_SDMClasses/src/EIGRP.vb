@@ -65,7 +65,7 @@ Imports System.Runtime.InteropServices
             Return _AutoSummary
         End Get
         Set(ByVal value As Boolean)
-            _AutoSummary = False
+            _AutoSummary = value
         End Set
     End Property
 #End Region

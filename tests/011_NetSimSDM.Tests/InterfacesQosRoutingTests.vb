@@ -28,7 +28,8 @@ Public Class InterfacesQosRoutingTests
             "eigrp 1 192.168.1.0 0.0.0.255"})
         ' Pages of a window closed by an earlier fixture must not be refreshed.
         RefreshFuncList.Clear()
-        Assert.IsTrue(New IPCGateway().LoadRouter())
+        Main.DataGateway = New IPCGateway
+        Assert.IsTrue(Main.DataGateway.LoadRouter())
 
         _intandcon = New intandcon
         _qos = New qosconfig
@@ -132,7 +133,7 @@ Public Class InterfacesQosRoutingTests
     End Sub
 
     <Test>
-    Public Sub ANetworkIsAddedToTheEigrpProcessOnceTheAddressIsValid()
+    Public Sub NetworksAreAddedAndDeletedOnACloneThenAppliedToTheEigrpProcess()
         LoadControl(_routing)
         Application.DoEvents()
         Dim grid As DataGridView = _routing.RoutingNetworkUC1.DataGridView_Networks
@@ -155,10 +156,22 @@ Public Class InterfacesQosRoutingTests
                                End Sub)
         _routing.RoutingNetworkUC1.Button_Add.PerformClick()
         Assert.AreEqual("Warning", warning)
+        ' Cancel leaves the list as it was.
+        OnDialog(isAddNetwork, Sub(f) CType(f, AddNetwork).Button_Cancel.PerformClick())
+        _routing.RoutingNetworkUC1.Button_Add.PerformClick()
         CollectionAssert.AreEqual(New String() {"192.168.1.0", "10.1.1.0"}, Cells(grid, 0))
-        CollectionAssert.AreEqual(New String() {"0.0.0.255", "0.0.0.255"}, Cells(grid, 1))
+        grid.CurrentCell = grid.Rows(0).Cells(0)
+        _routing.RoutingNetworkUC1.Button_Delete.PerformClick()
+        CollectionAssert.AreEqual(New String() {"10.1.1.0"}, Cells(grid, 0))
         Dim process As EIGRP = CType(SDMRouter.RoutingProtocols(0), EIGRP)
-        Assert.AreEqual(" network 10.1.1.0 0.0.0.255", process.GetCommands(process)(3))
+        Assert.AreEqual(1, process.Networks.Count, "nothing reaches the router before Apply")
+
+        OnDialog(Function(f) TypeOf f Is Delivery, Sub(f) CType(f, Delivery).Button1.PerformClick())
+        OnDialog(Function(f) TypeOf f Is DeliveryStatus AndAlso CType(f, DeliveryStatus).Button1.Enabled, Sub(f) CType(f, DeliveryStatus).Button1.PerformClick())
+        _routing.Button_Apply.PerformClick()
+        StringAssert.EndsWith(String.Join(vbLf, "router eigrp 1", " no auto-summary", " network 10.1.1.0 0.0.0.255", " no network 192.168.1.0 0.0.0.255", "exit"), String.Join(vbLf, Main.DataGateway.SentCommands))
+        Assert.AreEqual("10.1.1.0", process.Networks.Single().IPAddress.Network)
+        CollectionAssert.AreEqual(New String() {"10.1.1.0"}, Cells(grid, 0))
     End Sub
 
 End Class

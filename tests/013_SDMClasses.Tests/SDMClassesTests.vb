@@ -163,6 +163,8 @@ Public Class SDMClassesTests
         Dim cmds As ArrayList = newE.GetCommands(New List(Of EIGRP)(New EIGRP() {newE}), New List(Of EIGRP)(New EIGRP() {oldE}))
         Assert.AreEqual(New String() {"router eigrp 20", " no auto-summary", " network 10.1.0.0 0.0.255.255", _
             " network 172.16.0.0", "exit", "no router eigrp 10"}, cmds.ToArray)
+        newE.AutoSummary = True
+        Assert.AreEqual(" auto-summary", newE.GetCommands(newE)(1))
     End Sub
 
     ' Job 2: address math, and an invalid address.
