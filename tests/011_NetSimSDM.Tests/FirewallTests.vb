@@ -287,7 +287,8 @@ Public Class FirewallTests
         appSec.btnAssociate.PerformClick()
         Dim preview As Func(Of String) = Deliver()
         appSec.btnApplyChanges.PerformClick()
-        StringAssert.Contains("ip inspect name web smtp", preview())
+        StringAssert.Contains("ip inspect name web smtp max-data 500", preview())
+        StringAssert.Contains("ip urlfilter exclusive-domain deny example.com", preview())
         WaitForHost("ip inspect web in")
     End Sub
 

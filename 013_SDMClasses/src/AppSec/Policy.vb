@@ -89,9 +89,11 @@ Namespace AppSec
         End Function
 
         ''' <summary>
-        ''' The inspect rule of this policy: "ip inspect name NAME proto [alert on] [audit-trail off]
-        ''' [timeout N]" for each ticked protocol, and http with its java-list when HTTP inspection
-        ''' is on.
+        ''' The inspect rule of this policy: "ip inspect name NAME proto [options] [alert on]
+        ''' [audit-trail off] [timeout N]" for each ticked protocol, the options as the grids keep
+        ''' them ("max-data(500) reset(true)" gives "max-data 500 reset"), http with its java-list
+        ''' when HTTP inspection is on, and "ip urlfilter exclusive-domain permit|deny DOMAIN" for each
+        ''' local URL when URL filtering is on.
         ''' </summary>
         Private Function GetCommands() As List(Of String)
             Dim cmds As New List(Of String)
@@ -99,6 +101,11 @@ Namespace AppSec
             For Each app As Application In getCheckedApplications()
                 If app.Name = "Application Security" Then Continue For
                 Dim line As String = prefix & app.Name
+                For Each opt As String In app.Options.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
+                    Dim parts() As String = opt.Split(New Char() {"("c, ")"c})
+                    line &= " " & parts(0)
+                    If parts.Length > 1 AndAlso parts(1) <> "true" Then line &= " " & parts(1)
+                Next
                 If app.Alert <> "default" AndAlso app.Alert <> "" Then line &= " alert " & app.Alert
                 If app.Audit <> "default" AndAlso app.Audit <> "" Then line &= " audit-trail " & app.Audit
                 If app.Timeout > 0 Then line &= " timeout " & app.Timeout
@@ -110,6 +117,11 @@ Namespace AppSec
                 Else
                     cmds.Add(prefix & "http java-list " & Http.EnableHttpInspection_ACL.Name)
                 End If
+            End If
+            If UrlFiltering.FilteringEnabled Then
+                For Each url As Application In UrlFiltering.UrlFiltering
+                    cmds.Add("ip urlfilter exclusive-domain " & url.Action & " " & url.Name)
+                Next
             End If
             Return cmds
         End Function
