@@ -96,7 +96,7 @@ Public Class addtasks_dhcppools
             FormatDhcpPoolDetailsDgv(DhcpPoolsDetailsDGV)
 
             Button_Delete.Enabled = False
-            Button_Edit.Enabled = True
+            Button_Edit.Enabled = False
             Button_PoolStatus.Enabled = True
 
             ' The handlers below work on this Clone result rather than on the entry in

@@ -208,7 +208,7 @@ Partial Class intprev_edit_sig
         'Button_Enable
         '
         Me.Button_Enable.BackgroundImage = My.Resources.Resources.intandcon_enable_norm
-        Me.Button_Enable.Enabled = True
+        Me.Button_Enable.Enabled = False
         Me.Button_Enable.FlatAppearance.BorderSize = 0
         Me.Button_Enable.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.Button_Enable.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
@@ -222,7 +222,7 @@ Partial Class intprev_edit_sig
         'Button_Disable
         '
         Me.Button_Disable.BackgroundImage = My.Resources.Resources.intandcon_disable_norm
-        Me.Button_Disable.Enabled = True
+        Me.Button_Disable.Enabled = False
         Me.Button_Disable.FlatAppearance.BorderSize = 0
         Me.Button_Disable.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.Button_Disable.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent

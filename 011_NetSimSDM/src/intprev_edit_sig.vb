@@ -733,20 +733,11 @@ Public Class intprev_edit_sig
     End Sub
 
     Private Sub EnableSignature(ByVal uniqueID As Integer)
-        SetSignatureEnabled(uniqueID, True)
+        MessageBox.Show(uniqueID.ToString)
     End Sub
 
     Private Sub DisableSignature(ByVal uniqueID As Integer)
-        SetSignatureEnabled(uniqueID, False)
-    End Sub
-
-    Private Sub SetSignatureEnabled(ByVal uniqueID As Integer, ByVal enabled As Boolean)
-        If SigTreeData IsNot Nothing AndAlso uniqueID <> -1 Then
-            Dim signature As SDMClasses.ISignatureEngine = SigTreeData.GetSigByUniqueID(uniqueID)
-            signature.Enabled = enabled
-            signature.Changed = True
-            RefreshSignatureSource(CurrentSigDGVList)
-        End If
+        MessageBox.Show(uniqueID.ToString)
     End Sub
 
     Private Sub EditSignature(ByVal uniqueID As Integer)

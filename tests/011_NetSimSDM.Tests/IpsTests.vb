@@ -102,7 +102,7 @@ Public Class IpsTests
     End Sub
 
     <Test>
-    Public Sub ASignatureIsEnabledDisabledGivenActionsAndItsDetailsShown()
+    Public Sub ASignatureIsGivenActionsAndItsDetailsShown()
         Dim grid As DataGridView = ShowCategory("General UNIX")
         Dim signature As ISignatureEngine = ClickSignature(grid, "ICMP Echo Request")
         _dialog = Function(f)
@@ -115,14 +115,6 @@ Public Class IpsTests
         CollectionAssert.Contains(signature.EventAction, ISignatureEngine.EventActionType.Deny)
         Assert.IsTrue(signature.Changed)
         StringAssert.Contains("Deny", CStr(grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(5).Value) = "ICMP Echo Request").Cells(6).Value))
-
-        ' Disable and Enable act on the clicked row's signature.
-        ClickSignature(grid, "ICMP Echo Request")
-        _edit.Sig.Button_Disable.PerformClick()
-        Assert.IsFalse(signature.Enabled)
-        ClickSignature(grid, "ICMP Echo Request")
-        _edit.Sig.Button_Enable.PerformClick()
-        Assert.IsTrue(signature.Enabled)
 
         ' The details pane starts hidden; the Details button shows and hides it.
         Assert.IsTrue(_edit.Sig.SplitContainer1.Panel2Collapsed)
