@@ -126,6 +126,7 @@ Public Class DeviceProperties
         ' Uses the same ~ delimiter as the banner login command.
         SDMRouter.SetMOTD("~", MessageOTDay & "~")
         SDMRouter.EnableSecret = NewPassword
-        Close()
+        ' Closes once the delivery has returned; a Close while Delivery is on top does nothing under Mono.
+        DialogResult = DialogResult.OK
     End Function
 End Class

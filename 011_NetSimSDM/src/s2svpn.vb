@@ -228,9 +228,9 @@ Public Class s2svpn
         ' in Interfaces.
         SDMRouter.Interfaces(SDMRouter.Interfaces.IndexOf(SDMRouter.GetInterface(Me.SelectedInterface))).CryptoMap = Me.NewCryptoMap
 
-        ' Close must stay last, because FormClosed clears the shared temp lists that the CopyList
-        ' calls above read from.
-        Me.Close()
+        ' The wizard closes once the delivery has returned (a Close while Delivery is on top does
+        ' nothing under Mono); FormClosed then clears the shared temp lists read above.
+        Me.DialogResult = DialogResult.OK
 
     End Function
 

@@ -12,6 +12,13 @@ Public Class vpn_ikekeys
         RefreshAll()
     End Sub
 
+    Private Sub vpn_ikekeys_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        If Me.Visible Then
+            DgV_PreSharedKeys1.PreSharedKeyList = SDMRouter.Crypto.IKEKeys
+            RefreshAll()
+        End If
+    End Sub
+
     Private Sub RefreshAll()
         If Me.InvokeRequired = True Then
             Me.Invoke(New RefreshFuncType(AddressOf RefreshAll))

@@ -15,6 +15,13 @@ Public Class vpn_ikepolicy
         RefreshFuncList.Add(AddressOf RefreshAll)
     End Sub
 
+    Private Sub vpn_ikepolicy_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
+        If Me.Visible Then
+            DgV_IKEPolicies1.IKEPolicyCollection = SDMRouter.Crypto.IKEPolicies
+            RefreshAll()
+        End If
+    End Sub
+
     Sub RefreshAll()
         If Me.InvokeRequired = True Then
             Me.Invoke(New RefreshFuncType(AddressOf RefreshAll))

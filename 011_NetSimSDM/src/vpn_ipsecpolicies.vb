@@ -10,6 +10,10 @@ Public Class vpn_ipsecpolicies
         RefreshControl(GlobalFunctions.SDMRouter.Crypto.CryptoStaticMaps, GlobalFunctions.SDMRouter.Crypto.CryptoDynamicMaps)
     End Sub
 
+    Private Sub vpn_ipsecpolicies_VisibleChanged(sender As Object, e As EventArgs) Handles MyBase.VisibleChanged
+        If Me.Visible Then RefreshControl(GlobalFunctions.SDMRouter.Crypto.CryptoStaticMaps, GlobalFunctions.SDMRouter.Crypto.CryptoDynamicMaps)
+    End Sub
+
     ''' <summary>
     ''' Each grid gets a newly built list, so later changes to the maps show only after this is
     ''' called again.

@@ -16,6 +16,10 @@ Public Class vpn_ipsecrules
         RefreshSource()
     End Sub
 
+    Private Sub vpn_ipsecrules_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
+        If Me.Visible Then RefreshSource()
+    End Sub
+
     Private Sub RefreshSource()
         ' ACLListDGV is populated from the ACLList
         ACLListDGV = CreateSource()

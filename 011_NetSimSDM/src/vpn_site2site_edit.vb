@@ -353,17 +353,18 @@ Public Class vpn_site2site_edit
         ' When no interface matches the policy's interface name, no commands are built and no
         ' preview is shown.
         If Not deleteInterface Is Nothing Then
-            ' The selected policy's interface is expected to be a tunnel; CType throws if its Type
-            ' is anything else.
-            deleteTunnel = CType(deleteInterface.Type, Tunnel) 'Cast the interface to a tunnel
+            ' For a tunnel the crypto map is removed from the tunnel source first and then from the
+            ' tunnel itself; any other interface only loses its own. ChangeMyRouter later clears the
+            ' same interfaces.
+            If TypeOf deleteInterface.Type Is Tunnel Then
+                deleteTunnel = CType(deleteInterface.Type, Tunnel) 'Cast the interface to a tunnel
 
-            tunnelInt = deleteTunnel.TunnelSource
+                tunnelInt = deleteTunnel.TunnelSource
 
-            ' The crypto map is removed from the tunnel source first and then from the tunnel
-            ' itself. ChangeMyRouter later clears the same two interfaces.
-            CommandList.Add("interface " & tunnelInt.Name)
-            CommandList.Add(" no crypto map " & SelectedVPN.Name)
-            CommandList.Add(" exit")
+                CommandList.Add("interface " & tunnelInt.Name)
+                CommandList.Add(" no crypto map " & SelectedVPN.Name)
+                CommandList.Add(" exit")
+            End If
 
             CommandList.Add("interface " & deleteInterface.Name)
             CommandList.Add(" no crypto map " & SelectedVPN.Name)
@@ -401,12 +402,16 @@ Public Class vpn_site2site_edit
         Next
 
         If Not deleteInterface Is Nothing Then
-            deleteTunnel = CType(deleteInterface.Type, Tunnel) 'Cast the interface to a tunnel
+            If TypeOf deleteInterface.Type Is Tunnel Then
+                deleteTunnel = CType(deleteInterface.Type, Tunnel) 'Cast the interface to a tunnel
 
-            tunnelInt = deleteTunnel.TunnelSource
+                tunnelInt = deleteTunnel.TunnelSource
 
-            tunnelInt.CryptoMap = Nothing
-            deleteTunnel.AppliedCryptoMap = Nothing
+                tunnelInt.CryptoMap = Nothing
+                deleteTunnel.AppliedCryptoMap = Nothing
+            Else
+                deleteInterface.CryptoMap = Nothing
+            End If
 
             SelectedVPN = Nothing
 

@@ -6,6 +6,12 @@ Public Class vpn_transformset
         RefreshAll()
         RefreshFuncList.Add(New RefreshFuncType(AddressOf RefreshAll))
     End Sub
+    Private Sub vpn_transformset_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
+        If Me.Visible Then
+            DgV_TransformSets1.TSetCollection = SDMRouter.Crypto.TransformSets
+            RefreshAll()
+        End If
+    End Sub
     Sub RefreshAll()
         ' Called off the UI thread, this reruns itself through Invoke.
         If Me.InvokeRequired Then

@@ -80,8 +80,18 @@ Public Class VpnTests
         Return String.Join(vbLf, Main.DataGateway.SentCommands)
     End Function
 
+    ''' <summary>
+    ''' The wizard runs with the preview, so it closes only once the delivery has returned. The
+    ''' component pages, shown once before it, show the new VPN when shown again; it is then
+    ''' deleted from Serial0/0 itself.
+    ''' </summary>
     <Test>
-    Public Sub TheWizardCreatesASiteToSiteVpn()
+    Public Sub TheWizardCreatesASiteToSiteVpnThatThePagesShowAndEditDeletes()
+        Dim components() As String = {"IPSec Policies (Crypto Map Sets)", "IPSec Rules(ACLs)", "IKE Policies", "Transform Sets", "Pre-shared Keys"}
+        For Each node As String In components
+            SelectNode(node)
+        Next
+        NetSimSDM.My.Settings.Preferences_Preview = True
         Dim page As s2svpn_traffic = Nothing
         Dim stayedOnConn As Boolean
         OnForm("s2svpn", Sub(f)
@@ -120,10 +130,12 @@ Public Class VpnTests
                                        CType(f, add_transformset).TextBox_Name.Text = "TSW"
                                        CType(f, add_transformset).Ok_Button.PerformClick()
                                    End Sub)
+        OnForm("Delivery", Sub(f) CType(f, Delivery).Button1.PerformClick())
         AcceptStatus()
         SelectNode("Site-to-Site VPN")
         _page.vpns2sUC.creates2svpnBTN.PerformClick()
         _page.vpns2sUC.creates2svpnUC.Button1.PerformClick()
+        NetSimSDM.My.Settings.Preferences_Preview = False
 
         Assert.IsTrue(stayedOnConn, "a mistyped key keeps the wizard on its page")
         Assert.AreEqual("255.255.255.0", page.TextBox_DestinationMask.Text)
@@ -137,6 +149,30 @@ Public Class VpnTests
             " set peer 10.0.0.2" & vbLf & " set transform-set TSW" & vbLf & " match address " & made.MatchAddress.Name, Sent())
         StringAssert.Contains("interface Serial0/0" & vbLf & " no crypto map" & vbLf & " crypto map " & made.Name, Sent())
         Assert.IsTrue(SDMRouter.Crypto.CryptoStaticMaps.Exists(Function(m) m.Name = made.Name))
+
+        Dim rows As Func(Of DataGridView, String, List(Of String)) = Function(grid, column) grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(column).Value)).ToList()
+        SelectNode(components(0))
+        CollectionAssert.Contains(rows(_page.vpnipsecpolicies.DataGridView_StaticMaps, "Peers"), "10.0.0.2")
+        CollectionAssert.Contains(rows(_page.vpnipsecpolicies.DataGridView_StaticMaps, "IPSecRule"), made.MatchAddress.Name)
+        SelectNode(components(1))
+        Dim rules As DataGridView = _page.vpnipsecrules.DataGridView_IPSec
+        rules.CurrentCell = rules.Rows(rows(rules, "Name").IndexOf(made.MatchAddress.Name)).Cells(0)
+        CollectionAssert.Contains(rows(_page.vpnipsecrules.DataGridView_IPSecRules, "Source"), "192.168.1.0/0.0.0.255")
+        SelectNode(components(2))
+        CollectionAssert.Contains(rows(_page.vpnikepolicies.DgV_IKEPolicies1.DataGridView, "Encryption"), "AES_256")
+        SelectNode(components(3))
+        CollectionAssert.Contains(rows(_page.vpntransformsets.DgV_TransformSets1.DataGridView, "Name"), "TSW")
+        SelectNode(components(4))
+        CollectionAssert.Contains(rows(_page.vpnikekeys.DgV_PreSharedKeys1.DataGridView_Keys, "PeerAddress"), "10.0.0.2")
+
+        Dim edit As vpn_site2site_edit = _page.vpns2sUC.edits2svpnUC
+        SelectNode("Site-to-Site VPN")
+        _page.vpns2sUC.edits2svpnBTN.PerformClick()
+        edit.DataGridView2.CurrentCell = edit.DataGridView2.Rows(SDMRouter.Crypto.CryptoStaticMaps.FindIndex(Function(m) m.Name = made.Name)).Cells(0)
+        AcceptStatus()
+        edit.Button_Delete.PerformClick()
+        StringAssert.EndsWith("interface Serial0/0" & vbLf & " no crypto map " & made.Name & vbLf & " exit" & vbLf & "no crypto map " & made.Name & " " & made.Sequence, Sent())
+        Assert.IsNull(SDMRouter.GetInterface("Serial0/0").CryptoMap)
     End Sub
 
     <Test>
