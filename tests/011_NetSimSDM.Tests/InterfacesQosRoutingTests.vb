@@ -74,10 +74,6 @@ Public Class InterfacesQosRoutingTests
         Next
     End Sub
 
-    Private Shared Function Cells(ByVal grid As DataGridView, ByVal column As Integer) As List(Of String)
-        Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(column).Value)).ToList()
-    End Function
-
     <Test>
     Public Sub AClickedInterfaceShowsItsDetails()
         LoadControl(_intandcon)

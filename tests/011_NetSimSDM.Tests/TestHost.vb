@@ -38,6 +38,15 @@ Friend Module TestHost
         Return found
     End Function
 
+    ''' <summary>The text of each row's cell in the column, top to bottom.</summary>
+    Friend Function Cells(ByVal grid As DataGridView, ByVal column As Integer) As List(Of String)
+        Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(column).Value)).ToList()
+    End Function
+
+    Friend Function Cells(ByVal grid As DataGridView, ByVal column As String) As List(Of String)
+        Return Cells(grid, grid.Columns(column).Index)
+    End Function
+
     ''' <summary>The first control of type T below root, in the order FindAll lists them; Nothing when there is none.</summary>
     Friend Function Find(Of T As Control)(ByVal root As Control) As T
         Return FindAll(Of T)(root).FirstOrDefault()

@@ -150,20 +150,19 @@ Public Class VpnTests
         StringAssert.Contains("interface Serial0/0" & vbLf & " no crypto map" & vbLf & " crypto map " & made.Name, Sent())
         Assert.IsTrue(SDMRouter.Crypto.CryptoStaticMaps.Exists(Function(m) m.Name = made.Name))
 
-        Dim rows As Func(Of DataGridView, String, List(Of String)) = Function(grid, column) grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(column).Value)).ToList()
         SelectNode(components(0))
-        CollectionAssert.Contains(rows(_page.vpnipsecpolicies.DataGridView_StaticMaps, "Peers"), "10.0.0.2")
-        CollectionAssert.Contains(rows(_page.vpnipsecpolicies.DataGridView_StaticMaps, "IPSecRule"), made.MatchAddress.Name)
+        CollectionAssert.Contains(Cells(_page.vpnipsecpolicies.DataGridView_StaticMaps, "Peers"), "10.0.0.2")
+        CollectionAssert.Contains(Cells(_page.vpnipsecpolicies.DataGridView_StaticMaps, "IPSecRule"), made.MatchAddress.Name)
         SelectNode(components(1))
         Dim rules As DataGridView = _page.vpnipsecrules.DataGridView_IPSec
-        rules.CurrentCell = rules.Rows(rows(rules, "Name").IndexOf(made.MatchAddress.Name)).Cells(0)
-        CollectionAssert.Contains(rows(_page.vpnipsecrules.DataGridView_IPSecRules, "Source"), "192.168.1.0/0.0.0.255")
+        rules.CurrentCell = rules.Rows(Cells(rules, "Name").IndexOf(made.MatchAddress.Name)).Cells(0)
+        CollectionAssert.Contains(Cells(_page.vpnipsecrules.DataGridView_IPSecRules, "Source"), "192.168.1.0/0.0.0.255")
         SelectNode(components(2))
-        CollectionAssert.Contains(rows(_page.vpnikepolicies.DgV_IKEPolicies1.DataGridView, "Encryption"), "AES_256")
+        CollectionAssert.Contains(Cells(_page.vpnikepolicies.DgV_IKEPolicies1.DataGridView, "Encryption"), "AES_256")
         SelectNode(components(3))
-        CollectionAssert.Contains(rows(_page.vpntransformsets.DgV_TransformSets1.DataGridView, "Name"), "TSW")
+        CollectionAssert.Contains(Cells(_page.vpntransformsets.DgV_TransformSets1.DataGridView, "Name"), "TSW")
         SelectNode(components(4))
-        CollectionAssert.Contains(rows(_page.vpnikekeys.DgV_PreSharedKeys1.DataGridView_Keys, "PeerAddress"), "10.0.0.2")
+        CollectionAssert.Contains(Cells(_page.vpnikekeys.DgV_PreSharedKeys1.DataGridView_Keys, "PeerAddress"), "10.0.0.2")
 
         Dim edit As vpn_site2site_edit = _page.vpns2sUC.edits2svpnUC
         SelectNode("Site-to-Site VPN")
