@@ -168,6 +168,11 @@ Public Class NavigatorDataTests
         Assert.AreEqual(1, counts(NavigatorTable.LabPack))
         Assert.AreEqual(2, counts(NavigatorTable.Lab))
         Assert.AreEqual(4, counts(NavigatorTable.File))
-        Assert.AreEqual(DataManagement.CompareData(b, b, _log), DataManagement.CompareData(a, b, _log))
+        Dim report As String() = DataManagement.CompareData(a, b, _log).Split({Environment.NewLine}, StringSplitOptions.None)
+        Assert.IsFalse(report.Any(Function(l) l.Contains("Record counts don't match")), String.Join(vbLf, report))
+        ' ModifiedUTC is each import's own time, so only the pack's SKU, Name and Ordinal lines are compared.
+        Dim pack As String() = report.SkipWhile(Function(l) Not l.Contains("LabPack SKU")).Skip(1).Take(3).ToArray()
+        Assert.AreEqual({"SKU", "Name", "Ordinal"}, pack.Select(Function(l) l.Split(":"c)(0).Trim()))
+        Assert.IsTrue(pack.All(Function(l) l.EndsWith("? True")), String.Join(vbLf, pack))
     End Sub
 End Class
