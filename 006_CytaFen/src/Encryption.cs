@@ -384,7 +384,7 @@ namespace CytaFen
 				objDecrypStream.Write(arrDecryptText, 0, arrDecryptText.Length);
 				objDecrypStream.FlushFinalBlock();
 
-				strReturn = System.Text.Encoding.Unicode.GetString(mStream.ToArray());
+				strReturn = System.Text.Encoding.Unicode.GetString(mStream.ToArray()).TrimEnd('\0');
 			} catch (Exception ex) {
 				log.Info(ex.ToString() + " - debug");
 			}
