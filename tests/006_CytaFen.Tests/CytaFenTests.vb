@@ -33,6 +33,7 @@ Public Class CytaFenTests
         Assert.AreEqual("router ospf 1", Text.Encoding.UTF8.GetString(e.getDecryptedBytes(enc, "SKU-1")).TrimEnd(Chr(0)))
         ' Another SKU gives another key, so the text does not come back.
         Assert.AreNotEqual("router ospf 1", Text.Encoding.UTF8.GetString(e.getDecryptedBytes(enc, "SKU-2")).TrimEnd(Chr(0)))
+        Assert.AreEqual("router ospf 1", e.decryptString(e.encryptString("router ospf 1")))
 
         Dim data As Byte() = Text.Encoding.UTF8.GetBytes(New String("a"c, 5000))
         Dim zipped As Byte() = e.compressBytes(data)
