@@ -11,7 +11,7 @@ Public Class AssignActions
     Friend WithEvents Button_Ok As New Button
     Friend WithEvents Button_Cancel As New Button
 
-    Private TheSignature As ISignatureEngine
+    Private EditedSignature As ISignatureEngine
 
     Public Sub New()
         Text = "Assign Actions"
@@ -37,7 +37,7 @@ Public Class AssignActions
         If theSignature Is Nothing Then
             Return
         End If
-        Me.TheSignature = theSignature
+        EditedSignature = theSignature
         CheckedListBox_Actions.Items.Clear()
         For Each action As ISignatureEngine.EventActionType In [Enum].GetValues(GetType(ISignatureEngine.EventActionType))
             CheckedListBox_Actions.Items.Add(action, theSignature.EventAction IsNot Nothing AndAlso theSignature.EventAction.Contains(action))
@@ -46,11 +46,11 @@ Public Class AssignActions
     End Sub
 
     Private Sub Button_Ok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Ok.Click
-        TheSignature.EventAction = New List(Of ISignatureEngine.EventActionType)
+        EditedSignature.EventAction = New List(Of ISignatureEngine.EventActionType)
         For Each action As ISignatureEngine.EventActionType In CheckedListBox_Actions.CheckedItems
-            TheSignature.EventAction.Add(action)
+            EditedSignature.EventAction.Add(action)
         Next
-        TheSignature.Changed = True
+        EditedSignature.Changed = True
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
