@@ -29,10 +29,10 @@ Public Class BaseWizard
         Panel2.BackgroundImageLayout = ImageLayout.Stretch
         Panel_Wizard.SetBounds(152, 0, 527, 468)
         Dim x As Integer = 355
-        For Each button As KeyValuePair(Of String, Button) In New Dictionary(Of String, Button) From {{"< Back", Button_Back}, {"Next >", Button_Next}, {"Finish", Button_Finish}, {"Cancel", Button_Cancel}}
-            button.Value.Text = button.Key
-            button.Value.SetBounds(x, 475, 75, 23)
-            Controls.Add(button.Value)
+        For Each field As KeyValuePair(Of String, Button) In New Dictionary(Of String, Button) From {{"< Back", Button_Back}, {"Next >", Button_Next}, {"Finish", Button_Finish}, {"Cancel", Button_Cancel}}
+            field.Value.Text = field.Key
+            field.Value.SetBounds(x, 475, 75, 23)
+            Controls.Add(field.Value)
             x += 80
         Next
         Controls.Add(Panel_Wizard)
