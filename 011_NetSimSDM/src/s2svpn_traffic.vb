@@ -21,11 +21,11 @@ Public Class s2svpn_traffic
         text.Text = "IPSec traffic from the source network to the destination network is protected."
         text.SetBounds(19, 9, 490, 20)
         Controls.Add(text)
-        SourceSelector = AddNetwork("Source: the network behind this router", TextBox_SourceIP, TextBox_SourceMask, TextBox_SourceCIDR, 40)
-        DestinationSelector = AddNetwork("Destination: the network behind the peer", TextBox_DestinationIP, TextBox_DestinationMask, TextBox_DestinationCIDR, 170)
+        SourceSelector = AddNetworkBox("Source: the network behind this router", TextBox_SourceIP, TextBox_SourceMask, TextBox_SourceCIDR, 40)
+        DestinationSelector = AddNetworkBox("Destination: the network behind the peer", TextBox_DestinationIP, TextBox_DestinationMask, TextBox_DestinationCIDR, 170)
     End Sub
 
-    Private Function AddNetwork(ByVal caption As String, ByVal ip As TextBox, ByVal mask As TextBox, ByVal cidr As TextBox, ByVal top As Integer) As SubnetSelector
+    Private Function AddNetworkBox(ByVal caption As String, ByVal ip As TextBox, ByVal mask As TextBox, ByVal cidr As TextBox, ByVal top As Integer) As SubnetSelector
         Dim box As New GroupBox
         box.Text = caption
         box.SetBounds(19, top, 480, 110)
