@@ -23,7 +23,7 @@ Public Class SDMClassesTests
         Return a
     End Function
 
-    ' Job 1: ACL changes - a new list, a changed line, a deleted list.
+    ' ACL changes - a new list, a changed line, a deleted list.
     <Test()> _
     Public Sub AclCommandsAddChangeDelete()
         Dim oldLists As New List(Of AccessList)
@@ -68,7 +68,7 @@ Public Class SDMClassesTests
         Assert.AreEqual("permit icmp any host 10.0.0.5 echo-reply", l.getFullCommand)
     End Sub
 
-    ' Job 1: a crypto map with its IKE policy and transform set, as the VPN wizard builds them.
+    ' A crypto map with its IKE policy and transform set, as the VPN wizard builds them.
     <Test()> _
     Public Sub CryptoMapIkePolicyAndTransformSetCommands()
         Dim ike As New IKEPolicy
@@ -124,7 +124,7 @@ Public Class SDMClassesTests
         Assert.IsTrue(IKEPolicy.CheckRsaSigPriority(ikes))
     End Sub
 
-    ' Job 1: a DHCP pool that hands out only part of its subnet.
+    ' A DHCP pool that hands out only part of its subnet.
     <Test()> _
     Public Sub DhcpPoolCommands()
         Dim pool As New DhcpPool
@@ -146,7 +146,7 @@ Public Class SDMClassesTests
         Assert.AreEqual(-1, r.GetIndexOfDhcpPoolByName("WAN"))
     End Sub
 
-    ' Job 1: EIGRP networks; the old process is removed.
+    ' EIGRP networks; the old process is removed.
     <Test()> _
     Public Sub EigrpNetworkCommands()
         Dim oldE As New EIGRP
@@ -167,7 +167,7 @@ Public Class SDMClassesTests
         Assert.AreEqual(" auto-summary", newE.GetCommands(newE)(1))
     End Sub
 
-    ' Job 2: address math, and an invalid address.
+    ' Address math, and an invalid address.
     <Test()> _
     Public Sub AddressMath()
         Assert.AreEqual("192.168.10.64", IPAddress.GetNetwork("255.255.255.192", "192.168.10.77"))
@@ -200,7 +200,7 @@ Public Class SDMClassesTests
         Assert.AreEqual(-1, IPAddress.GetCIDR("255.255.0.255"))
     End Sub
 
-    ' Job 3: clone a router, compare by value, change the clone.
+    ' Clone a router, compare by value, change the clone.
     <Test()> _
     Public Sub CloneAndCompareRouter()
         Dim r As New Router
@@ -263,7 +263,7 @@ Public Class SDMClassesTests
             AppSec.Policy.getDifferences(oldPolicies, newPolicies).ToArray)
     End Sub
 
-    ' Job 4: fill a router from serialized pieces; a piece of the wrong type is dropped.
+    ' Fill a router from serialized pieces; a piece of the wrong type is dropped.
     <Test()> _
     Public Sub FillRouterFromSerializedPieces()
         Dim s As New Serializer
