@@ -1,4 +1,4 @@
-' Stand-in for the servers that the updater (007) and CytaFen req and that can't be had here:
+' Stand-in for the servers that the updater (007) and CytaFen call and that can't be had here:
 ' the application manifest and files (plain GET), and the SOAP services ApplicationUpdates,
 ' LabAccess and NetsimAccess (the licence server). It listens on 127.0.0.1 only, on the port given
 ' on its command line, and computes every answer from its data folder. As a licence server it
@@ -34,12 +34,12 @@ Namespace UpdateServer
         Private Shared ReadOnly LabTables() As String = {"LabFiles", "LabSections", "EcomLabPacks", "Files", "Labs", "Sections", "LabPacks", "EcommerceSKUs", "AppSettings", "RecentItems", "FilesTemp"}
 
         Private ReadOnly _listener As New HttpListener
-        Private ReadOnly _data As String
+        Private ReadOnly _dataFolder As String
         Public ReadOnly BaseUrl As String
 
         Public Sub New(ByVal port As Integer, ByVal dataFolder As String)
             BaseUrl = "http://127.0.0.1:" & port & "/"
-            _data = Path.GetFullPath(dataFolder)
+            _dataFolder = Path.GetFullPath(dataFolder)
             _listener.Prefixes.Add(BaseUrl)
         End Sub
 
@@ -93,9 +93,9 @@ Namespace UpdateServer
             ElseIf urlPath.Equals("/UpdateManifest.xml", StringComparison.OrdinalIgnoreCase) Then
                 Send(ctx, 200, "text/xml", Manifest())
             Else
-                Dim file As String = Path.GetFullPath(Path.Combine(_data, urlPath.TrimStart("/"c).Replace("/"c, Path.DirectorySeparatorChar)))
-                Dim served As Boolean = file.StartsWith(Path.Combine(_data, "programfiles") & Path.DirectorySeparatorChar) OrElse _
-                    file.StartsWith(Path.Combine(_data, "appdata") & Path.DirectorySeparatorChar)
+                Dim file As String = Path.GetFullPath(Path.Combine(_dataFolder, urlPath.TrimStart("/"c).Replace("/"c, Path.DirectorySeparatorChar)))
+                Dim served As Boolean = file.StartsWith(Path.Combine(_dataFolder, "programfiles") & Path.DirectorySeparatorChar) OrElse _
+                    file.StartsWith(Path.Combine(_dataFolder, "appdata") & Path.DirectorySeparatorChar)
                 If served AndAlso IO.File.Exists(file) Then
                     Send(ctx, 200, "application/octet-stream", IO.File.ReadAllBytes(file))
                 Else
@@ -127,7 +127,7 @@ Namespace UpdateServer
             End If
             Select Case req.LocalName
                 Case "RequireNewInstaller"
-                    Dim current As Long = Long.Parse(IO.File.ReadAllText(Path.Combine(_data, "installer-version.txt")).Trim())
+                    Dim current As Long = Long.Parse(IO.File.ReadAllText(Path.Combine(_dataFolder, "installer-version.txt")).Trim())
                     Return If(Long.Parse(Arg(req, "clientInstallerVersion")) < current, "true", "false")
                 Case "GetDBDesciption"
                     Return DBDescription()
@@ -144,8 +144,8 @@ Namespace UpdateServer
         ''' <summary>The application manifest of the bin and appdata folders, with each file's download URL.</summary>
         Private Function Manifest() As Byte()
             Dim fm As New nsFileManifest
-            fm.PathToBinFolder = Path.Combine(_data, "programfiles")
-            fm.PathToCommonAppDataFolder = Path.Combine(_data, "appdata")
+            fm.PathToBinFolder = Path.Combine(_dataFolder, "programfiles")
+            fm.PathToCommonAppDataFolder = Path.Combine(_dataFolder, "appdata")
             fm.BinEnvironmentVariable = BinToken
             fm.CommonAppDataEnvironmentVariable = AppDataToken
             Dim list As List(Of nsFileInfo) = fm.CreateManifest(New String() {fm.PathToBinFolder, fm.PathToCommonAppDataFolder}, New List(Of nsFileInfo))
@@ -162,20 +162,20 @@ Namespace UpdateServer
         End Function
 
         Private Function OpenLabDatabase() As SqlCeConnection
-            Dim cn As New SqlCeConnection("Data Source=" & Path.Combine(_data, "labs.sdf"))
+            Dim cn As New SqlCeConnection("Data Source=" & Path.Combine(_dataFolder, "labs.sdf"))
             cn.Open()
             Return cn
         End Function
 
         ''' <summary>Builds the lab database from the schema and the sample rows when it isn't there yet.</summary>
         Private Sub CreateLabDatabase()
-            Dim db As String = Path.Combine(_data, "labs.sdf")
+            Dim db As String = Path.Combine(_dataFolder, "labs.sdf")
             If IO.File.Exists(db) Then Return
             ' SQLite takes an empty file as an empty database.
             IO.File.WriteAllBytes(db, New Byte() {})
             Using cn As SqlCeConnection = OpenLabDatabase()
                 For Each script As String In New String() {"NavigatorData.sql", "labrows.sql"}
-                    Using cmd As New SqlCeCommand(IO.File.ReadAllText(Path.Combine(_data, script)), cn)
+                    Using cmd As New SqlCeCommand(IO.File.ReadAllText(Path.Combine(_dataFolder, script)), cn)
                         cmd.ExecuteNonQuery()
                     End Using
                 Next
