@@ -119,8 +119,8 @@ Public Class InterfacesQosRoutingTests
         Assert.IsFalse(_qos.createpolUC.Visible)
         CollectionAssert.AreEqual(New String() {"P1"}, Cells(_qos.editpolUC.QoSPoliciesDGV, 0))
         Dim details As DataGridView = _qos.editpolUC.PolicyDetailsDGV
-        CollectionAssert.AreEqual(New String() {"Voice", "Signaling"}, Cells(details, details.Columns("Name").Index))
-        CollectionAssert.AreEqual(New String() {"ef", "cs3"}, Cells(details, details.Columns("DSCP").Index))
+        CollectionAssert.AreEqual(New String() {"Voice", "Signaling"}, Cells(details, "Name"))
+        CollectionAssert.AreEqual(New String() {"ef", "cs3"}, Cells(details, "DSCP"))
 
         _qos.createpol.PerformClick()
         Assert.IsTrue(_qos.createpolUC.Visible)
