@@ -40,7 +40,7 @@ Public Class UpdaterTests
 
     <Test>
     Public Sub ApplicationUpdatesAreListedDownloadedAndSwappedIn()
-        Dim au As NsApplicationUpdater = NewAppUpdater()
+        Dim au As nsApplicationUpdater = NewAppUpdater()
         Dim updates As List(Of NetsimUpdaterShared.nsFileInfo) = au.CreateUpdateList()
         CollectionAssert.AreEquivalent(New String() {"readme.txt", "lab1.txt"}, updates.Select(Function(f) f.FileName))
 
