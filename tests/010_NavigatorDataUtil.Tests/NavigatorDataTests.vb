@@ -39,8 +39,8 @@ Public Class NavigatorDataTests
 
     ''' <summary>A lab pack INI with one section holding two labs, and their files.</summary>
     Private Function WriteLabPack() As String
-        Dim f = Function(n As String, text As String)
-                    Dim p As String = Path.Combine(_dir, n)
+        Dim writeFile = Function(name As String, text As String)
+                    Dim p As String = Path.Combine(_dir, name)
                     IO.File.WriteAllText(p, text)
                     Return p
                 End Function
@@ -48,10 +48,10 @@ Public Class NavigatorDataTests
             "[SECTION0]" & vbLf & "numberofentries=2" & vbLf & "sectionname=Routing" & vbLf & "sku=1201000" & vbLf
         For i As Integer = 0 To 1
             ini &= "sku" & i & "=120100" & (i + 1) & vbLf & "lab" & i & "=Lab " & i & vbLf & "description" & i & "=Desc " & i & vbLf &
-                "link" & i & "=" & f("lab" & i & ".pdf", "text of lab " & i) & vbLf &
-                "topfile" & i & "=" & f("lab" & i & ".top", "topology " & i) & vbLf
+                "link" & i & "=" & writeFile("lab" & i & ".pdf", "text of lab " & i) & vbLf &
+                "topfile" & i & "=" & writeFile("lab" & i & ".top", "topology " & i) & vbLf
         Next
-        Return f("pack.ini", ini)
+        Return writeFile("pack.ini", ini)
     End Function
 
     <Test>
