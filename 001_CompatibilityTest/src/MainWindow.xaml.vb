@@ -221,11 +221,12 @@ Public Class Window2
         _doneWaiting = False
 
         ' This only looks for a process named "navigator" (see IsNetSimRunning). Answering No
-        ' cancels the run before any state is rebuilt.
+        ' cancels the run after only the paths are rebuilt.
         If Not IsNetSimRunning() Then
             Dim message As MessageBoxResult = MessageBoxResult.No
             message = MessageBox.Show("Please start NetSim before running the test in order to get complete test results." & Environment.NewLine & "Technical support can perform the best troubleshooting with complete test results. " & Environment.NewLine & "When testing is complete, you should restart NetSim for normal use." & Environment.NewLine & Environment.NewLine & "Proceed with testing anyways?", "Selnero Software, LLC", MessageBoxButton.YesNo)
             If (message <> MessageBoxResult.Yes) Then
+                DeterminePaths()
                 Return
             End If
         End If
@@ -498,7 +499,7 @@ Public Class Window2
 
         Try
 
-            conn = New SqlCeConnection("Data Source=|DataDirectory|" & dbLocation & ";Password=<database password>")
+            conn = New SqlCeConnection("Data Source=" & dbLocation & ";Password=<database password>")
             conn.Open()
             If conn.State = ConnectionState.Open Then
                 sb.AppendLine("    Connection successful.")
@@ -634,16 +635,17 @@ Public Class Window2
                 Dim parts As String()
                 If _reHostAndPort.Match(sHostPort).Success = False Then
                     If sHostPort.Trim.Length > 0 Then
-                        sb.Append("  - '")
-                        sb.Append(sHostPort)
-                        sb.AppendLine("' is not a valid host/port pair.")
+                        writeln("  - '" & sHostPort & "' is not a valid host/port pair.")
                     Else
-                        sb.AppendLine("  - Invalid host/port pair.")
+                        writeln("  - Invalid host/port pair.")
                     End If
                 Else
                     parts = sHostPort.Split({":"c}, StringSplitOptions.RemoveEmptyEntries)
                     host = parts(0)
-                    port = CInt(parts(1))
+                    If Not Integer.TryParse(parts(1), port) Then
+                        writeln("  - '" & sHostPort & "' is not a valid host/port pair.")
+                        Continue For
+                    End If
 
                     writeln("    ")
                     write("  - Connect attempt to host '" & host & "' on port " & port & ". . .")
@@ -666,6 +668,9 @@ Public Class Window2
                     Catch ex As Exception
                         _logger.Error("Connectivity - host:  " & host & " port: " & port & Environment.NewLine & ex.ToString)
                         writeln("    Socket failed to connect : " & ex.Message)
+                    Finally
+                        If socket IsNot Nothing Then socket.Close()
+                        socket = Nothing
                     End Try
                 End If
             Next
@@ -776,10 +781,10 @@ Public Class Window2
             ' _navigatorFilesPath.
             _navigatorFilesPath = _allUsersRoot & "\" & _companyName & "\Navigator"
             _netSimTempPath = _navigatorFilesPath & "\Temp"
-            If Directory.Exists(_allUsersRoot) = False Then
+            If Directory.Exists(_netSimTempPath) = False Then
                 MessageBox.Show("Unable to locate temp path '" & _netSimTempPath & "'")
             End If
-            If Directory.Exists(_allUsersRoot) = False Then
+            If Directory.Exists(_nsInstallRoot) = False Then
                 MessageBox.Show("Unable to locate installed root path '" & _nsInstallRoot & "'")
             End If
 
@@ -1156,12 +1161,13 @@ Public Class Window2
                 If result = MessageBoxResult.Yes Then
                     Try
                         ' Only way to get the ctrl to display the message to the user.
-                        Dispatcher.BeginInvoke(DispatcherPriority.Send, New StartWindowsService(AddressOf StartWinService), "winmgmt")
+                        Dispatcher.Invoke(DispatcherPriority.Send, New StartWindowsService(AddressOf StartWinService), "winmgmt")
                     Catch ex As Exception
                         writeln("  " & ex.Message)
                     End Try
                     ' This blocks the UI thread for seven seconds before the status is read.
                     Thread.Sleep(7000)
+                    _servCont.Refresh()
                     If Not (_servCont.Status = ServiceControllerStatus.Running Or _servCont.Status = ServiceControllerStatus.StartPending) Then
                         MessageBox.Show("The attempt to start the WMI may have failed.  Try running the test again." & Environment.NewLine & "If  you still see messages regarding the WMI services, you may need to enable the service or use an account with higher permissions.", Title)
                     Else
@@ -1393,6 +1399,7 @@ Public Class Window2
                 ' Now, return the properties from the results
                 For Each p As PropertyData In outParams.Properties
                     If p.Value Is Nothing Then Continue For
+                    If regexList.Exists(Function(r) r.IsMatch(p.Value.ToString)) Then Continue For
                     For Each filter_Name As String In filterList
                         If filterList IsNot Nothing AndAlso filterList(0).Trim = "*" Then
                             ' StdRegProv output parameters include the method's ReturnValue next
@@ -1491,6 +1498,7 @@ Public Class Window2
             If words(0).Trim = "*" Then ' Get all processes, ignore filter
                 procs = Process.GetProcesses()
                 For Each proc In procs
+                    If regexList.Exists(Function(r) r.IsMatch(proc.ProcessName)) Then Continue For
 
 
                     If doDisplay = True Then
