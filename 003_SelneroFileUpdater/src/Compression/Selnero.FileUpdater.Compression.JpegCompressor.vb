@@ -9,6 +9,8 @@ Namespace Compression
             Dim bmp As New Bitmap(streamToCompress)
             Dim memStream As New MemoryStream
             bmp.Save(memStream, System.Drawing.Imaging.ImageFormat.Jpeg)
+            bmp.Dispose()
+            memStream.Position = 0
 
             Return memStream
         End Function
@@ -17,6 +19,8 @@ Namespace Compression
             Dim bmp As New Bitmap(streamToDecompress)
             Dim memStream As New MemoryStream
             bmp.Save(memStream, System.Drawing.Imaging.ImageFormat.Bmp)
+            bmp.Dispose()
+            memStream.Position = 0
 
             Return memStream
         End Function
