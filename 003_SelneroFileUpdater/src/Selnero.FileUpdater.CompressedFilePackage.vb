@@ -41,7 +41,9 @@ Imports Selnero.FileUpdater.Compression
     End Sub
 
     Public Overrides Sub unpack(ByVal pathToUnpack As String, ByVal pathToUnpackTo As String)
-        unpack(File.OpenRead(pathToUnpack), pathToUnpackTo)
+        Using packageStream As FileStream = File.OpenRead(pathToUnpack)
+            unpack(packageStream, pathToUnpackTo)
+        End Using
     End Sub
 
     Public Overrides Sub loadPackage(ByVal stream As System.IO.Stream)
