@@ -43,6 +43,10 @@ Imports System.IO
     End Sub
 
     Public Overrides Sub writeToDisk(ByVal pathToWriteTo As String)
+        Dim rootPath As String = Path.GetFullPath(pathToWriteTo).TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar) & Path.DirectorySeparatorChar
+        If Not Path.GetFullPath(pathToWriteTo & Path.DirectorySeparatorChar & Me.Name).StartsWith(rootPath, StringComparison.Ordinal) Then
+            Throw New IOException("Invalid directory entry name: " & Me.Name)
+        End If
         If Not Directory.Exists(pathToWriteTo & Path.DirectorySeparatorChar & Me.Name) Then
 
             Directory.CreateDirectory(pathToWriteTo & Path.DirectorySeparatorChar & Me.Name)
