@@ -52,13 +52,17 @@ Imports System.IO
     End Sub
 
     Public Overridable Sub writeToDisk(ByVal pathToWriteTo As String)
-        Dim myStream As FileStream = File.Create(pathToWriteTo & System.IO.Path.DirectorySeparatorChar & Me.Name)
-        'need the minus one to avoid the extra zero padding byte in my array
-        myStream.Write(Me.Payload, 0, Me.Payload.Length - 1)
-        myStream.Close()
+        Dim targetPath As String = pathToWriteTo & System.IO.Path.DirectorySeparatorChar & System.IO.Path.GetFileName(Me.Name)
+        Dim myStream As FileStream = File.Create(targetPath)
+        Try
+            'need the minus one to avoid the extra zero padding byte in my array
+            myStream.Write(Me.Payload, 0, Me.Payload.Length - 1)
+        Finally
+            myStream.Close()
+        End Try
         'set LastWriteDate
         Dim myDate As New DateTime(Me.Ticks)
-        System.IO.File.SetLastWriteTime(pathToWriteTo & System.IO.Path.DirectorySeparatorChar & Me.Name, myDate)
+        System.IO.File.SetLastWriteTime(targetPath, myDate)
 
 
     End Sub
