@@ -74,7 +74,9 @@ Imports System.Runtime.Serialization
     End Sub
 
     Public Overridable Sub unpack(ByVal pathToUnpack As String, ByVal pathToUnpackTo As String)
-        unpack(File.OpenRead(pathToUnpack), pathToUnpackTo)
+        Using packageStream As FileStream = File.OpenRead(pathToUnpack)
+            unpack(packageStream, pathToUnpackTo)
+        End Using
     End Sub
 
     Public Property Formatter() As IFormatter
