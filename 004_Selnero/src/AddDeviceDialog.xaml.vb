@@ -41,7 +41,7 @@ Partial Public Class AddDeviceDialog
             ' Category, series and group headers set invalidModel so the details panel stays
             ' hidden. "Available Routers", "Available Switches", every "… Series" node and "Other
             ' Devices" all match here, and so does the "PC" group but not a "WinPC…" model.
-            If (modelString.Contains("Series") = True Or modelString.Contains(DeviceTypes.Router.ToString()) = True Or modelString.Contains(DeviceTypes.Switch.ToString()) = True Or modelString.Contains("Other Devices") = True Or (modelString.Contains(DeviceTypes.PC.ToString()) = True And modelString.Contains("WinPC") = False) Or (modelString.Contains("Phone") = True And modelString.Contains("IP Phone") = False)) Then
+            If (modelString.Contains("Series") = True Or modelString.Contains(DeviceTypes.Router.ToString()) = True Or modelString.Contains(DeviceTypes.Switch.ToString()) = True Or modelString.Contains("Other Devices") = True Or (modelString.Contains(DeviceTypes.PC.ToString()) = True And modelString.Contains("WinPC") = False) Or (modelString.Contains("Phone") = True And modelString.Contains("IP Phone") = False) Or modelString = "IP Phone") Then
                 invalidModel = True
             Else
                 invalidModel = False
@@ -73,6 +73,8 @@ Partial Public Class AddDeviceDialog
             ' mark this event as handled 
             e.Handled = True
         Catch ex As Exception
+            invalidModel = True
+            ChangeVisibilityOfDeviceDetails()
         End Try
     End Sub
 
