@@ -115,6 +115,7 @@ Public Class nvTabitem
         isReadOnly=m_Topology.IsReadOnly
         txtHeaderTextBox.Text = _HeaderString
 
+        RemoveHandler txtHeaderTextBox.TextChanged, AddressOf HeaderTextChanged
         AddHandler txtHeaderTextBox.TextChanged, AddressOf HeaderTextChanged
        
         m_HeaderContents.Children.Add(txtHeaderTextBox)
