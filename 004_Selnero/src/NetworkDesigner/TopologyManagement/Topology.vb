@@ -122,6 +122,7 @@ Public Class Topology
         End If
 
         'Remove Item
+        m_ListOfSerialLinks.Remove(Me.Children(m_ListOfChildIDs.IndexOf(_ChildID)))
         Me.Children.RemoveAt(m_ListOfChildIDs.IndexOf(_ChildID))
         ' The position must be read before the ID leaves m_ListOfChildIDs, because the position is
         ' taken from that list.
@@ -151,15 +152,16 @@ Public Class Topology
     End Sub
 
     ''' <summary>
-    ''' The For Each casts every stored entry to FrameRelayConnectorData. When several entries share
+    ''' Only stored entries that are FrameRelayConnectorData are compared. When several entries share
     ''' the cloud ID, the position of the last one is used.
     ''' </summary>
     Public Sub DeleteFrameRelayConnector(ByVal _CloudID As Integer)
         Dim i As Integer
         Dim index As Integer = 0
 
-        For Each Data As FrameRelayConnectorData In m_ListOfConnectorData
-            If Data.CloudID = _CloudID Then
+        For Each Item As ConnectorData In m_ListOfConnectorData
+            Dim Data As FrameRelayConnectorData = TryCast(Item, FrameRelayConnectorData)
+            If Data IsNot Nothing AndAlso Data.CloudID = _CloudID Then
                 index = i
             End If
             i += 1
