@@ -29,7 +29,7 @@ Public Class Grader  'Instance of grader
         ' graded and reported as Device 1 and Device 2.
         For lCtr = 1 To lFileArrToGrade.Length - 2    'For each file in the array
             lStringArrayToGradeSingle = GradeFile(Split(lFileArrToGrade(lCtr), vbCrLf), Split(lCorrectFileArr(lCtr), vbCrLf)) 'Grade each individual file
-            ' A one-line answer file with no misses keeps a single Nothing entry, so element 0 is
+            ' A file with no misses returns an empty array; element 0 is
             ' checked as well as the count.
             If lStringArrayToGradeSingle.Count <> 0 AndAlso lStringArrayToGradeSingle(0) IsNot Nothing Then
                 lFileErrorReport &= "Device " & lCtr & vbCrLf & StringArrayToString(lStringArrayToGradeSingle) & vbEOT  'Add the formatted result to the file
@@ -102,7 +102,7 @@ Public Class Grader  'Instance of grader
             End If
         Next
 
-        If lErrorArrctr <> pCorrectFile.Count - 1 Then
+        If lErrorArrctr <> pCorrectFile.Count Then
             ' With no errors this becomes an empty array.
             ReDim Preserve lErrorArr(lErrorArrctr - 1)
         End If
