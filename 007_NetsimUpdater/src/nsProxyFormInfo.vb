@@ -122,6 +122,9 @@ Public Class nsProxyFormInfo
         ' Runs after both Try blocks, so the reader is closed whether or not reading failed,
         ' provided it was created.
         If dr IsNot Nothing Then dr.Close()
+        cmd.Dispose()
+        sqlCeConn.Close()
+        sqlCeConn.Dispose()
 
         Return proxyInfo
     End Function
