@@ -91,8 +91,7 @@ Public Class Updater
     Public Event ErrorMessage(ByVal message As String)
     Private Sub _backgroundWorker_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles _backgroundWorker.ProgressChanged
         Try
-            Dim args As DoWorkEventArgs = CType(e.UserState, DoWorkEventArgs)
-            Dim message As String = CStr(args.Result)
+            Dim message As String = CStr(e.UserState)
             If message.StartsWith("Error") Then
                 RaiseEvent ErrorMessage(message)
             Else
@@ -145,7 +144,7 @@ Public Class Updater
     Private Sub UpdateLabPacksAsync(ByVal worker As BackgroundWorker, ByVal e As System.ComponentModel.DoWorkEventArgs)
         Dim ecommerceID As Integer
         e.Result = "starting update async..."
-        worker.ReportProgress(0, e)
+        worker.ReportProgress(0, e.Result)
         System.Threading.Thread.Sleep(1)
 
         Dim LabPacksToOverwrite As New List(Of LabPackX)
@@ -159,7 +158,7 @@ Public Class Updater
         Dim serverHash As Int32
         If worker.CancellationPending Then
             e.Result = "Cancellation Pending..."
-            worker.ReportProgress(0, e)
+            worker.ReportProgress(0, e.Result)
             System.Threading.Thread.Sleep(1)
             e.Cancel = True
             Exit Sub
@@ -167,7 +166,7 @@ Public Class Updater
 
         'compare local lab packs list to server's list
         e.Result = "Contacting Selnero.com for list of available Lab Packs ..."
-        worker.ReportProgress(0, e)
+        worker.ReportProgress(0, e.Result)
         System.Threading.Thread.Sleep(1)
 
         Dim serverLabPacks As New List(Of String)
@@ -175,14 +174,14 @@ Public Class Updater
             serverLabPacks = _na.RetrieveLabPackList(_sku).ToList()
         Catch ex As Exception
             e.Result = "Error retrieving list of Lab Packs: " & ex.ToString()
-            worker.ReportProgress(0, e)
+            worker.ReportProgress(0, e.Result)
             System.Threading.Thread.Sleep(1)
             Exit Sub
         End Try
 
         'get local Lab pack list
         e.Result = "Compiling list of new Lab Packs ..."
-        worker.ReportProgress(0, e)
+        worker.ReportProgress(0, e.Result)
         System.Threading.Thread.Sleep(1)
         Dim localLabPacks As New List(Of String)
         Try
@@ -190,7 +189,7 @@ Public Class Updater
             localLabPacks = localQuery.AsEnumerable().ToList()
         Catch ex As Exception
             e.Result = "Error compiling list of local lab packs."
-            worker.ReportProgress(0, e)
+            worker.ReportProgress(0, e.Result)
             System.Threading.Thread.Sleep(1)
             log.Info(e.Result.ToString & ": " & ex.ToString)
             Exit Sub
@@ -210,7 +209,7 @@ Public Class Updater
         'determine which Lab Packs are local but not remote
         If RemoveUnauthorizedLabPacks Then
             e.Result = "Compiling list of expired Lab Packs ..."
-            worker.ReportProgress(0, e)
+            worker.ReportProgress(0, e.Result)
             System.Threading.Thread.Sleep(1)
             For Each localLabPack As String In localLabPacks
                 Dim isRemote As Boolean = False
@@ -227,13 +226,13 @@ Public Class Updater
                 Try
                     i += 1
                     e.Result = "Removing Lab Pack " & i & "/" & expiredLabPacks.Count & " ..."
-                    worker.ReportProgress(0, e)
+                    worker.ReportProgress(0, e.Result)
                     System.Threading.Thread.Sleep(1)
                     _dataManagement.Delete_LabPack(expiredLabPack, Nothing, False)
                 Catch ex As Exception
                     log.Error("Problem deleting local labpack with sku " & expiredLabPack & ": " & ex.ToString)
                     e.Result = "Error deleting Lab Pack"
-                    worker.ReportProgress(0, e)
+                    worker.ReportProgress(0, e.Result)
                 End Try
 
             Next
@@ -244,11 +243,11 @@ Public Class Updater
 
 
         e.Result = "Updating local Lab Pack list ..."
-        worker.ReportProgress(0, e)
+        worker.ReportProgress(0, e.Result)
         System.Threading.Thread.Sleep(1)
 
         e.Result = "Checking if any Lab Packs require updating ..."
-        worker.ReportProgress(0, e)
+        worker.ReportProgress(0, e.Result)
         System.Threading.Thread.Sleep(1)
 
         'determine which Lab Packs have been changed on remote server    
@@ -283,40 +282,49 @@ Public Class Updater
             Try
                 i += 1
                 e.Result = "Downloading new Lab Pack " & i & "/" & newLabPacks.Count & " ..."
-                worker.ReportProgress(0, e)
+                worker.ReportProgress(0, e.Result)
                 System.Threading.Thread.Sleep(1)
 
                 If Not RetrieveLabPack(labPack, _userName, _password, _sku, CytaFen.Encryption.getRijndaelKey) Then
                     e.Result = "Error retrieving Lab Pack with sku: " & labPack
-                    worker.ReportProgress(0, e)
+                    worker.ReportProgress(0, e.Result)
                     System.Threading.Thread.Sleep(1)
                 End If
             Catch ex As Exception
                 log.Error("Problem retrieving new labpack with sku " & labPack & ": " & ex.ToString)
                 e.Result = "Error retrieving new Lab Pack"
-                worker.ReportProgress(0, e)
+                worker.ReportProgress(0, e.Result)
             End Try
 
         Next
         i = 0
 
         For Each labPack As String In changedLabPacks
+            Dim localCopy As LabPackX = Nothing
             Try
                 i += 1
                 e.Result = "Downloading updates for Lab Pack " & i & "/" & changedLabPacks.Count & " ..."
-                worker.ReportProgress(0, e)
+                worker.ReportProgress(0, e.Result)
                 System.Threading.Thread.Sleep(1)
+                localCopy = _dataManagement.DbToLabPackX(labPack, True, False)
                 _dataManagement.Delete_LabPack(labPack, Nothing, False)
             Catch ex As Exception
                 log.Error("Problem updating local labpack with sku " & labPack & ": " & ex.ToString)
                 e.Result = "Error updating Lab Pack"
-                worker.ReportProgress(0, e)
+                worker.ReportProgress(0, e.Result)
             End Try
 
             If Not RetrieveLabPack(labPack, _userName, _password, _sku, CytaFen.Encryption.getRijndaelKey) Then
                 e.Result = "Error retrieving Lab Pack with sku: " & labPack
-                worker.ReportProgress(0, e)
+                worker.ReportProgress(0, e.Result)
                 System.Threading.Thread.Sleep(1)
+                If localCopy IsNot Nothing Then
+                    Try
+                        _dataManagement.LabPackXToDb(localCopy, DatabaseType.Standard, True, Nothing)
+                    Catch ex As Exception
+                        log.Error("Problem restoring local labpack with sku " & labPack & ": " & ex.ToString)
+                    End Try
+                End If
             End If
         Next
 
@@ -332,6 +340,8 @@ Public Class Updater
             Dim ecommerceIds As List(Of Integer) = ecommerceIdQuery.AsEnumerable().ToList()
             If ecommerceIds IsNot Nothing AndAlso ecommerceIds.Count > 0 Then
                 ecommerceID = ecommerceIds(0)
+            Else
+                Throw New System.InvalidOperationException("No ID for sku " & _sku & " in EcommerceSkus table.")
             End If
             log.Debug("ID for sku " & _sku & " in EcommerceSkus table is " & ecommerceID)
 
@@ -356,7 +366,7 @@ Public Class Updater
         Catch ex As Exception
             log.Error("Error querying the database: " & ex.ToString)
             e.Result = "Error updating the database."
-            worker.ReportProgress(0, e)
+            worker.ReportProgress(0, e.Result)
         End Try
 
         Try
@@ -365,11 +375,11 @@ Public Class Updater
         Catch ex As Exception
             log.Error("Error updating the datatbase: " & ex.ToString)
             e.Result = "Error updating the database."
-            worker.ReportProgress(0, e)
+            worker.ReportProgress(0, e.Result)
         End Try
 
         e.Result = "Update Complete."
-        worker.ReportProgress(0, e)
+        worker.ReportProgress(0, e.Result)
     End Sub
 
     Private Function RetrieveLabPack(ByVal labPackSku As String, ByVal username As String, ByVal password As String, ByVal ecommerceSKU As String, ByVal uniqueKey As Byte()) As Boolean
