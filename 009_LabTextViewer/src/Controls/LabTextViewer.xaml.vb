@@ -150,6 +150,9 @@ Partial Public Class LabTextViewer
         If (_xpsDoc IsNot Nothing) Then
             _xpsDoc.Close()
             _package.Close()
+            If _packageUri IsNot Nothing Then
+                PackageStore.RemovePackage(_packageUri)
+            End If
             _packageUri = Nothing
             Document = Nothing
         End If
