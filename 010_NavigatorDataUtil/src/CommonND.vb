@@ -60,6 +60,8 @@ Public Class CommonND
                         Next
                     End If
                 End If
+            ElseIf arr1.Length <> arr2.Length Then
+                equal = False
             End If
         End If
 
