@@ -67,6 +67,7 @@ Partial Public Class DataManagement
             ' far. An empty collection updates only the lab details.
             For Each file As NavigatorFile In navFiles
                 markedFile = file
+                result = Nothing
                 ' File types not listed below, and files marked neither Delete nor Insert, cause
                 ' no database call.
                 Select Case markedFile.FileTypeValue
@@ -239,8 +240,8 @@ Partial Public Class DataManagement
 
                 End Select
 
-                ' result is only set by Delete_File or Insert_File, so it stays Nothing until the
-                ' first such call.
+                ' result is only set by Delete_File or Insert_File, so it stays Nothing for a file
+                ' that makes neither call.
                 If (result IsNot Nothing) Then
                     affected = affected + result.GetRowsAffected_Total()
                 End If
@@ -249,9 +250,9 @@ Partial Public Class DataManagement
 
             DataOperations.CloseReader(reader)
 
-            ' Errors from SubmitChanges are not rethrown, so the commit below still runs after
+            ' Errors from SubmitChanges are rethrown, so the commit below does not run after
             ' them. Change conflicts are resolved with KeepChanges, which keeps this context's
-            ' values over those in the database. Any other error is only logged.
+            ' values over those in the database. Any other error is logged.
             Try
                 _linq.SubmitChanges()
 
@@ -271,6 +272,7 @@ Partial Public Class DataManagement
                     _logger.Error(ex.ToString())
                 End If
 
+                Throw
 
             End Try
 
@@ -294,7 +296,7 @@ Partial Public Class DataManagement
 
             ' The rollback only happens when this method began the transaction. Otherwise the
             ' exception is rethrown, and the caller decides what to do with its own transaction.
-            If (outerTrans Is Nothing) Then
+            If (outerTrans Is Nothing) AndAlso (_linq.Transaction IsNot Nothing) Then
                 _linq.Transaction.Rollback()
                 _linq.Transaction = Nothing
             End If
