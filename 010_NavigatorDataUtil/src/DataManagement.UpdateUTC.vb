@@ -70,6 +70,7 @@ Partial Public Class DataManagement
                     End If
 
                     cmd = .Connection.CreateCommand
+                    cmd.Transaction = .Transaction
 
                     cmd.CommandText = "UPDATE LabPacks SET ModifiedUTC = @ModifiedUTC WHERE ID = @Id"
                     For Each labPack As LabPacks In matchingLabPacks
@@ -183,6 +184,7 @@ Partial Public Class DataManagement
                     End If
 
                     cmd = .Connection.CreateCommand
+                    cmd.Transaction = .Transaction
 
                     cmd.CommandText = "UPDATE Sections SET ModifiedUTC = @ModifiedUTC WHERE ID = @Id"
                     For Each section As Sections In matchingSections
@@ -286,6 +288,7 @@ Partial Public Class DataManagement
                     End If
 
                     cmd = .Connection.CreateCommand
+                    cmd.Transaction = .Transaction
 
                     cmd.CommandText = "UPDATE Labs SET ModifiedUTC = @ModifiedUTC WHERE ID = @Id"
                     For Each lab As Labs In matchingLabs
