@@ -105,9 +105,8 @@ Partial Public Class DataManagement
                         result.FileResults.Add(fileResult)
                     Next
 
-                    ' A failed submit is not rethrown. Conflicts are resolved keeping local
-                    ' changes, and other errors are only logged. The method then goes on to
-                    ' delete the lab and commit.
+                    ' Conflicts are resolved keeping local changes, and the method then goes on
+                    ' to delete the lab and commit. Other errors are logged and rethrown.
                     Try
                         _linq.SubmitChanges()
                     Catch ex As Exception
@@ -124,6 +123,7 @@ Partial Public Class DataManagement
                             Next
                         Else
                             _logger.Error(ex.ToString)
+                            Throw
                         End If
                     End Try
 
@@ -159,6 +159,7 @@ Partial Public Class DataManagement
                         Next
                     Else
                         _logger.Error(ex.ToString)
+                        Throw
                     End If
                 End Try
 
@@ -178,7 +179,7 @@ Partial Public Class DataManagement
             ' Only a transaction started here is rolled back. An outer one is left for the
             ' caller.
             If outerTrans Is Nothing Then
-                _linq.Transaction.Rollback()
+                If Not _linq.Transaction Is Nothing Then _linq.Transaction.Rollback()
                 _linq.Transaction = Nothing
             Else
                 'if this is an outer transaction, don't roll it back.  
@@ -265,6 +266,7 @@ Partial Public Class DataManagement
                     Next
                 Else
                     _logger.Error(ex.ToString)
+                    Throw
                 End If
             End Try
 
@@ -282,7 +284,7 @@ Partial Public Class DataManagement
             ' The result is zeroed, but the caller gets the exception rather than this value.
             result = 0
             If outerTrans Is Nothing Then
-                _linq.Transaction.Rollback()
+                If Not _linq.Transaction Is Nothing Then _linq.Transaction.Rollback()
                 _linq.Transaction = Nothing
             Else
                 'if this is an outer transaction, don't roll it back.  
