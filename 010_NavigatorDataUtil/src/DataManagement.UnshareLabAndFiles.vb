@@ -92,9 +92,9 @@ Partial Public Class DataManagement
             ' ----------------------
             ' "Commit"
             Try
-                ' Failures here are never rethrown. Conflicts are resolved keeping the local
-                ' changes (RefreshMode.KeepChanges) and other errors are logged, so the commit
-                ' below still runs.
+                ' Failures here are rethrown. Conflicts are resolved keeping the local
+                ' changes (RefreshMode.KeepChanges) and other errors are logged, and the commit
+                ' below does not run.
                 _linq.SubmitChanges()
             Catch ex As Exception
                 'This may be fine, for example if there is not Lab and Section records in the database
@@ -108,6 +108,7 @@ Partial Public Class DataManagement
                 Else
                     _logger.Error(ex.ToString)
                 End If
+                Throw
 
             End Try
 
@@ -131,7 +132,7 @@ Partial Public Class DataManagement
         End Try
 
         ' This counts the deletes queued before SubmitChanges, e.g. 1 after one link is removed.
-        ' The outcome of the submit does not change it.
+        ' It is returned only when the submit succeeds.
         Return recordsChanged
     End Function
 #End Region
@@ -221,6 +222,11 @@ Partial Public Class DataManagement
                 existing.FileTypeValue = CInt(DataOperations.GetDbInt(reader, "FileTypeValue"))
             End While
             DataOperations.CloseReader(reader)
+            If existing IsNot Nothing Then
+                existing = (From f In _linq.Files
+                            Where f.ID = idOfFile
+                            Select f).FirstOrDefault
+            End If
 
             If existing IsNot Nothing AndAlso existing.ID > 0 Then
                 existing.FileTypeValue = existing.FileTypeValue
@@ -341,6 +347,7 @@ Partial Public Class DataManagement
                     Else
                         _logger.Error(ex.ToString)
                     End If
+                    Throw
                 End Try
 
                 If outerTrans Is Nothing Then
