@@ -110,7 +110,7 @@ Partial Public Class DataManagement
                 End While
                 DataOperations.CloseReader(rd)
             Catch ex As System.Exception
-                _logger.Error("Insert_Lab()_Select1" & ex.ToString() & System.Environment.NewLine & "existingADOFile: " & existingADOFile.ToString)
+                _logger.Error("Insert_Lab()_Select1" & ex.ToString() & System.Environment.NewLine & "existingADOFile: " & If(existingADOFile Is Nothing, "Nothing", existingADOFile.ToString))
             End Try
 
 
@@ -238,6 +238,7 @@ Partial Public Class DataManagement
                 End If
             Catch ex As Exception
                 _logger.Error("DataManagement(): " & ex.Message & "-  LabID: " & LabFile_temp.LabID & " FileID: " & LabFile_temp.FileID)
+                Throw
             End Try
             DataOperations.CloseReader(rd)
 
