@@ -134,7 +134,7 @@ Partial Public Class DataManagement
                         occ.Resolve(RefreshMode.KeepChanges)
                         xcount += 1
                     Next
-                    'always continue
+                    Throw
                 End Try
             End If
 
@@ -165,8 +165,7 @@ Partial Public Class DataManagement
                 Reset()
             End If
         End Try
-        ' RowsAffected_Files is zero when other labs still use the file or when the file delete
-        ' failed.
+        ' RowsAffected_Files is zero when other labs still use the file.
         Return rtnval
     End Function
 #End Region
@@ -253,10 +252,9 @@ Partial Public Class DataManagement
                     Dim thisRtrPath As String
                     For Each thisRtrPath In rtr
                         thisRtrFn = IO.Path.GetFileName(thisRtrPath).ToLower.Trim
-                        ' The pattern is not anchored and nwcName is inserted as raw regex text,
-                        ' so any name containing nwcName followed by digits and ".rtr" matches.
-                        ' For example, nwc "lab1" matches "lab12.rtr" and also "xlab12.rtr".
-                        If Regex.Match(thisRtrFn, nwcName & "[\d]+\.rtr").Success Then
+                        ' The pattern is anchored and nwcName is matched literally, so only a name
+                        ' of nwcName followed by digits and ".rtr" matches.
+                        If Regex.Match(thisRtrFn, "^" & Regex.Escape(nwcName) & "[\d]+\.rtr$").Success Then
                             'grading rtrs are like RECLABNWCnn.rtr or ASMNn.rtr
                             rtn.Add(New NavigatorFile(thisRtrPath, NavigatorFile.FileType.GradingRTR))
                         End If
@@ -268,10 +266,8 @@ Partial Public Class DataManagement
                     Dim thisRtrPath As String
                     For Each thisRtrPath In rtr
                         thisRtrFn = IO.Path.GetFileName(thisRtrPath).ToLower.Trim
-                        ' This uses the same pattern as the grading branch, so both branches
-                        ' select the same files. Only the FileType given to each NavigatorFile
-                        ' differs.
-                        If Regex.Match(thisRtrFn, nwcName & "[\d]+\.rtr").Success Then
+                        ' Loading files carry a letter suffix between nwcName and the number.
+                        If Regex.Match(thisRtrFn, "^" & Regex.Escape(nwcName) & "-[a-z]-[\d]+\.rtr$").Success Then
                             'loading rtrs are like RECLABNWC-B-nn.rtr or VIRLABNWC-A-nn.rtr
                             rtn.Add(New NavigatorFile(thisRtrPath, NavigatorFile.FileType.LoadingRTR))
                         End If
