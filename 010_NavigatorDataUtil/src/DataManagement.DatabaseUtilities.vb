@@ -78,7 +78,7 @@ Partial Public Class DataManagement
 
        ' Only the first six characters decide the path. A statement starting with SELECT returns
        ' rows, and anything else reports a rows-affected row.
-       If sql.Trim.Substring(0, 6).ToUpper = "SELECT" Then
+       If sql.Trim.Length >= 6 AndAlso sql.Trim.Substring(0, 6).ToUpper = "SELECT" Then
         'Selects are handled by manually loading into the datatable.
         sqlReader = sqlCmd.ExecuteReader
         ' Selects and non-selects share dt, so a mixed script returns one table carrying both the
@@ -256,6 +256,7 @@ Partial Public Class DataManagement
      Else
       _logger.Error(ex.ToString)
      End If
+     Throw
     End Try
 
     ' Each batch is submitted before the next is queued. The LabSections and LabFiles rows are
@@ -278,6 +279,7 @@ Partial Public Class DataManagement
      Else
       _logger.Error(ex.ToString)
      End If
+     Throw
     End Try
 
     _linq.LabPacks.DeleteAllOnSubmit(labPack)
@@ -296,6 +298,7 @@ Partial Public Class DataManagement
      Else
       _logger.Error(ex.ToString)
      End If
+     Throw
     End Try
 
     _linq.Transaction.Commit()
@@ -305,7 +308,7 @@ Partial Public Class DataManagement
     If _linq.Transaction IsNot Nothing Then
      _linq.Transaction.Rollback()
     End If
-    ' Any failure outside the per-batch handlers rolls back every batch, so 0 is reported even if
+    ' Any failure rolls back every batch, so 0 is reported even if
     ' some batches were submitted.
     deleteCount = 0
    Finally
@@ -458,6 +461,7 @@ Partial Public Class DataManagement
      Else
       _logger.Error(ex.ToString)
      End If
+     deletes = 0
     End Try
    Catch ex As Exception
     _logger.Error(ex.ToString)
