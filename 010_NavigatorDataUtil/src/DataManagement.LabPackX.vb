@@ -185,7 +185,9 @@ Partial Public Class DataManagement
 
             ' The lab pack row is written after all its labs, in the same transaction, so a
             ' failure here also rolls back the lab writes.
-            labPackOpResult = Me.Update_LabPack(labpack.LabPackSKU, labpack.LabPackName, "", labpack.LabPackOrdinal, _linq.Transaction)
+            If labpack IsNot Nothing Then
+                labPackOpResult = Me.Update_LabPack(labpack.LabPackSKU, labpack.LabPackName, "", labpack.LabPackOrdinal, _linq.Transaction)
+            End If
 
             If outerTrans Is Nothing Then
                 _linq.Transaction.Commit()
@@ -196,7 +198,7 @@ Partial Public Class DataManagement
             ' Rollback happens only on a transaction this method began. A caller-supplied one is
             ' left for the caller to roll back.
             If outerTrans Is Nothing Then
-                _linq.Transaction.Rollback()
+                If _linq.Transaction IsNot Nothing Then _linq.Transaction.Rollback()
                 _linq.Transaction = Nothing
             End If
             ' The error is logged and then rethrown, so the caller sees the failure rather than a
@@ -280,7 +282,7 @@ Partial Public Class DataManagement
                     validationResults.ObjectResults.Add(LabXValidationResultType.InvalidLabSKU)
                     labValid = False
                 End If
-                If (labXObj.LabName.Trim().Length <= 0) Then
+                If (labXObj.LabName Is Nothing OrElse labXObj.LabName.Trim().Length <= 0) Then
                     validationResults.ObjectResults.Add(LabXValidationResultType.InvalidLabName)
                     labValid = False
                 End If
@@ -318,9 +320,9 @@ Partial Public Class DataManagement
                         ' sorts that out.
                         If allFiles.Contains(navFile, New NavigatorDataUtil.NavigatorFileComparer(NavigatorFileComparer.CompareKeyType.UseIndex)) = True Then
                             Dim duplicateFiles As IEnumerable(Of NavigatorFile) = (From file In labXObj.GetAllFiles() Where file.FileName = navFile.FileName Select file)
-                            ' Exactly two files of that name are expected. Three or more throws
+                            ' At least two files of that name are expected. Fewer throws
                             ' out of ValidateLabX, which has no handler of its own.
-                            If duplicateFiles.Count <> 2 Then
+                            If duplicateFiles.Count < 2 Then
                                 Throw New NavigatorDataException("LabX validation suggests there are files with duplicate names but secondary test was not consistent.", Nothing)
                             Else
                                 Dim candidateFiles As Integer = 0
@@ -365,7 +367,7 @@ Partial Public Class DataManagement
             End If
             ' A lab name or SKU with a blank section name or SKU means a lab without a section.
             If (labXObj.SectionName.Trim() = String.Empty Or labXObj.SectionSKU.Trim() = String.Empty) And
-               (labXObj.LabName.Trim() <> String.Empty Or labXObj.LabSKU.Trim() <> String.Empty) Then 'that's a non-null lab with a null section
+               ((labXObj.LabName IsNot Nothing AndAlso labXObj.LabName.Trim() <> String.Empty) Or labXObj.LabSKU.Trim() <> String.Empty) Then 'that's a non-null lab with a null section
                 validationResults.ObjectResults.Add(LabXValidationResultType.NullSection_NonNullLab)
                 labValid = False
             End If
@@ -399,7 +401,7 @@ Partial Public Class DataManagement
         Dim result As NavigatorFileValidationResult = Nothing
 
         Try
-            result = New NavigatorFileValidationResult(navFile.FileTypeValue)
+            result = New NavigatorFileValidationResult(If(navFile IsNot Nothing, navFile.FileTypeValue, Nothing))
             If navFile Is Nothing Then
                 result.ValidationResults.Add(NavigatorFileValidationResultType.NullFile)
                 Return result
@@ -432,7 +434,7 @@ Partial Public Class DataManagement
                     ' A Topology of zero size is accepted only when its name contains "labprimer",
                     ' in any case.
                     If navFile.Size <= 0 Then
-                        If navFile.FileName.ToLower().Contains("labprimer") = False Then
+                        If navFile.FileName Is Nothing OrElse navFile.FileName.ToLower().Contains("labprimer") = False Then
                             result.ValidationResults.Add(NavigatorFileValidationResultType.TopologySize)
                         End If
                     End If
