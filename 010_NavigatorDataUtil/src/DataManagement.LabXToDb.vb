@@ -50,9 +50,9 @@ Partial Public Class DataManagement
             If _linq.Connection IsNot Nothing Then
                 OpenConnection(_linq.Connection)
             End If
-            If outerTrans Is Nothing Then
+            If outerTrans Is Nothing AndAlso _linq.Transaction Is Nothing Then
                 _linq.Transaction = _linq.Connection.BeginTransaction()
-            Else
+            ElseIf outerTrans IsNot Nothing Then
                 _linq.Transaction = outerTrans
             End If
 
