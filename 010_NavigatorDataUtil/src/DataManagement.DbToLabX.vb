@@ -77,23 +77,29 @@ Partial Public Class DataManagement
                         rowFile.Hash = GetDbBytes(rdr, "Hash")
                         fileCol.Add(rowFile)
                     Loop
-                    ' The pack and section values below are read through the lab's first
-                    ' LabSections row, not through the section matched by parentSectionSKU.
+                    ' The pack and section values below are read through the section matched
+                    ' by parentSectionSKU.
                     CloseReader(rdr)
 
+                    Dim foundSection As Sections = (From labSection In _linq.LabSections _
+                        Join section In _linq.Sections _
+                        On labSection.SectionID Equals section.ID _
+                        Where labSection.LabID = foundLab.ID And section.SKU = parentSectionSKU _
+                        Select section).FirstOrDefault()
+
                     'LabPacks
-                    lx.LabPackSKU = foundLab.LabSections(0).Sections.LabPacks.SKU
-                    lx.LabPackName = foundLab.LabSections(0).Sections.LabPacks.Name
-                    lx.LabPackOrdinal = foundLab.LabSections(0).Sections.LabPacks.Ordinal
+                    lx.LabPackSKU = foundSection.LabPacks.SKU
+                    lx.LabPackName = foundSection.LabPacks.Name
+                    lx.LabPackOrdinal = foundSection.LabPacks.Ordinal
                     ' When excludeTimestamps is set, the ModUTC fields are left unset so
                     ' exports can be compared.
-                    If Not excludeTimestamps Then lx.LabPackModUTC = foundLab.LabSections(0).Sections.LabPacks.ModifiedUTC
+                    If Not excludeTimestamps Then lx.LabPackModUTC = foundSection.LabPacks.ModifiedUTC
 
                     'Sections
-                    lx.SectionSKU = foundLab.LabSections(0).Sections.SKU
-                    lx.SectionName = foundLab.LabSections(0).Sections.Name
-                    lx.SectionOrdinal = foundLab.LabSections(0).Sections.Ordinal
-                    If Not excludeTimestamps Then lx.SectionModUTC = foundLab.LabSections(0).Sections.ModifiedUTC
+                    lx.SectionSKU = foundSection.SKU
+                    lx.SectionName = foundSection.Name
+                    lx.SectionOrdinal = foundSection.Ordinal
+                    If Not excludeTimestamps Then lx.SectionModUTC = foundSection.ModifiedUTC
                     'Labs
                     lx.LabSKU = foundLab.SKU
                     lx.LabName = foundLab.Name
