@@ -72,8 +72,9 @@ Partial Public Class DataManagement
 						If aLab.loadingNwcFile.value.Trim() <> String.Empty Then
 
 							' The folder listing comes from the loading NWC's directory when one
-							' is set, otherwise from the grading NWC's directory. Both RTR
-							' searches below scan this one listing.
+							' is set, otherwise from the grading NWC's directory. The loading RTR
+							' search scans this listing; the grading RTR search scans the grading
+							' NWC's own directory.
 							nwcFileList = System.IO.Directory.GetFiles(System.IO.Path.GetDirectoryName(aLab.loadingNwcFile.value))
 						Else
 							If aLab.gradingNwcFile.value.Trim() <> String.Empty Then
@@ -103,7 +104,7 @@ Partial Public Class DataManagement
 								gNWCRegex = New Regex("^" & Regex.Escape(gNWCPrefix) & "[\d]+\.rtr$")
 
 								'find all of the gradingRTR files associated with this lab
-								For Each fullFileName As String In nwcFileList
+								For Each fullFileName As String In System.IO.Directory.GetFiles(System.IO.Path.GetDirectoryName(aLab.gradingNwcFile.value))
 									Dim aFileName As String = IO.Path.GetFileName(fullFileName)
 									If gNWCRegex.Match(aFileName).Success Then
 										Dim contentsRTR As Byte() = System.IO.File.ReadAllBytes(fullFileName)
@@ -205,8 +206,8 @@ Partial Public Class DataManagement
 			newLabPack.ModifiedUTC = DateTime.UtcNow
 
 			_linq.LabPacks.InsertOnSubmit(newLabPack)
-			' Counts every pending insert in the context's change set, not just this lab pack.
-			result.RowsAffected_LabPack += _linq.GetChangeSet().Inserts.Count
+			' Counts this lab pack's insert only.
+			result.RowsAffected_LabPack += 1
 
 			DataOperations.CloseReader(reader)
 
@@ -241,7 +242,7 @@ Partial Public Class DataManagement
 		Catch ex As Exception
 			_logger.Error(ex.ToString())
 			DataOperations.CloseReader(reader)
-			If outerTrans Is Nothing Then
+			If outerTrans Is Nothing AndAlso _linq.Transaction IsNot Nothing Then
 				_linq.Transaction.Rollback()
 				_linq.Transaction = Nothing
 			End If
@@ -302,6 +303,7 @@ Partial Public Class DataManagement
 					sb.AppendLine(CStr(conflict.IsResolved))
 					conflict.Resolve(RefreshMode.KeepChanges)
 				Next
+				Throw
 			End Try
 
 			DataOperations.CloseReader(reader)
@@ -370,6 +372,7 @@ Partial Public Class DataManagement
 					sb.AppendLine(CStr(conflict.IsResolved))
 					conflict.Resolve(RefreshMode.KeepChanges)
 				Next
+				Throw
 			End Try
 
 			DataOperations.CloseReader(reader)
