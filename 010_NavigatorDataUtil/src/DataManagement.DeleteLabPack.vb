@@ -58,8 +58,8 @@ Partial Public Class DataManagement
 
             DataOperations.CloseReader(rdr)
 
-            ' Change conflicts are resolved with KeepChanges and not rethrown, so the commit below
-            ' still runs.
+            ' Change conflicts are resolved with KeepChanges and the error is rethrown, so the
+            ' transaction is rolled back instead of committed.
             Try
                 _linq.SubmitChanges()
             Catch ex As Exception
@@ -73,6 +73,7 @@ Partial Public Class DataManagement
                 Else
                     _logger.Error(ex.ToString)
                 End If
+                Throw
             End Try
 
 
@@ -84,7 +85,7 @@ Partial Public Class DataManagement
         Catch ex As Exception
             _logger.Error(ex.ToString)
             DataOperations.CloseReader(rdr)
-            If outerTrans Is Nothing Then
+            If outerTrans Is Nothing AndAlso _linq.Transaction IsNot Nothing Then
                 _linq.Transaction.Rollback()
                 _linq.Transaction = Nothing
             End If
