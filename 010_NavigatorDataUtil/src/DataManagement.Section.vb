@@ -196,6 +196,7 @@ Partial Public Class DataManagement
                 Else
                     Me._logger.Error(ex.ToString)
                 End If
+                Throw
 
             End Try
 
@@ -214,6 +215,7 @@ Partial Public Class DataManagement
                 Me.Linq.Transaction.Rollback()
                 Me.Linq.Transaction = Nothing
             End If
+            Throw
 
         Finally
             If IsNothing(outerTrans) Then
