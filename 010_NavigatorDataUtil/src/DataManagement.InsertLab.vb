@@ -79,7 +79,7 @@ Partial Public Class DataManagement
             End If
 
             'Check for valid name.
-            If name.Trim Is Nothing Then
+            If name Is Nothing OrElse name.Trim = String.Empty Then
                 Throw New NavigatorDataException("Lab name is empty.", Nothing)
             End If
 
@@ -128,7 +128,7 @@ Partial Public Class DataManagement
             Dim labErrMsg As String = String.Empty
 
             ' This rejects a blank or whitespace-only name. A Nothing name has already failed
-            ' at the Trim call above.
+            ' at the check above.
             If lab.Name.Trim = String.Empty Then
                 labErrMsg = "Lab.Name is empty."
             End If
@@ -220,12 +220,11 @@ Partial Public Class DataManagement
                 If item.FileTypeValue = NavigatorFile.FileType.LoadingNWC Then
                     hasLoadingNWC = True
                 End If
-                ' An RTR counts only once an NWC of the same kind has appeared earlier in the
-                ' list, so an RTR listed before its NWC still fails the check after the loop.
-                If hasGradingNWC And item.FileTypeValue = NavigatorFile.FileType.GradingRTR Then
+                ' An RTR counts wherever it appears in the list, before or after its NWC.
+                If item.FileTypeValue = NavigatorFile.FileType.GradingRTR Then
                     hasGradingRTR = True
                 End If
-                If hasLoadingNWC And item.FileTypeValue = NavigatorFile.FileType.LoadingRTR Then
+                If item.FileTypeValue = NavigatorFile.FileType.LoadingRTR Then
                     hasLoadingRTR = True
                 End If
 
@@ -236,7 +235,7 @@ Partial Public Class DataManagement
                                                   Me._linq.Transaction)
                 'Need to store the associated fileID with the item in navFiles for later use.
                 result.FileResults.Add(insertFileResult)
-                result.LabId = insertFileResult.LabFile.FileID
+                result.LabId = lab.ID
 
                 If insertFileResult.LabFile.FileID < 0 Then
                     Throw New NavigatorDataException("The new file id is not valid for the operation.", Nothing)
@@ -285,6 +284,7 @@ Partial Public Class DataManagement
                 Else
                     Me._logger.Error(ex.ToString)
                 End If
+                Throw
             End Try
 
 
@@ -420,7 +420,7 @@ Partial Public Class DataManagement
                 lab.StartPage = startPage
                 lab.ScrollOffset = scrollOffset
                 lab.Ordinal = ordinal
-                lab.ModifiedUTC = DateTime.UtcNow
+                lab.ModifiedUTC = modifiedUTC
 
                 '  Call Update on LabXml
                 Dim sql As New StringBuilder()
@@ -451,13 +451,13 @@ Partial Public Class DataManagement
                 cmd.Parameters.Add(DataOperations.CreateParameter(cmd, "@StartPage", DbType.Int32, lab.StartPage, ParameterDirection.Input))
                 cmd.Parameters.Add(DataOperations.CreateParameter(cmd, "@ScrollOffset", DbType.Int32, lab.ScrollOffset, ParameterDirection.Input))
                 cmd.Parameters.Add(DataOperations.CreateParameter(cmd, "@Ordinal", DbType.Int32, lab.Ordinal, ParameterDirection.Input))
-                ' The stored time is the current UTC time taken when the parameter is built.
-                cmd.Parameters.Add(DataOperations.CreateParameter(cmd, "@ModifiedUTC", DbType.DateTime, DateTime.UtcNow, ParameterDirection.Input))
+                ' The stored time is the client specified modification date.
+                cmd.Parameters.Add(DataOperations.CreateParameter(cmd, "@ModifiedUTC", DbType.DateTime, lab.ModifiedUTC, ParameterDirection.Input))
                 cmd.Parameters.Add(DataOperations.CreateParameter(cmd, "@Id", DbType.Int32, lab.ID, ParameterDirection.Input))
 
                 Try
-                    ' A failure here is not rethrown. rowsEffected stays 0, and when this
-                    ' method owns the transaction it still commits.
+                    ' A failure here is rethrown, so rowsEffected is reset to 0 and an owned
+                    ' transaction is rolled back.
                     rowsEffected = cmd.ExecuteNonQuery()
                     ' The row now holds the entity's values, so the context stops counting them as
                     ' pending changes that a later SubmitChanges would send again as a conflict.
@@ -469,6 +469,7 @@ Partial Public Class DataManagement
                         sbx.AppendLine(mergeConflict.IsResolved)
                         mergeConflict.Resolve(RefreshMode.KeepChanges)
                     Next
+                    Throw
                 End Try
 
                 DataOperations.CloseReader(reader)
@@ -499,6 +500,7 @@ Partial Public Class DataManagement
             End If
             Throw ex
         Finally
+            If cmd IsNot Nothing Then cmd.Dispose()
             ' Reset runs only when this method owns the transaction, so a caller's context is
             ' left intact.
             If outerTrans Is Nothing Then
