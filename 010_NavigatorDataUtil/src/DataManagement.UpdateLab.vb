@@ -134,12 +134,12 @@ NoResultProcessing:
       For Each fr As NavigatorFile In q_Results
         If fr.MarkedOperation = NavigatorFile.MarkedOperationType.Delete Then
           ' though this should not occur, account for this status
-          r_Delete = Me.Delete_File(labPK, f2.FileName, f2.Hash.ToArray, Me._linq.Transaction)
+          r_Delete = Me.Delete_File(labPK, fr.FileName, fr.Hash.ToArray, Me._linq.Transaction)
+          result.FileResults.Add(r_Delete)
         Else
           r_Insert = Me.Insert_File(labPK, fr, Me._linq.Transaction)
+          result.FileResults.Add(r_Insert)
         End If
-
-        result.FileResults.Add(r_Insert)
       Next
 
       DataOperations.CloseReader(r)
@@ -156,7 +156,7 @@ NoResultProcessing:
 
       DataOperations.CloseReader(r)
 
-      If outerTrans Is Nothing Then
+      If outerTrans Is Nothing AndAlso Me._linq.Transaction IsNot Nothing Then
         Me._linq.Transaction.Rollback()
         Me._linq.Transaction = Nothing
       End If
