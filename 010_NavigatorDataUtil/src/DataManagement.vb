@@ -59,8 +59,8 @@ Partial Public Class DataManagement
                     ' the comparison is made against the defaults of a new LabPacks.
                     If lp2 Is Nothing Then lp2 = New LabPacks
 
-                    sb.AppendLine("  SKU: " & lp1.SKU & " = " & lp2.SKU & " ? " & (lp1.SKU.ToString = lp2.SKU.ToString))
-                    sb.AppendLine("  Name: " & lp1.Name & " = " & lp2.Name & " ? " & (lp1.Name.ToString = lp2.Name.ToString))
+                    sb.AppendLine("  SKU: " & lp1.SKU & " = " & lp2.SKU & " ? " & (lp1.SKU = lp2.SKU))
+                    sb.AppendLine("  Name: " & lp1.Name & " = " & lp2.Name & " ? " & (lp1.Name = lp2.Name))
                     sb.AppendLine("  Ordinal: " & lp1.Ordinal & " = " & lp2.Ordinal & " ? " & (lp1.Ordinal.ToString = lp2.Ordinal.ToString))
                     ' ModifiedUTC is compared as formatted text, so two values that format the
                     ' same under the current culture count as equal even if they differ below the
@@ -77,8 +77,8 @@ Partial Public Class DataManagement
                            Select lpMatch).FirstOrDefault
                     If lp1 Is Nothing Then lp1 = New LabPacks
 
-                    sb.AppendLine("  SKU: " & lp1.SKU & " = " & lp2.SKU & " ? " & (lp1.SKU.ToString = lp2.SKU.ToString))
-                    sb.AppendLine("  Name: " & lp1.Name & " = " & lp2.Name & " ? " & (lp1.Name.ToString = lp2.Name.ToString))
+                    sb.AppendLine("  SKU: " & lp1.SKU & " = " & lp2.SKU & " ? " & (lp1.SKU = lp2.SKU))
+                    sb.AppendLine("  Name: " & lp1.Name & " = " & lp2.Name & " ? " & (lp1.Name = lp2.Name))
                     sb.AppendLine("  Ordinal: " & lp1.Ordinal & " = " & lp2.Ordinal & " ? " & (lp1.Ordinal.ToString = lp2.Ordinal.ToString))
                     sb.AppendLine("  ModifiedUTC: " & lp1.ModifiedUTC & " = " & lp2.ModifiedUTC & " ? " & (lp1.ModifiedUTC.ToString = lp2.ModifiedUTC.ToString))
 
@@ -113,8 +113,8 @@ Partial Public Class DataManagement
                           Select lpMatch).FirstOrDefault
                     If s2 Is Nothing Then s2 = New Sections
 
-                    sb.AppendLine("  SKU: " & s1.SKU & " = " & s2.SKU & " ? " & (s1.SKU.ToString = s2.SKU.ToString))
-                    sb.AppendLine("  Name: " & s1.Name & " = " & s2.Name & " ? " & (s1.Name.ToString = s2.Name.ToString))
+                    sb.AppendLine("  SKU: " & s1.SKU & " = " & s2.SKU & " ? " & (s1.SKU = s2.SKU))
+                    sb.AppendLine("  Name: " & s1.Name & " = " & s2.Name & " ? " & (s1.Name = s2.Name))
                     sb.AppendLine("  Ordinal: " & s1.Ordinal & " = " & s2.Ordinal & " ? " & (s1.Ordinal.ToString = s2.Ordinal.ToString))
                     sb.AppendLine("  ModifiedUTC: " & s1.ModifiedUTC & " = " & s2.ModifiedUTC & " ? " & (s1.ModifiedUTC.ToString = s2.ModifiedUTC.ToString))
 
@@ -126,8 +126,8 @@ Partial Public Class DataManagement
                           Select lpMatch).FirstOrDefault
                     If s1 Is Nothing Then s1 = New Sections
 
-                    sb.AppendLine("  SKU: " & s1.SKU & " = " & s2.SKU & " ? " & (s1.SKU.ToString = s2.SKU.ToString))
-                    sb.AppendLine("  Name: " & s1.Name & " = " & s2.Name & " ? " & (s1.Name.ToString = s2.Name.ToString))
+                    sb.AppendLine("  SKU: " & s1.SKU & " = " & s2.SKU & " ? " & (s1.SKU = s2.SKU))
+                    sb.AppendLine("  Name: " & s1.Name & " = " & s2.Name & " ? " & (s1.Name = s2.Name))
                     sb.AppendLine("  Ordinal: " & s1.Ordinal & " = " & s2.Ordinal & " ? " & (s1.Ordinal.ToString = s2.Ordinal.ToString))
                     sb.AppendLine("  ModifiedUTC: " & s1.ModifiedUTC & " = " & s2.ModifiedUTC & " ? " & (s1.ModifiedUTC.ToString = s2.ModifiedUTC.ToString))
 
@@ -162,13 +162,13 @@ Partial Public Class DataManagement
                           Select lpMatch).FirstOrDefault
                     If l2 Is Nothing Then l2 = New Labs
 
-                    sb.AppendLine("  SKU: " & l1.SKU & " = " & l2.SKU & " ? " & (l1.SKU.ToString = l2.SKU.ToString))
-                    sb.AppendLine("  Name: " & l1.Name & " = " & l2.Name & " ? " & (l1.Name.ToString = l2.Name.ToString))
-                    sb.AppendLine("  Description: " & l1.Description & " = " & l2.Description & " ? " & (l1.Description.ToString = l2.Description.ToString))
+                    sb.AppendLine("  SKU: " & l1.SKU & " = " & l2.SKU & " ? " & (l1.SKU = l2.SKU))
+                    sb.AppendLine("  Name: " & l1.Name & " = " & l2.Name & " ? " & (l1.Name = l2.Name))
+                    sb.AppendLine("  Description: " & l1.Description & " = " & l2.Description & " ? " & (l1.Description = l2.Description))
                     ' For CompiledCurriculum and ExclusiveCurriculum, only the first database's
                     ' value is printed next to the result.
                     sb.AppendLine("  CompiledCurriculum: " & l1.CompiledCurriculum & " ?: " & (l1.CompiledCurriculum.ToString = l2.CompiledCurriculum.ToString))
-                    sb.AppendLine("  ExclusiveCurriculum: " & l1.ExclusiveCurriculum & " ?: " & (l1.ExclusiveCurriculum.ToString = l2.ExclusiveCurriculum.ToString))
+                    sb.AppendLine("  ExclusiveCurriculum: " & l1.ExclusiveCurriculum & " ?: " & (l1.ExclusiveCurriculum = l2.ExclusiveCurriculum))
                     ' StartPage and ScrollOffset are compared directly rather than as text.
                     sb.AppendLine("  StartPage: " & l1.StartPage & " ?: " & (l1.StartPage = l2.StartPage))
                     sb.AppendLine("  ScrollOffset: " & l1.ScrollOffset & " ?: " & (l1.ScrollOffset = l2.ScrollOffset))
@@ -187,11 +187,11 @@ Partial Public Class DataManagement
                           Select lpMatch).FirstOrDefault
                     If l1 Is Nothing Then l1 = New Labs
 
-                    sb.AppendLine("  SKU: " & l1.SKU & " = " & l2.SKU & " ? " & (l1.SKU.ToString = l2.SKU.ToString))
-                    sb.AppendLine("  Name: " & l1.Name & " = " & l2.Name & " ? " & (l1.Name.ToString = l2.Name.ToString))
-                    sb.AppendLine("  Description: " & l1.Description & " = " & l2.Description & " ? " & (l1.Description.ToString = l2.Description.ToString))
+                    sb.AppendLine("  SKU: " & l1.SKU & " = " & l2.SKU & " ? " & (l1.SKU = l2.SKU))
+                    sb.AppendLine("  Name: " & l1.Name & " = " & l2.Name & " ? " & (l1.Name = l2.Name))
+                    sb.AppendLine("  Description: " & l1.Description & " = " & l2.Description & " ? " & (l1.Description = l2.Description))
                     sb.AppendLine("  CompiledCurriculum: " & l1.CompiledCurriculum & " ?: " & (l1.CompiledCurriculum.ToString = l2.CompiledCurriculum.ToString))
-                    sb.AppendLine("  ExclusiveCurriculum: " & l1.ExclusiveCurriculum & " ?: " & (l1.ExclusiveCurriculum.ToString = l2.ExclusiveCurriculum.ToString))
+                    sb.AppendLine("  ExclusiveCurriculum: " & l1.ExclusiveCurriculum & " ?: " & (l1.ExclusiveCurriculum = l2.ExclusiveCurriculum))
                     sb.AppendLine("  StartPage: " & l1.StartPage & " ?: " & (l1.StartPage = l2.StartPage))
                     sb.AppendLine("  ScrollOffset: " & l1.ScrollOffset & " ?: " & (l1.ScrollOffset = l2.ScrollOffset))
                     sb.AppendLine("  Ordinal: " & l1.Ordinal & " = " & l2.Ordinal & " ? " & (l1.Ordinal.ToString = l2.Ordinal.ToString))
@@ -257,15 +257,15 @@ Partial Public Class DataManagement
                     ' below still print.
                     If f2 Is Nothing Then f2 = New Files
 
-                    sb.AppendLine("  FileName: " & f1.FileName & " = " & f2.FileName & " ? " & (f1.FileName.ToString = f2.FileName.ToString))
+                    sb.AppendLine("  FileName: " & f1.FileName & " = " & f2.FileName & " ? " & (f1.FileName = f2.FileName))
                     sb.AppendLine("  FileTypeValue: " & f1.FileTypeValue & " = " & f2.FileTypeValue & " ? " & (f1.FileTypeValue = f2.FileTypeValue))
                     sb.AppendLine("  Size: " & f1.Size & " = " & f2.Size & " ? " & (f1.Size = f2.Size))
                     ' CreatedUTC is compared as DateTime values, unlike ModifiedUTC, so a
                     ' difference in fractional seconds shows as False here.
                     sb.AppendLine("  CreatedUTC: " & f1.CreatedUTC & " = " & f2.CreatedUTC & " ? " & (f1.CreatedUTC = f2.CreatedUTC))
                     sb.AppendLine("  ModifiedUTC: " & f1.ModifiedUTC & " = " & f2.ModifiedUTC & " ? " & (f1.ModifiedUTC.ToString = f2.ModifiedUTC.ToString))
-                    sb.AppendLine("  File(data arrays are equal)?: " & CommonND.ArraysAreEqual(f1.File.ToArray, f2.File.ToArray, False))
-                    sb.AppendLine("  Hash(data arrays are equal)?: " & CommonND.ArraysAreEqual(f1.Hash.ToArray, f2.Hash.ToArray, False))
+                    sb.AppendLine("  File(data arrays are equal)?: " & (f2.File IsNot Nothing AndAlso CommonND.ArraysAreEqual(f1.File.ToArray, f2.File.ToArray, False)))
+                    sb.AppendLine("  Hash(data arrays are equal)?: " & (f2.Hash IsNot Nothing AndAlso CommonND.ArraysAreEqual(f1.Hash.ToArray, f2.Hash.ToArray, False)))
 
                 Next
             ElseIf fq1.Count < fq2.Count Then
@@ -304,13 +304,13 @@ Partial Public Class DataManagement
 
                     If f1 Is Nothing Then f1 = New Files
 
-                    sb.AppendLine("  FileName: " & f1.FileName & " = " & f2.FileName & " ? " & (f1.FileName.ToString = f2.FileName.ToString))
+                    sb.AppendLine("  FileName: " & f1.FileName & " = " & f2.FileName & " ? " & (f1.FileName = f2.FileName))
                     sb.AppendLine("  FileTypeValue: " & f1.FileTypeValue & " = " & f2.FileTypeValue & " ? " & (f1.FileTypeValue = f2.FileTypeValue))
                     sb.AppendLine("  Size: " & f1.Size & " = " & f2.Size & " ? " & (f1.Size = f2.Size))
                     sb.AppendLine("  CreatedUTC: " & f1.CreatedUTC & " = " & f2.CreatedUTC & " ? " & (f1.CreatedUTC = f2.CreatedUTC))
                     sb.AppendLine("  ModifiedUTC: " & f1.ModifiedUTC & " = " & f2.ModifiedUTC & " ? " & (f1.ModifiedUTC.ToString = f2.ModifiedUTC.ToString))
-                    sb.AppendLine("  File(data arrays are equal)?: " & CommonND.ArraysAreEqual(f1.File.ToArray, f2.File.ToArray, False))
-                    sb.AppendLine("  Hash(data arrays are equal)?: " & CommonND.ArraysAreEqual(f1.Hash.ToArray, f2.Hash.ToArray, False))
+                    sb.AppendLine("  File(data arrays are equal)?: " & (f1.File IsNot Nothing AndAlso CommonND.ArraysAreEqual(f1.File.ToArray, f2.File.ToArray, False)))
+                    sb.AppendLine("  Hash(data arrays are equal)?: " & (f1.Hash IsNot Nothing AndAlso CommonND.ArraysAreEqual(f1.Hash.ToArray, f2.Hash.ToArray, False)))
 
 
                 Next
