@@ -14,6 +14,7 @@ Public Class DataOperations
     Public Shared Function CreateSqlCeParameter(ByVal name As String, ByVal type As SqlDbType, ByVal value As Object, Optional ByVal direction As ParameterDirection = ParameterDirection.Input) As SqlCeParameter
         Dim p As SqlCeParameter = New SqlCeParameter
         p.ParameterName = name
+        p.SqlDbType = type
         p.Direction = direction
         p.Value = value
         Return p
@@ -32,7 +33,7 @@ Public Class DataOperations
     End Function
 
     Public Shared Function GetDbDecimal(ByVal rdr As DbDataReader, ByVal columnName As String) As Decimal?
-        Dim retVal As Decimal = -1
+        Dim retVal As Decimal? = Nothing
         Dim columnOrdinal As Integer = -1
         ' GetOrdinal throws when the column name is not in the result set, so a misspelt column
         ' fails here rather than reading as NULL.
@@ -327,6 +328,9 @@ Public Class DataOperations
                 paramF.ParameterName = catKeyPName2
                 paramF.Value = catVal_pVal
                 .InsertCommand.Parameters.Add(paramF)
+            Else
+                .UpdateCommand.CommandText = "UPDATE AppSettings SET Value=@Value WHERE [Key] = @Key"
+                .InsertCommand.CommandText = "INSERT INTO AppSettings ([Key], Value) VALUES (@Key2, @Value2) "
             End If
 
             ' Upsert returns the count from the update, or from the insert when the update matched
