@@ -13,11 +13,11 @@ Public Class LabOperationResult
     End Sub
 
     ''' <summary>
-    ''' Starts from the lab rows, then adds each file result's total and skips Nothing entries.
+    ''' Starts from the lab, lab-section and misc rows, then adds each file result's total and skips Nothing entries.
     ''' </summary>
     Public Function GetRowsAffected_Total() As Integer
         Dim total As Integer = 0
-        total = Me.RowsAffected_Lab
+        total = Me.RowsAffected_Lab + Me.RowsAffected_LabSection + Me.RowsAffected_Misc
         For Each fileResult As FileOperationResult In Me.FileResults
             If fileResult IsNot Nothing Then
                 total += fileResult.GetRowsAffected_Total
