@@ -264,7 +264,10 @@ Public Class LabX
                                                  "when a LabX is a 'lone lab'.", Nothing)
             End If
         Catch ex As Exception
-            Me._logger.Error("LabX.AddFile(): " & ex.ToString)
+            result = False
+            If Me._logger IsNot Nothing Then
+                Me._logger.Error("LabX.AddFile(): " & ex.ToString)
+            End If
         End Try
         Return result
     End Function
@@ -329,7 +332,7 @@ Public Class LabX
         Dim xmlSettings As New Xml.XmlReaderSettings()
         xmlSettings.CheckCharacters = True
         xmlSettings.CloseInput = True
-        Dim xmlReader As Xml.XmlReader = Xml.XmlReader.Create(labXPath)
+        Dim xmlReader As Xml.XmlReader = Nothing
         Dim labXFile As IO.FileStream = Nothing
         Dim serializer As New Xml.Serialization.XmlSerializer(GetType(LabX))
         Try
@@ -341,8 +344,12 @@ Public Class LabX
         Catch ex As Exception
             logger.Error(ex.ToString)
         Finally
-            xmlReader.Close()
-            labXFile.Close()
+            If xmlReader IsNot Nothing Then
+                xmlReader.Close()
+            End If
+            If labXFile IsNot Nothing Then
+                labXFile.Close()
+            End If
         End Try
         Return result
     End Function
@@ -355,7 +362,8 @@ Public Class LabX
     ''' <returns>The file name of the output file.</returns>
     Public Function ToFile(ByVal outputDirectory As String, Optional ByVal fileName As String = "") As String
         ' A lone lab cannot be saved and throws instead. Otherwise the full path is returned
-        ' even when writing fails, since serialization errors are logged and not rethrown.
+        ' even when writing fails, since serialization errors are logged and not rethrown, or
+        ' Nothing when the directory does not exist.
         Dim outputFileInfo As IO.FileInfo = Nothing
         If Me._isLoneLab = False Then
             Dim xmlSettings As New Xml.XmlWriterSettings()
@@ -395,7 +403,7 @@ Public Class LabX
             Catch ex As Exception
                 Me._logger.Error(ex.ToString)
             Finally
-                If xWriter.WriteState <> Xml.WriteState.Closed Then
+                If xWriter IsNot Nothing AndAlso xWriter.WriteState <> Xml.WriteState.Closed Then
                     xWriter.Close()
                 End If
             End Try
@@ -403,7 +411,7 @@ Public Class LabX
             Throw New NavigatorDataException("This LabX is a 'lone lab' and is not valid " &
                                              "for serialization to a file.", Nothing)
         End If
-        Return outputFileInfo.FullName
+        Return If(outputFileInfo Is Nothing, Nothing, outputFileInfo.FullName)
     End Function
 
     Public Function ToStringForHash() As String
@@ -516,6 +524,7 @@ Public Class LabX
                 If Not validationCheck.IsValid Then
                     Dim exceptionMessage As String = DataManagement.ConcatLabXErrors(validationCheck)
                     Copy = Nothing
+                    Me._excludeTimestamps = previous
                     Throw New NavigatorDataException(exceptionMessage, Nothing)
                 End If
             End If
@@ -527,6 +536,7 @@ Public Class LabX
             ' Copy LabPack data
             newLabX.LabPackSKU = Me.LabPackSKU
             newLabX.LabPackName = Me.LabPackName
+            newLabX.LabPackDescription = Me.LabPackDescription
             newLabX.LabPackOrdinal = Me.LabPackOrdinal
             ' A time is carried over only when it is set and timestamps are included. An empty
             ' time reads as Date.MinValue, which is what the comparison with Nothing tests.
@@ -571,6 +581,7 @@ Public Class LabX
             ' Copy misc files data
             newLabX.MiscFiles.AddRange(Me.MiscFiles.ToArray)
         Else
+            Me._excludeTimestamps = previous
             Throw New NavigatorDataException("Object is read-only.  Modifications are not allowed " &
                                              "when a LabX is a 'lone lab'.", Nothing)
         End If
