@@ -74,12 +74,16 @@ Public Class LabXOperationResult
 			Else
 				_determinedOpType = LabXOpType.LabPack_Section_Lab_ExceptionInsert
 			End If
-		Else
+		ElseIf (s IsNot Nothing) Then
 			If (upsert) Then
 				_determinedOpType = LabXOpType.LabPack_Section_Upsert
 			Else
 				_determinedOpType = LabXOpType.LabPack_Section_ExceptionInsert
 			End If
+		End If
+
+		If (lp Is Nothing OrElse (upsert AndAlso s Is Nothing AndAlso l IsNot Nothing)) Then
+			_determinedOpType = LabXOpType.Invalid
 		End If
 	End Sub
 
