@@ -79,7 +79,7 @@ End Enum
         Dim curriculum As Nullable(Of Curriculums) = Nothing
 
 
-        Select Case curriculumName.ToUpper.Trim
+        Select Case curriculumName.ToUpperInvariant.Trim
             Case "ICND1" : curriculum = Curriculums.ICND1
             Case "ICND2" : curriculum = Curriculums.ICND2
             Case "BSCI" : curriculum = Curriculums.BSCI
@@ -158,7 +158,7 @@ End Enum
         Dim compiledCurriculum As Curriculums = Curriculums.None
         ' Null input throws NullReferenceException from Trim before this check.
         If curriculumList.Trim = String.Empty Then
-            Throw New ArgumentNullException("No argument specified or empty string.")
+            Throw New ArgumentNullException("curriculumList", "No argument specified or empty string.")
         End If
         ' This only requires some word character, plus sign or comma somewhere. Each name is
         ' checked by ParseInternal, which throws FormatException on the first unknown one.
