@@ -209,7 +209,7 @@ Public Class NavigatorFile
         ' Empty data and missing data both print -1 here.
         content.AppendLine("Size: " + If(Size = 0, -1, Size).ToString())
         content.AppendLine("FullPath: " + If(FullPath = Nothing, "", FullPath))
-        content.AppendLine("Index: : " + Me.NumericIndex.ToString())
+        content.AppendLine("Index: : " + If(FileName = "" OrElse Hash Is Nothing, "", Me.NumericIndex.ToString()))
         Return content.ToString()
     End Function
 
@@ -236,10 +236,13 @@ Public Class NavigatorFile
     ' Compares a 'Remote file' vs 'Local file' and return true if they represent the same file.
     ' But excludes the marked operations.
     Public Overloads Function Equals(ByVal other As NavigatorFile) As Boolean Implements IEquatable(Of NavigatorFile).Equals
+        If other Is Nothing Then
+            Return False
+        End If
         Dim result As Boolean = True
         ' Names match regardless of case and surrounding spaces. MarkedOperation and FullPath
         ' are not compared.
-        result = result And _fileName.ToUpper.Trim = other.FileName.ToUpper.Trim
+        result = result And If(_fileName, "").ToUpper.Trim = If(other.FileName, "").ToUpper.Trim
         result = result And CommonND.ArraysAreEqual(Hash, other.Hash, False)
         result = result And CommonND.ArraysAreEqual(Data, other.Data, False)
         result = result And _fileTypeValue = other.FileTypeValue
@@ -258,7 +261,12 @@ Public Class NavigatorFile
     End Function
 
     Private Overloads Function GetHashCode(ByVal obj As NavigatorFile) As Integer Implements IEqualityComparer(Of NavigatorFile).GetHashCode
-        Return Hash32Utility.GetHashCode32(obj.ToHashString())
+        Dim text As String = obj.ToHashString()
+        ' The marked operation is left out, as Equals does not compare it.
+        If Not obj.MarkedOperation = MarkedOperationType.None Then
+            text = text.Substring(0, text.Length - obj.MarkedOperation.ToString.Length)
+        End If
+        Return Hash32Utility.GetHashCode32(text)
     End Function
     Public Overloads Overrides Function GetHashCode() As Integer
         Return GetHashCode(Me)
@@ -276,9 +284,9 @@ Public Class NavigatorFile
     ''' ****************************************************************************
     Public Function ToHashString() As String
         Dim result As New StringBuilder
-        ' The name is uppercased here but not trimmed.
-        result.Append(_fileName.ToUpper)
-        result.Append(New System.Data.Linq.Binary(_hash.ToArray).ToString)
+        ' The name is uppercased and trimmed here.
+        result.Append(If(_fileName, "").ToUpper.Trim)
+        result.Append(If(_hash Is Nothing, "", New System.Data.Linq.Binary(_hash.ToArray).ToString))
         result.Append(FileTypeValue.ToString)
         result.Append(Size.ToString())
         If Not MarkedOperation = MarkedOperationType.None Then
@@ -328,9 +336,9 @@ Public Class NavigatorFile
         End If
         indexBuilder.Append(name)
         ' Only the first 16 hash bytes are used, so a shorter hash throws. Each byte is
-        ' written in decimal with no separator. For example, bytes 10 and 255 give "10255".
+        ' written as two hex digits. For example, bytes 10 and 255 give "0AFF".
         For i = 0 To 15
-            indexBuilder.Append(hash(i).ToString())
+            indexBuilder.Append(hash(i).ToString("X2"))
         Next
         If Not markedOp = MarkedOperationType.None Then
             indexBuilder.Append(markedOp.ToString)
