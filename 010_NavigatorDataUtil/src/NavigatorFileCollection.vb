@@ -270,7 +270,7 @@ Public Class NavigatorFileComparer
     ''' Hashes FileName only, so FileName must not be Nothing.
     ''' </summary>
     Public Overloads Function GetHashCode(ByVal obj As NavigatorFile) As Integer Implements IEqualityComparer(Of NavigatorFile).GetHashCode
-        Return obj.FileName.GetHashCode
+        Return obj.FileName.ToLower.Trim.GetHashCode
     End Function
 
     Public Enum CompareKeyType As Integer
