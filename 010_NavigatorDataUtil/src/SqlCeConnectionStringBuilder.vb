@@ -57,33 +57,31 @@ Public Class SqlCeConnectionStringBuilder
 
     ''' <summary>
     ''' Unknown keys throw NavigatorDataException. A value that is not a boolean or a number throws
-    ''' from CBool or CInt. Keys are applied in the order they appear in the string.
+    ''' from CBool or CInt. Keys are applied in the order they appear in the string, except the
+    ''' encrypt database key, which is applied last.
     ''' </summary>
     Public Shared Function Parse(ByVal connString As String) As SqlCeConnectionStringBuilder
         Dim sqlCB As New SqlCeConnectionStringBuilder
 
-        ' The whole string is lowered, values included, so keys match the lower-case lists; a
-        ' password or path is stored in lower case.
-        Dim lowerConnString As String = connString.ToLower
         Dim propAndValue() As String = Nothing
 
         Dim key As String = ""
         Dim value As String = ""
         Dim propValuePairs() As String = Nothing
+        Dim encryptValue As String = Nothing
 
         ' Empty segments are dropped, so a trailing or doubled ';' is accepted.
-        propValuePairs = lowerConnString.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
+        propValuePairs = connString.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
 
         'Shared list of allowed property values--can't parse otherwise
         InitAllowedProps()
 
         For Each pair As String In propValuePairs
-            ' A value containing '=' keeps only the text up to that '='; for example, 'pwd=a=b'
-            ' yields 'a'.
-            propAndValue = pair.Split(New Char() {"="c}, StringSplitOptions.RemoveEmptyEntries)
+            ' Only the first '=' separates key and value; for example, 'pwd=a=b' yields 'a=b'.
+            propAndValue = pair.Split(New Char() {"="c}, 2, StringSplitOptions.RemoveEmptyEntries)
 
             If propAndValue.Length >= 1 Then
-                key = propAndValue(0).Trim
+                key = propAndValue(0).Trim.ToLower
 
                 ' Matching is exact after trimming the ends, so inner spacing must match the list;
                 ' 'data  source' with two spaces is rejected.
@@ -107,11 +105,11 @@ Public Class SqlCeConnectionStringBuilder
                     If key = "ssce: encryption mode" Or key = "encryption mode" Then
                         sqlCB.EncryptionMode = value
                     End If
-                    ' 'encrypt database=true' throws unless a password key came earlier in the
-                    ' string. 'false' is accepted anywhere and turns off the encryption a password
-                    ' switched on.
+                    ' The encrypt database value is applied after all keys, so 'true' needs a
+                    ' password key anywhere in the string. 'false' turns off the encryption a
+                    ' password switched on.
                     If key = "ssce: encrypt database" Or key = "encrypt database" Or key = "encrypt" Then
-                        sqlCB.EncryptDatabase = CBool(value)
+                        encryptValue = value
                     End If
                     If key = "ssce: max buffer size" Or key = "max buffer size" Then
                         sqlCB.MaxBufferSize = CInt(value)
@@ -142,7 +140,7 @@ Public Class SqlCeConnectionStringBuilder
                         sqlCB.TempFileMaxSize = CInt(value)
                     End If
                     If key = "persist security info" Then
-                        ' 'persist security info=false' leaves the stored value unchanged.
+                        ' 'persist security info=false' stores False.
                         sqlCB.PersistSecurityInfo = CBool(value)
                     End If
                     If key = "locale identifier" Or key = "initial lcid" Or key = "lcid" Then
@@ -154,6 +152,9 @@ Public Class SqlCeConnectionStringBuilder
                 End If
             End If
         Next
+        If encryptValue IsNot Nothing Then
+            sqlCB.EncryptDatabase = CBool(encryptValue)
+        End If
         Return sqlCB
     End Function
 
@@ -323,13 +324,8 @@ Public Class SqlCeConnectionStringBuilder
             Return result
         End Get
         Set(ByVal value As Boolean)
-            ' The Boolean value is converted to text and parsed back. Only True is stored, so once
-            ' True it cannot be set back to False on this instance.
-            If Boolean.Parse(value) Then
-                _dictMainString("persist security info") = value
-            End If
-
-            'If PersistSecurityInfo is "false" do nothing.
+            ' True and False are both stored.
+            _dictMainString("persist security info") = value
         End Set
     End Property
 
