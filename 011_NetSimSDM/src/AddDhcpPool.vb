@@ -10,6 +10,10 @@ Public Class AddDhcpPool
     ''' This defaults to False and is set only by the parameterless LoadForm.
     ''' </summary>
     Private IsNew As Boolean
+    ''' <summary>
+    ''' The pool passed to LoadForm, before any edits on the form.
+    ''' </summary>
+    Private OriginalDhcpPool As DhcpPool
     Private CommandList As List(Of String)
     ''' <summary>
     ''' This flag is shared by every filtered text box. It is only valid between one KeyDown and the
@@ -161,9 +165,10 @@ Public Class AddDhcpPool
             CurrentDhcpPool.WinsServer2 = Me.TextBox_Wins2.Text
             CurrentDhcpPool.DefaultRouter = Me.TextBox_DefaultRouter.Text
 
-            ' The name is checked against the router's pools whether or not IsNew is set. Any
-            ' result other than -1 counts as a match and leaves the dialog open.
-            If GlobalFunctions.SDMRouter.GetIndexOfDhcpPoolByName(TextBox_PoolName.Text) <> -1 Then
+            ' The name is checked against the router's pools unless an existing pool keeps its
+            ' own name. Any result other than -1 counts as a match and leaves the dialog open.
+            If (Me.IsNew OrElse TextBox_PoolName.Text <> Me.OriginalDhcpPool.Name) _
+            AndAlso GlobalFunctions.SDMRouter.GetIndexOfDhcpPoolByName(TextBox_PoolName.Text) <> -1 Then
                 tErrorDialog = New frmWarningDialogOK2("")
                 tErrorDialog.Message = "A DHCP pool already exists with this name. Please enter a different name."
                 tErrorDialog.ShowDialog()
@@ -258,6 +263,7 @@ Public Class AddDhcpPool
 
     Public Sub LoadForm(ByVal pDhcpObjToLoad As DhcpPool)
         Me.CurrentDhcpPool = pDhcpObjToLoad
+        Me.OriginalDhcpPool = pDhcpObjToLoad
 
         Me.TextBox_PoolName.Text = pDhcpObjToLoad.Name
         Me.TextBox_PoolNetwork.Text = Replace(pDhcpObjToLoad.PoolNetwork, "0.0.0.0", "")
@@ -306,6 +312,7 @@ Public Class AddDhcpPool
     Private Function IsComplete() As Boolean
         ' Verify ALL information in the form before saving the object of type DhcpPool
         Dim tErrorDialog As New frmWarningDialogOK2("")
+        Dim tValue As Integer
 
         ' Validate name is given
         If String.IsNullOrEmpty(Me.TextBox_PoolName.Text) Then
@@ -346,9 +353,9 @@ Public Class AddDhcpPool
 
         ' Validate days
         If Me.RadioButton_UserDefined.Checked Then
-            ' OrElse makes the empty test run first, so CInt never sees an empty box. The same
+            ' TryParse rejects an empty or non-numeric box before the range is tested. The same
             ' pattern is used for hours and minutes.
-            If String.IsNullOrEmpty(Me.TextBox_Days.Text) OrElse CInt(Me.TextBox_Days.Text) < 0 OrElse CInt(Me.TextBox_Days.Text) > 365 Then
+            If Not Integer.TryParse(Me.TextBox_Days.Text, tValue) OrElse tValue < 0 OrElse tValue > 365 Then
                 tErrorDialog.Message = "Days should be in the range [0 - 365]."
                 tErrorDialog.ShowDialog()
                 Return False
@@ -357,7 +364,7 @@ Public Class AddDhcpPool
 
         ' Validate Hours
         If Me.RadioButton_UserDefined.Checked Then
-            If String.IsNullOrEmpty(Me.TextBox_Hours.Text) OrElse CInt(Me.TextBox_Hours.Text) < 0 OrElse CInt(Me.TextBox_Hours.Text) > 23 Then
+            If Not Integer.TryParse(Me.TextBox_Hours.Text, tValue) OrElse tValue < 0 OrElse tValue > 23 Then
                 tErrorDialog.Message = "Hours should be in the range [0 - 23]."
                 tErrorDialog.ShowDialog()
                 Return False
@@ -366,7 +373,7 @@ Public Class AddDhcpPool
 
         ' Validate minutes
         If Me.RadioButton_UserDefined.Checked Then
-            If String.IsNullOrEmpty(Me.TextBox_Minutes.Text) OrElse CInt(Me.TextBox_Minutes.Text) < 0 OrElse CInt(Me.TextBox_Minutes.Text) > 59 Then
+            If Not Integer.TryParse(Me.TextBox_Minutes.Text, tValue) OrElse tValue < 0 OrElse tValue > 59 Then
                 tErrorDialog.Message = "Minutes should be in the range [0 - 59]."
                 tErrorDialog.ShowDialog()
                 Return False
@@ -435,6 +442,11 @@ Public Class AddDhcpPool
             ' IsNew is True only when the parameterless LoadForm was used. Otherwise nothing is
             ' added to the router's list.
             GlobalFunctions.SDMRouter.DhcpPools.Add(CurrentDhcpPool)
+        Else
+            Dim tIndex As Integer = GlobalFunctions.SDMRouter.GetIndexOfDhcpPoolByName(Me.OriginalDhcpPool.Name)
+            If tIndex <> -1 Then
+                GlobalFunctions.SDMRouter.DhcpPools(tIndex) = CurrentDhcpPool
+            End If
         End If
 
         ' Returning Nothing from a Boolean function yields False.
