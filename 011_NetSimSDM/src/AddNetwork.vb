@@ -117,7 +117,12 @@ Public Class AddNetwork
                     'Store the area
                     If _ShowArea Then
                         ' The area is only read when the mask is also shown.
-                        NewNetwork.Area = CInt(TextBox_Area.Text)
+                        Dim areaValue As Integer
+                        If Not Integer.TryParse(TextBox_Area.Text, areaValue) Then
+                            SaveError = "Please enter a valid Area."
+                            Return False
+                        End If
+                        NewNetwork.Area = areaValue
                     End If
                 Else
                     'Mask invalid, throw an error to the user
