@@ -51,18 +51,21 @@ Public Class ucApplicationsAndProtocols
                 If .ShowDialog() = DialogResult.OK Then
                     .saveChanges(row)
                 End If
+                .Dispose()
             End With
         ElseIf row.Cells("NameDataGridViewTextBoxColumn").Value.Equals("fragment") = True Then
             With New frmInspectionRuleEdit_FragmentMaximum(row)
                 If .ShowDialog() = DialogResult.OK Then
                     .saveChanges(row)
                 End If
+                .Dispose()
             End With
         Else
             With New frmInspectionRuleEdit(row)
                 If .ShowDialog() = DialogResult.OK Then
                     .saveChanges(row)
                 End If
+                .Dispose()
             End With
         End If
 
@@ -82,7 +85,7 @@ Public Class ucApplicationsAndProtocols
     End Sub
 
     Private Sub AddUserProtocol()
-        Dim frm As New frmAddPortMapEntry
+        Using frm As New frmAddPortMapEntry
         If frm.ShowDialog() = DialogResult.OK Then
             Dim newApp As New SDMClasses.AppSec.Application
             With newApp
@@ -95,10 +98,11 @@ Public Class ucApplicationsAndProtocols
             ' CurrentPolicy must be set before the user can add entries.
             Me.CurrentPolicy.ApplicationsAndProtocols.UserDefined.Add(newApp)
         End If
+        End Using
     End Sub
 
     Private Sub AddRPCEntry()
-        Dim frm As New frmInspectionRuleEdit_Rpc
+        Using frm As New frmInspectionRuleEdit_Rpc
         If frm.ShowDialog() = DialogResult.OK Then
             Dim newApp As New SDMClasses.AppSec.Application
             With newApp
@@ -116,6 +120,7 @@ Public Class ucApplicationsAndProtocols
             End With
             Me.CurrentPolicy.ApplicationsAndProtocols.RemoteAccess.Add(newApp)
         End If
+        End Using
     End Sub
 #End Region
 
