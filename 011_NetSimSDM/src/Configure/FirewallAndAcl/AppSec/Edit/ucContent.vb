@@ -46,8 +46,8 @@ Public Class ucContent
             chkContentLength.Checked = .SetContentLength.IsChecked
             cmbContentLength.SelectedItem = .SetContentLength.Action
             chkContentLengthAlarm.Checked = .SetContentLength.IsAlarmed
-            txtMinimum.Text = CStr(.SetContentLength.MinimumLength)
-            txtMaximum.Text = CStr(.SetContentLength.MaximumLength)
+            If Not txtMinimum.Focused Then txtMinimum.Text = CStr(.SetContentLength.MinimumLength)
+            If Not txtMaximum.Focused Then txtMaximum.Text = CStr(.SetContentLength.MaximumLength)
 
         End With
     End Sub
