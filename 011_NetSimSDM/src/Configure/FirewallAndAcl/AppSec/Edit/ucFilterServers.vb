@@ -23,6 +23,7 @@ Public Class ucFilterServers
                 Dim FilterToAdd As New frmAddFilterServer(dgvFilterServers)
                 FilterToAdd.Text = "Add Secure Computing Server"
                 If FilterToAdd.ShowDialog = Windows.Forms.DialogResult.OK Then AddFilterServer(FilterToAdd)
+                FilterToAdd.Dispose()
             Case "Add Websense..."
                 Dim FilterToAdd As New frmAddFilterServer(dgvFilterServers)
                 FilterToAdd.Text = "Add Websense Server"
@@ -30,6 +31,7 @@ Public Class ucFilterServers
                 ' the dialog's own default.
                 FilterToAdd.txtPortNumber.Text = "15868"
                 If FilterToAdd.ShowDialog = Windows.Forms.DialogResult.OK Then AddFilterServer(FilterToAdd)
+                FilterToAdd.Dispose()
         End Select
     End Sub
 
@@ -98,7 +100,9 @@ Public Class ucFilterServers
                     .Cells("DirectionDataGridViewTextBoxColumn").Value = FilterToAdd.cmbDirection.SelectedItem.ToString
                 End With
             End If
+            FilterToAdd.Dispose()
         Catch ex As Exception
+            Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
