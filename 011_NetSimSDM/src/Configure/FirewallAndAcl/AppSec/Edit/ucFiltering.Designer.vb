@@ -224,7 +224,7 @@ Partial Class ucFiltering
         '
         Me.lblLocalURLs.AutoSize = True
         Me.lblLocalURLs.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblLocalURLs.Location = New System.Drawing.Point(3, 86)
+        Me.lblLocalURLs.Location = New System.Drawing.Point(3, 66)
         Me.lblLocalURLs.Name = "lblLocalURLs"
         Me.lblLocalURLs.Size = New System.Drawing.Size(87, 15)
         Me.lblLocalURLs.TabIndex = 2
