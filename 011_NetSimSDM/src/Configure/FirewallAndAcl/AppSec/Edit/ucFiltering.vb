@@ -144,7 +144,7 @@ Public Class ucFiltering
         Next
     End Sub
     Private Sub ReplaceURLList(ByRef ImportURLList As frmImportUrlList)
-        dgvURLFiltering.Rows.Clear()
+        CurrentPolicy.UrlFiltering.UrlFiltering.Clear()
         For Each row As DataGridViewRow In ImportURLList.dgvURLList.Rows
             If row.Cells("clmImport").FormattedValue.Equals(True) Then
                 Dim s As New SDMClasses.AppSec.Application
@@ -178,15 +178,19 @@ Public Class ucFiltering
                 Exit Sub
             End If
 
-            Do While Not dr.EndOfStream
-                line = dr.ReadLine
-                ' Each line is "domain, action". For example, "a.com , permit" gives "a.com" and
-                ' "permit" after Trim.
-                spitLine = line.Split(",")
-                _domain.Add(spitLine(0).Trim)
-                _action.Add(spitLine(1).Trim)
-            Loop
-            dr.Close()
+            Try
+                Do While Not dr.EndOfStream
+                    line = dr.ReadLine
+                    ' Each line is "domain, action". For example, "a.com , permit" gives "a.com" and
+                    ' "permit" after Trim.
+                    spitLine = line.Split(",")
+                    If spitLine.Length < 2 Then Continue Do
+                    _domain.Add(spitLine(0).Trim)
+                    _action.Add(spitLine(1).Trim)
+                Loop
+            Finally
+                dr.Close()
+            End Try
             Dim ImportDialog As New frmImportUrlList
             ImportDialog.bindUrlList.DataSource = New List(Of SDMClasses.AppSec.Application)
             For i As Integer = 0 To _domain.Count - 1
