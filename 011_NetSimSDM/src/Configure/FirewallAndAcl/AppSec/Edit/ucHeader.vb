@@ -26,7 +26,7 @@ Public Class ucHeader
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -64,7 +64,7 @@ Public Class ucHeader
         If dgvExt.Columns(e.ColumnIndex).Name = "ActionDataGridViewTextBoxColumn" Then
 
             ' The value "default" is only displayed as Permit; the bound value is left unchanged.
-            If e.Value.Equals("default") Then
+            If "default".Equals(e.Value) Then
                 e.Value = "Permit"
             End If
 
@@ -77,7 +77,7 @@ Public Class ucHeader
 
         If dgvRfc.Columns(e.ColumnIndex).Name = "ActionDataGridViewTextBoxColumn1" Then
 
-            If e.Value.Equals("default") Then
+            If "default".Equals(e.Value) Then
                 e.Value = "Permit"
             End If
 
