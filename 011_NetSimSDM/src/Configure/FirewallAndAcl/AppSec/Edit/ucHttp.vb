@@ -39,7 +39,7 @@ Public Class ucHttp
             chkURILength.Checked = .MaxUriLengthInspection_IsChecked
             cmbMaximumURILength.SelectedItem = .MaxUriLengthInspection_Action
             chkMaximumURILengthAlarm.Checked = .MaxUriLengthInspection_IsAlarmed
-            txtMaximumURILength.Text = CStr(.MaxUriLengthInspection_MaxLength)
+            If Not txtMaximumURILength.Focused Then txtMaximumURILength.Text = CStr(.MaxUriLengthInspection_MaxLength)
             ' If this turns the box off, its handler sets EnableHttpInspection_ACL to Nothing
             ' before the lines below read it.
             chkHTTPInspection.Checked = .EnableHttpInspection_IsChecked
@@ -213,9 +213,10 @@ Public Class ucHttp
     End Sub
 
     Private Sub txtMaximumURILength_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMaximumURILength.Leave
-        ' The value is stored only when focus leaves. CInt throws on empty text or on a value
-        ' beyond the Integer range, e.g. "3000000000".
-        CurrentPolicy.Http.MaxUriLengthInspection_MaxLength = CInt(txtMaximumURILength.Text)
+        ' The value is stored only when focus leaves. Empty text or a value beyond the Integer
+        ' range, e.g. "3000000000", is not stored.
+        Dim maxLength As Integer
+        If Integer.TryParse(txtMaximumURILength.Text, maxLength) Then CurrentPolicy.Http.MaxUriLengthInspection_MaxLength = maxLength
     End Sub
 
     Private Sub chkHTTPSInspection_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkHTTPSInspection.CheckedChanged
@@ -229,9 +230,10 @@ Public Class ucHttp
     End Sub
 
     Private Sub txtTimeout_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTimeout.Leave
-        ' Same rules as the URI length: the value is stored on leave, and CInt throws on empty or
-        ' out-of-range text.
-        CurrentPolicy.Http.SetTimeoutValue_TimeoutValue = CInt(txtTimeout.Text)
+        ' Same rules as the URI length: the value is stored on leave, and empty or out-of-range
+        ' text is not stored.
+        Dim timeoutValue As Integer
+        If Integer.TryParse(txtTimeout.Text, timeoutValue) Then CurrentPolicy.Http.SetTimeoutValue_TimeoutValue = timeoutValue
     End Sub
 
     Private Sub cmbAuditTrail_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAuditTrail.SelectionChangeCommitted
