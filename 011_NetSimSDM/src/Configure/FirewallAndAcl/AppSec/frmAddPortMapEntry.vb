@@ -47,7 +47,7 @@ Public Class frmAddPortMapEntry
     Private Function validateDialog() As Boolean
 
 
-        If txtProtocol.Text.Contains("user-") = False Then
+        If txtProtocol.Text.StartsWith("user-", StringComparison.Ordinal) = False Then
             Throw New Exception("Invalid user-defined protocol name. The user-defined protocol name must start with user-.")
         End If
 
