@@ -58,11 +58,11 @@ Public Class frmAssociate
     Private Sub associatePolicy()
         Dim row As DataGridViewRow
         For Each row In dgvAssociate.Rows
-            If row.Cells("clmInbound").Value.Equals(True) Then
+            If row.Cells("clmInbound").Value.Equals(True) AndAlso Not row.Cells("clmInbound").ReadOnly Then
                 ' The Interface column holds the name used to look the router interface up again.
                 SDMRouter.GetInterface(row.Cells("clmInterface").Value.ToString).AppSecPolicyIn = m_policy
             End If
-            If row.Cells("clmOutbound").Value.Equals(True) Then
+            If row.Cells("clmOutbound").Value.Equals(True) AndAlso Not row.Cells("clmOutbound").ReadOnly Then
                 SDMRouter.GetInterface(row.Cells("clmInterface").Value.ToString).AppSecPolicyOut = m_policy
             End If
         Next
