@@ -160,10 +160,10 @@ Partial Class frmImportUrlList
     'clmImport
     '
     Me.clmImport.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
-    Me.clmImport.FalseValue = ""
+    Me.clmImport.FalseValue = False
     Me.clmImport.HeaderText = "Import"
     Me.clmImport.Name = "clmImport"
-    Me.clmImport.TrueValue = ""
+    Me.clmImport.TrueValue = True
     '
     'bindUrlList
     '
