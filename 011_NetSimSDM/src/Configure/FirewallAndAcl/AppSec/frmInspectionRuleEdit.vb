@@ -28,6 +28,8 @@ Public Class frmInspectionRuleEdit
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
+        cmbAudit.SelectedItem = "default"
+        cmbAlert.SelectedItem = "default"
         If dgvRowToEdit.Cells("AlertDataGridViewTextBoxColumn").Value IsNot Nothing Then
             ' Only cell text equal to "default", "on" or "off" matches a list item.
             cmbAlert.SelectedItem = dgvRowToEdit.Cells("AlertDataGridViewTextBoxColumn").Value.ToString
@@ -74,7 +76,7 @@ Public Class frmInspectionRuleEdit
         If txtTimeout.Text <> "" Then
             If IsNumeric(txtTimeout.Text) = False Then
                 Return False
-            ElseIf CInt(txtTimeout.Text) < 5 Or CInt(txtTimeout.Text) > 43200 Then
+            ElseIf CDbl(txtTimeout.Text) < 5 Or CDbl(txtTimeout.Text) > 43200 Then
                 Return False
             End If
         End If
