@@ -64,7 +64,7 @@ Public Class frmInspectionRuleEdit_FragmentMaximum
         If txtFragmentMaximum.Text <> "" Then
             If IsNumeric(txtFragmentMaximum.Text) = False Then
                 Return False
-            ElseIf CInt(txtFragmentMaximum.Text) < 0 Or CInt(txtFragmentMaximum.Text) > 10000 Then
+            ElseIf CDbl(txtFragmentMaximum.Text) < 0 Or CDbl(txtFragmentMaximum.Text) > 10000 Then
                 Return False
             End If
         End If
