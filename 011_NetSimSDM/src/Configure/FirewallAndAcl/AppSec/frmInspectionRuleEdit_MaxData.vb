@@ -45,7 +45,7 @@ Public Class frmInspectionRuleEdit_MaxData
                 Return False
             Else
                 ' A blank timeout is allowed; otherwise it must lie from 5 to 43200.
-                If CInt(Me.txtTimeout.Text) < 5 Or CInt(Me.txtTimeout.Text) > 43200 Then
+                If CDbl(Me.txtTimeout.Text) < 5 Or CDbl(Me.txtTimeout.Text) > 43200 Then
                     Return False
                 End If
             End If
@@ -78,6 +78,8 @@ Public Class frmInspectionRuleEdit_MaxData
 
             If Not Me.txtMaxData.Text = "" Then
                 .Cells("OptionsDataGridViewTextBoxColumn").Value = "max-data(" & Me.txtMaxData.Text & ")"
+            Else
+                .Cells("OptionsDataGridViewTextBoxColumn").Value = ""
             End If
 
         End With
