@@ -16,7 +16,12 @@ Public Class frmInspectionRuleEdit_Rpc
         Else
             ' Long is needed because the upper bound 4294967295 exceeds Integer. IsNumeric also
             ' accepts decimals, which CLng rounds, so 2.5 becomes 2.
-            Dim nInspectRuleProtNumber As Long = CLng(Me.txtProgramNumber.Text)
+            Dim nInspectRuleProtNumber As Long
+            Try
+                nInspectRuleProtNumber = CLng(Me.txtProgramNumber.Text)
+            Catch ex As System.OverflowException
+                nInspectRuleProtNumber = 0
+            End Try
             If nInspectRuleProtNumber < 1 Or nInspectRuleProtNumber > 4294967295 Then
                 Dim SDMErrorMessage As New frmWarningDialogOK("Invalid RPC program number value. Valid range is [1-4294967295].")
                 SDMErrorMessage.ShowDialog()
