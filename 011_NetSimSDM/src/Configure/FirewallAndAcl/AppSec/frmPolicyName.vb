@@ -12,9 +12,14 @@ Public Class frmPolicyName
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        ' The text box MaxLength caps the name at 16 characters, so only the characters are
-        ' checked here.
+        ' The text box MaxLength caps the name at 16 characters, so only an empty name and the
+        ' characters are checked here.
         Dim str As String = Me.txtPolicyName.Text
+        If str.Length = 0 Then
+            Dim SDMEmptyMessage As New frmWarningDialogOK("Inspection rule name must not be empty.")
+            SDMEmptyMessage.ShowDialog()
+            Exit Sub
+        End If
         For Each c As Char In str
             If c = "!"c OrElse c = "?"c OrElse c = "\"c OrElse c = ";"c Then
                 Dim SDMErrorMessage As New frmWarningDialogOK("Inspection rule name must not have ""!?\;"" and have length less than or equal to 16 characters.")
