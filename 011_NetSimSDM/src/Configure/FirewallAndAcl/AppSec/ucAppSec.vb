@@ -114,7 +114,7 @@ Public Class ucAppSec
     Private Sub btnAssociate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAssociate.Click
         ' A discard reloads the panel, so the policy list and selection are rebuilt before the
         ' count check below.
-        ApplyOrDiscardChanges() 'applies or discards any changes on the current panel
+        If areChangesPending() Then ApplyOrDiscardChanges() 'applies or discards any changes on the current panel
 
         If boxPolicies.Items.Count > 0 Then
 
