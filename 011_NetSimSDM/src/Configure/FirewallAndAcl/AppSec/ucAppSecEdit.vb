@@ -217,11 +217,11 @@ Public Class ucAppSecEdit
 #Region "Clickables"
 
     Private Sub btnApplications_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplications.Click
-        btnApplications.BackgroundImage = My.Resources.appsec_applications_down
 
         ' The previous page's button is reset before _ucCurrent changes, because its Tag is what
         ' identifies that button.
         SetButtonImageUp(CType(_ucCurrent.Tag, Button))
+        btnApplications.BackgroundImage = My.Resources.appsec_applications_down
 
         ' The tree is only revealed here, and pnlEdit is not changed. The applications page is
         ' loaded in trvApplications_AfterSelect when a node is picked.
@@ -231,8 +231,8 @@ Public Class ucAppSecEdit
     End Sub
 
     Private Sub btnEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEmail.Click
-        btnEmail.BackgroundImage = My.Resources.appsec_email_down
         SetButtonImageUp(CType(_ucCurrent.Tag, Button))
+        btnEmail.BackgroundImage = My.Resources.appsec_email_down
 
         Me.trvApplications.Visible = False
         _ucCurrent = ucEmail
@@ -240,8 +240,8 @@ Public Class ucAppSecEdit
     End Sub
 
     Private Sub btnHTTP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHTTP.Click
-        btnHTTP.BackgroundImage = My.Resources.appsec_http_down
         SetButtonImageUp(CType(_ucCurrent.Tag, Button))
+        btnHTTP.BackgroundImage = My.Resources.appsec_http_down
 
         trvApplications.Visible = False
 
@@ -250,8 +250,8 @@ Public Class ucAppSecEdit
     End Sub
 
     Private Sub btnP2P_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnP2P.Click
-        btnP2P.BackgroundImage = My.Resources.appsec_p2p_down
         SetButtonImageUp(CType(_ucCurrent.Tag, Button))
+        btnP2P.BackgroundImage = My.Resources.appsec_p2p_down
 
         trvApplications.Visible = False
         _ucCurrent = ucP2P
@@ -259,8 +259,8 @@ Public Class ucAppSecEdit
     End Sub
 
     Private Sub btnIM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIM.Click
-        btnIM.BackgroundImage = My.Resources.appsec_im_down
         SetButtonImageUp(CType(_ucCurrent.Tag, Button))
+        btnIM.BackgroundImage = My.Resources.appsec_im_down
 
         trvApplications.Visible = False
         _ucCurrent = ucIM
@@ -268,8 +268,8 @@ Public Class ucAppSecEdit
     End Sub
 
     Private Sub btnContentOptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnContentOptions.Click
-        btnContentOptions.BackgroundImage = My.Resources.appsec_content_down
         SetButtonImageUp(CType(_ucCurrent.Tag, Button))
+        btnContentOptions.BackgroundImage = My.Resources.appsec_content_down
 
         trvApplications.Visible = False
 
@@ -279,8 +279,8 @@ Public Class ucAppSecEdit
     End Sub
 
     Private Sub btnHeaderOptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHeaderOptions.Click
-        btnHeaderOptions.BackgroundImage = My.Resources.appsec_header_down
         SetButtonImageUp(CType(_ucCurrent.Tag, Button))
+        btnHeaderOptions.BackgroundImage = My.Resources.appsec_header_down
 
         trvApplications.Visible = False
 
@@ -290,8 +290,8 @@ Public Class ucAppSecEdit
     End Sub
 
     Private Sub btnURLFilterServers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnURLFilterServers.Click
-        btnURLFilterServers.BackgroundImage = My.Resources.appsec_url_filter_servers_down
         SetButtonImageUp(CType(_ucCurrent.Tag, Button))
+        btnURLFilterServers.BackgroundImage = My.Resources.appsec_url_filter_servers_down
 
         trvApplications.Visible = False
 
@@ -301,8 +301,8 @@ Public Class ucAppSecEdit
     End Sub
 
     Private Sub btnURLFiltering_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnURLFiltering.Click
-        btnURLFiltering.BackgroundImage = My.Resources.appsec_url_filtering_down
         SetButtonImageUp(CType(_ucCurrent.Tag, Button))
+        btnURLFiltering.BackgroundImage = My.Resources.appsec_url_filtering_down
 
         trvApplications.Visible = False
 
