@@ -9,6 +9,8 @@ Public Class frmAclTrafficFlow
 
     Private m_trafficDirection As String
 
+    Private ReadOnly m_blankLogImage As New Bitmap(16, 16)
+
 
     ''' <summary>
     ''' With this constructor the binding sources keep their design-time type, so both grids stay
@@ -76,7 +78,7 @@ Public Class frmAclTrafficFlow
             Else
                 ' An empty 16x16 bitmap keeps unlogged rows blank. A Nothing value would make the
                 ' image column draw its missing-image placeholder.
-                e.Value = New Bitmap(16, 16)
+                e.Value = Me.m_blankLogImage
             End If
         End If
     End Sub
@@ -112,7 +114,7 @@ Public Class frmAclTrafficFlow
             If (line.IsLogged) Then
                 e.Value = My.Resources.firewallandacl_logging
             Else
-                e.Value = New Bitmap(16, 16)
+                e.Value = Me.m_blankLogImage
             End If
         End If
     End Sub
