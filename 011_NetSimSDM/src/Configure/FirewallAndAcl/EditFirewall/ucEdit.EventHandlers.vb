@@ -16,6 +16,8 @@ Partial Public Class ucEdit
     Inherits System.Windows.Forms.UserControl
     Implements IDelivery
 
+    Private Shared ReadOnly s_blankLogImage As New Bitmap(16, 16)
+
     Private Sub btnApplicationsDetails_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplicationsDetails.MouseLeave
         ' The tag records which image is showing. Leaving while "highlight" keeps the pressed
         ' details image, and any other state falls back to the normal image.
@@ -120,6 +122,10 @@ Partial Public Class ucEdit
             Throw ex
         End Try
 
+        Dim defaultCopy As New SDMClasses.AppSec.Policy
+        defaultCopy.CopyPolicy(m_currentPolicy)
+        m_currentPolicy = defaultCopy
+
         ' The shared counter keeps generated names apart, e.g. 4 gives "sdm_ins_in_4" and the next
         ' policy created here or through "Add..." gets 5.
         m_currentPolicy.Name = "sdm_ins_in_" & DEFAULT_POLICY_NUMBER.ToString
@@ -206,6 +212,10 @@ Partial Public Class ucEdit
         Dim editForm As New NetSimSDM.Configure.FirewallAndAcl.AppSec.frmAppSecEditContainer(editPolicy)
         If editForm.ShowDialog() = DialogResult.OK Then
             m_workingRouter.AppSecPolicies(m_currentPolicy.Name) = editPolicy
+            For Each iface As InterfaceZ In m_workingRouter.Interfaces
+                If iface.AppSecPolicyIn Is m_currentPolicy Then iface.AppSecPolicyIn = editPolicy
+                If iface.AppSecPolicyOut Is m_currentPolicy Then iface.AppSecPolicyOut = editPolicy
+            Next
             m_currentPolicy = editPolicy
             updateDgvApplications()
         End If
@@ -539,9 +549,9 @@ Partial Public Class ucEdit
                     ' interface's outbound ACL. Unlogged lines get a blank 16x16 image.
                     Select Case boxServicesInterfaceList.SelectedIndex
                         Case 0
-                            e.Value = IIf(m_inboundInterface.AccessRuleIn.ACLLines(e.RowIndex).IsLogged, My.Resources.firewallandacl_logging, New Bitmap(16, 16))
+                            e.Value = IIf(m_inboundInterface.AccessRuleIn.ACLLines(e.RowIndex).IsLogged, My.Resources.firewallandacl_logging, s_blankLogImage)
                         Case 1
-                            e.Value = IIf(m_outboundInterface.AccessRuleOut.ACLLines(e.RowIndex).IsLogged, My.Resources.firewallandacl_logging, New Bitmap(16, 16))
+                            e.Value = IIf(m_outboundInterface.AccessRuleOut.ACLLines(e.RowIndex).IsLogged, My.Resources.firewallandacl_logging, s_blankLogImage)
                     End Select
                 Catch ex As Exception
                 End Try
