@@ -31,7 +31,7 @@ Partial Public Class ucEdit
     Private Sub applyFirewall(ByVal sourceInterface As InterfaceZ, ByVal accessList As AccessList)
         If sourceInterface.AccessRuleIn.ACLLines.Count > 0 Then
             'there is already an access rule on this interface
-            Dim dlgMerge As New frmMergeReplacePreview("Found existing access rule (" & sourceInterface.AccessRuleIn.Name & _
+            Using dlgMerge As New frmMergeReplacePreview("Found existing access rule (" & sourceInterface.AccessRuleIn.Name & _
                 ") on interface " & sourceInterface.Name & ", do you want to merge or replace?" & vbCrLf & vbCrLf & _
                 "Merge: combine the proposed access rule with the existing access rule, " & _
                 "you will be able to see and edit the combined rule." & vbCrLf & vbCrLf & _
@@ -50,6 +50,7 @@ Partial Public Class ucEdit
                     sourceInterface.AccessRuleIn = dlgMerge.MergedACL
                 End If
             End If
+            End Using
         Else
             sourceInterface.AccessRuleIn = accessList
         End If
