@@ -38,6 +38,7 @@ Public  Class ucMain
        
         MyControlsList.Add(CType(createwall, UserControl))
         MyControlsList.Add(CType(editwall, UserControl))
+        MyControlsList.Add(CType(editwall_warning, UserControl))
         MyControlsList.Add(CType(appSecurity, UserControl))
 
         GlobalFunctions.AddNewControls(MyControlsList, hostPanel, 0, 0)
