@@ -86,7 +86,7 @@ Public Class Delivery
         'Send the commands to the router
         myCommunicator.SendToNetSim(FilterOutKeyTag(GlobalCommandList))
         ' The callback's Boolean result is not used.
-        FunctionToCall.Invoke()
+        If FunctionToCall IsNot Nothing Then FunctionToCall.Invoke()
         'Inform the user the commands were received
         Dim myDeliveryStatus As DeliveryStatus = New DeliveryStatus
         ' The count is read before Me.Close because closing clears the list. LoadProgressBar is
