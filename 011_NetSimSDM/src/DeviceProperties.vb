@@ -105,8 +105,8 @@ Public Class DeviceProperties
         ' R2".
         If LiveRouter.Hostname <> HostName Then GlobalCommandList.Add("hostname " & HostName)
         If LiveRouter.DomainName <> DeviceName Then GlobalCommandList.Add("ip domain " & DeviceName)
-        ' Message Welcome becomes: banner login ~Welcome~
-        If LiveRouter.MOTD <> MessageOTDay Then GlobalCommandList.Add("banner login ~" & MessageOTDay & "~")
+        ' Message Welcome becomes: banner motd ~Welcome~
+        If LiveRouter.MOTD <> MessageOTDay Then GlobalCommandList.Add("banner motd ~" & MessageOTDay & "~")
         ' On mismatch Exit Function returns False, so no configuration is shown and the router is
         ' unchanged.
         If NewPassword <> ReNewPassword Then
@@ -123,9 +123,9 @@ Public Class DeviceProperties
     Public Function ChangeMyRouter() As Boolean Implements IDelivery.ChangeMyRouter
         SDMRouter.Hostname = HostName
         SDMRouter.DomainName = DeviceName
-        ' Uses the same ~ delimiter as the banner login command.
+        ' Uses the same ~ delimiter as the banner motd command.
         SDMRouter.SetMOTD("~", MessageOTDay & "~")
-        SDMRouter.EnableSecret = NewPassword
+        If NewPassword <> "" Then SDMRouter.EnableSecret = NewPassword
         ' Closes once the delivery has returned; a Close while Delivery is on top does nothing under Mono.
         DialogResult = DialogResult.OK
     End Function
