@@ -328,13 +328,14 @@ Public Class Form_EditSignature
 
                         Dim theActions As String = ""
                         ' Joins the actions with commas, e.g. {alarm, drop} gives "alarm,drop".
-                        ' EventAction must hold at least one entry, because Substring(0, -1) on an
-                        ' empty string raises ArgumentOutOfRangeException.
+                        ' An empty EventAction list gives an empty string.
                         Dim EventActions As List(Of ISignatureEngine.EventActionType) = theSignature.EventAction
                         For Each theAction As ISignatureEngine.EventActionType In EventActions
                             theActions &= theAction.ToString & ","
                         Next
-                        theActions = theActions.Substring(0, theActions.Length - 1)
+                        If theActions.Length > 0 Then
+                            theActions = theActions.Substring(0, theActions.Length - 1)
+                        End If
 
                         ' Replaces the list's ToString, which would be only the generic type name,
                         ' with the readable action list.
