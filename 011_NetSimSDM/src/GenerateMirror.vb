@@ -83,7 +83,7 @@ Public Class GenerateMirror
         End If
 
         TempCommands.Add("crypto map " & "SDM_CMAP_1 " & "1 ipsec-isakmp")
-        TempCommands.Add(" description Apply the crypto map on the peer router's interface having IP address 10.3.3.100 that connects to this router.")
+        TempCommands.Add(" description Apply the crypto map on the peer router's interface having IP address " & Me.CurrentVPN.Peer & " that connects to this router.")
         TempCommands.Add(" set transform-set " & Me.CurrentVPN.TransformSet.Name)
         TempCommands.Add(" set peer " & Me.CurrentPeer)
         ' Must match the access-list name written in AddACLCommands.
