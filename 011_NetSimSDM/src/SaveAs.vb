@@ -44,7 +44,7 @@ Public Class SaveAs
     Public Overloads Shared Function SaveTextToFile(ByVal strData As String, ByVal FullPath As String, _
         Optional ByVal ErrInfo As String = "") As Boolean
         Dim bAns As Boolean = False
-        Dim objReader As StreamWriter
+        Dim objReader As StreamWriter = Nothing
         Try
             objReader = New StreamWriter(FullPath)
             objReader.Write(strData)
@@ -52,6 +52,12 @@ Public Class SaveAs
             bAns = True
         Catch Ex As Exception
             ErrInfo = Ex.Message
+            If objReader IsNot Nothing Then
+                Try
+                    objReader.Dispose()
+                Catch
+                End Try
+            End If
         End Try
         Return bAns
     End Function
