@@ -150,7 +150,10 @@ Public Class SignatureTree
             End If
             If nNode.ChildrenList IsNot Nothing Then
                 For Each chandle As String In nNode.ChildrenList
-                    toReturn.AddRange(GetListOfSignatures(chandle))
+                    Dim childSigs As List(Of SDMClasses.ISignatureEngine) = GetListOfSignatures(chandle)
+                    If childSigs IsNot Nothing Then
+                        toReturn.AddRange(childSigs)
+                    End If
                 Next
             End If
 
