@@ -26,6 +26,10 @@ Public Class addextendedentryrule_tcpudp_equality
         txtProtocol.Text = "any"
     End Sub
 
+    Private Sub addextendedentryrule_tcpudp_equality_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        m_Services.Dispose()
+    End Sub
+
     Private Sub btnDotDotDot_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDotDotDot.Click
         If m_Services.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim SelectedComponent As String = m_Services.ServicesList.SelectedItem.ToString()
