@@ -16,7 +16,7 @@ Public Class addtasks_dhcppools
         Dim frm As New AddDhcpPool
         frm.LoadForm()
 
-        Initialize()
+        RefreshData()
     End Sub
 
     Private Sub Button_Edit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Edit.Click
@@ -55,9 +55,13 @@ Public Class addtasks_dhcppools
     Private Sub Initialize()
         RefreshData()
 
-        ' Every call appends another delegate, and Button_Add_Click calls Initialize again, so
-        ' each entry in the list triggers RefreshData once more.
+        ' Initialize runs once from the constructor, and the delegate is removed again when the
+        ' control is disposed.
         GlobalFunctions.RefreshFuncList.Add(New GlobalFunctions.RefreshFuncType(AddressOf RefreshData))
+    End Sub
+
+    Private Sub addtasks_dhcppools_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        GlobalFunctions.RefreshFuncList.Remove(New GlobalFunctions.RefreshFuncType(AddressOf RefreshData))
     End Sub
 
     Public Sub RefreshData()
