@@ -79,9 +79,8 @@ Public Class frmAddExtendedEntryRule
                     If m_editedRule Is Nothing OrElse Not m_editedRule.ValueEquals(existingAce) Then
                         ' if rule is not being edited
                         Dim dlgWarning As New frmWarningDialogOK("An identical entry rule exists." & ControlChars.NewLine & ControlChars.NewLine & "Please create a different rule entry.")
-                        If dlgWarning.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                            Exit Sub
-                        End If
+                        dlgWarning.ShowDialog()
+                        Exit Sub
                     End If
                 End If
             Next
