@@ -36,8 +36,9 @@ Public Class intandcon_edit
 #End Region
 #Region "Button Events"
     Private Sub Button_ChangeStatus_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_ChangeStatus.MouseEnter
-        ' Requires CurrentInterface to be set. This picks the hover image for whichever action a
+        ' Does nothing until CurrentInterface is set. This picks the hover image for whichever action a
         ' click would take.
+        If CurrentInterface Is Nothing Then Exit Sub
         If CurrentInterface.ProtocolStatus.ToLower = "up" Then
             Button_ChangeStatus.BackgroundImage = My.Resources.intandcon_disable_hover
         Else
@@ -47,6 +48,7 @@ Public Class intandcon_edit
 
 
     Private Sub Button_ChangeStatus_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_ChangeStatus.MouseLeave
+        If CurrentInterface Is Nothing Then Exit Sub
         ChangeStatusButton()
     End Sub
     Private Sub Button_Summary_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button_Summary.MouseDown
@@ -85,6 +87,7 @@ Public Class intandcon_edit
         ChangeDetailsButtonEvent("Leave")
     End Sub
     Private Sub Button_ChangeStatus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ChangeStatus.Click
+        If CurrentInterface Is Nothing Then Exit Sub
         SwitchInterfaceStatus(CurrentInterface)
         ' The list is refreshed so it shows the new status.
         DgV_InterfaceList1.RefreshSource()
