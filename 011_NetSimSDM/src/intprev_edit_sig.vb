@@ -385,7 +385,7 @@ Public Class intprev_edit_sig
                     ' menu's actions apply to the highlighted row.
                     DataGridView2.ClearSelection()
                     DataGridView2.Rows.Item(hti.RowIndex).Selected = True
-                    ContextMenuStrip1.Show(Me, New Point(e.X, e.Y))
+                    ContextMenuStrip1.Show(dgv, New Point(e.X, e.Y))
                 End If
             End If
 
