@@ -193,6 +193,13 @@ Public Class qosconfig_edit
         ' Any exception here is swallowed and the previous SelectedQoSPolicy stays selected.
         Try
 
+            ' With no current cell, or one on a row the rebuilt list no longer has, no policy is
+            ' selected.
+            If QoSPoliciesDGV.CurrentCell Is Nothing OrElse QoSPoliciesDGV.CurrentCell.RowIndex >= QoSPoliciesForDG.Count Then
+                SelectedQoSPolicy = New PolicyMap
+                Exit Try
+            End If
+
             'Get the data from the DGV row
             CurrentRow = QoSPoliciesDGV.CurrentCell.RowIndex
             ' Rows in QoSPoliciesForDG are in the same order as QoSPolicies, so the grid row index
