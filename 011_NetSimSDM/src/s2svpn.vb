@@ -177,16 +177,16 @@ Public Class s2svpn
 
         Dim mapSequence As Integer = CryptoStaticMap.GetNextSequenceNumber(GlobalFunctions.SDMRouter.Crypto.CryptoStaticMaps)
         Dim mapName As String = "SDM_CMAP_" & mapSequence
+        Me.NewCryptoMap.Name = mapName
+        Me.NewCryptoMap.Sequence = mapSequence
+        Me.NewCryptoMap.IKEPolicy = Me.SelectedIKE
+        Me.NewCryptoMap.TransformSet = Me.SelectedTransformSet
+        ' The map matches the new ACL built above, not the interface's inbound ACL.
+        Me.NewCryptoMap.MatchAddress = NewACL
+        Me.NewCryptoMap.TheInterface = Me.SelectedInterface
         If Me.PeerType = "static" Then
-            Me.NewCryptoMap.Name = mapName
-            Me.NewCryptoMap.Sequence = mapSequence
             Me.NewCryptoMap.Description = "Tunnel to " & Me.StaticIP
-            Me.NewCryptoMap.IKEPolicy = Me.SelectedIKE
-            Me.NewCryptoMap.TransformSet = Me.SelectedTransformSet
             Me.NewCryptoMap.Peer = Me.StaticIP
-            ' The map matches the new ACL built above, not the interface's inbound ACL.
-            Me.NewCryptoMap.MatchAddress = NewACL
-            Me.NewCryptoMap.TheInterface = Me.SelectedInterface
         End If
         Me.TempCryptoMaps.Add(Me.NewCryptoMap)
         newACLList = Me.NewCryptoMap.GetCommands(Me.NewCryptoMap, SDMRouter.Crypto.CryptoStaticMaps)
@@ -221,7 +221,9 @@ Public Class s2svpn
         Else
             myIkeKey.IPAddress = "0.0.0.0"
         End If
-        GlobalFunctions.SDMRouter.Crypto.IKEKeys.Add(myIkeKey)
+        If Me.AuthType = "pre-shared" Then
+            GlobalFunctions.SDMRouter.Crypto.IKEKeys.Add(myIkeKey)
+        End If
         CryptoStaticMap.CopyList(SDMRouter.Crypto.CryptoStaticMaps, Me.TempCryptoMaps)
 
         ' The interface is replaced by index, so GetInterface has to return an object that is held
