@@ -9,7 +9,8 @@ Public Class vpn_aaa_enabled
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
-        ' Each Yes click appends the resource again, so repeated clicks deliver it more than once.
+        ' Start each Yes click from an empty command list.
+        Me.GlobalCommandList.Clear()
         Me.BuildOutput()
 
 
@@ -29,8 +30,6 @@ Public Class vpn_aaa_enabled
     ''' Passed as the callback to Delivery.ShowConfiguration; it closes this dialog.
     ''' </summary>
     Public Function ChangeMyRouter() As Boolean
-        MsgBox("boo")
-
         Me.Close()
 
         Return True
