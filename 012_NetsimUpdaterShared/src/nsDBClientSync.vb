@@ -22,7 +22,7 @@ Public Class nsDBClientSync
 
             'Just take the max of modified/changed
             For lcount = 0 To _TableNames.Count - 1
-                cmd.CommandText = "select max(modified_utc) from " & _TableNames(lcount)
+                cmd.CommandText = "select max(ModifiedUTC) from " & _TableNames(lcount)
                 Date.TryParse(cmd.ExecuteScalar.ToString(), lClientLastChange)
                 If lClientLastChange < pLastServerChange(lcount) Then
                     Return True
@@ -174,9 +174,10 @@ Public Class nsDBClientSync
                     Dim lConstraint As String = dr("CONSTRAINT_NAME")
                     Dim lTableName As String = dr("TABLE_NAME")
                     Try
-                        cmd.CommandText = "ALTER TABLE " & lTableName _
-                         & " DROP CONSTRAINT " & lConstraint
-                        cmd.ExecuteNonQuery()
+                        Using lDropCmd As New SqlServerCe.SqlCeCommand("ALTER TABLE " & lTableName _
+                         & " DROP CONSTRAINT " & lConstraint, cnClient)
+                            lDropCmd.ExecuteNonQuery()
+                        End Using
                     Catch ex As Exception
                         log.Debug("Could not drop constraint " & lConstraint & " from table " & lTableName & " :: " & ex.Message)
                     End Try
@@ -197,6 +198,8 @@ Public Class nsDBClientSync
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
                     log.Info("Error initializing IDENTITY_INSERT to OFF : " & ex.ToString)
+                Finally
+                    If cmd IsNot Nothing Then cmd.Dispose()
                 End Try
             Next
 
@@ -210,6 +213,7 @@ Public Class nsDBClientSync
                     cmd = New SqlServerCe.SqlCeCommand
                     cmd.Connection = cnClient
                     cmd.CommandType = CommandType.Text
+                    cmd.Transaction = ta
                     cmd.CommandText = "delete from " & _TableNames(lTableCount) & " where id in (" & Join(lDeleteIDStrings, ", ") & ")"
                     Select Case cmd.ExecuteNonQuery
                         Case lDeleteIDStrings.Count
@@ -217,6 +221,7 @@ Public Class nsDBClientSync
                         Case Else
                             RaiseEvent ClientSyncError("Error deleting old records.")
                     End Select
+                    cmd.Dispose()
                 End If
 
                 If (pRecords.Count > 0) Then
@@ -257,6 +262,7 @@ Public Class nsDBClientSync
                                 ls.Insert(lr)
                             Catch ex As Exception
                                 log.Info("Error inserting record. " & ex.ToString)
+                                Throw
                             End Try
                         Next
 
