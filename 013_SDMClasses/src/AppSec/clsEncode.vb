@@ -784,10 +784,10 @@ Namespace AppSec
             If obj Is Nothing Then
                 Return False
             End If
-            If Not Direction.Equals(obj.Direction) Then
+            If Not String.Equals(Direction, obj.Direction) Then
                 Return False
             End If
-            If Not IPAddress.Equals(obj.IPAddress) Then
+            If Not String.Equals(IPAddress, obj.IPAddress) Then
                 Return False
             End If
             If Not PortNumber.Equals(obj.PortNumber) Then
@@ -801,7 +801,7 @@ Namespace AppSec
             End If
             ' Vendor is checked last even though it is declared first. Any of the six mismatches
             ' gives the same False.
-            If Not Vendor.Equals(obj.Vendor) Then
+            If Not String.Equals(Vendor, obj.Vendor) Then
                 Return False
             End If
             Return True
