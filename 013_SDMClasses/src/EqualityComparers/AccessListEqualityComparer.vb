@@ -18,7 +18,7 @@ Public Class AccessListEqualityComparer
     Public Overloads Function [Equals](ByVal x As AccessList, ByVal y As AccessList) As Boolean Implements System.Collections.Generic.IEqualityComparer(Of AccessList).Equals
         If Object.ReferenceEquals(x, y) Then Return True
         If x Is Nothing OrElse y Is Nothing Then Return False
-        Return x.Name.Equals(y.Name)
+        Return Object.Equals(x.Name, y.Name)
     End Function
     ''' <summary>
     ''' only uses the Name property to generate the hashcode
