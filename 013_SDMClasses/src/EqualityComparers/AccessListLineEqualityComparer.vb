@@ -22,14 +22,14 @@ Public Class AccessListLineEqualityComparer
         If x Is Nothing AndAlso Not y Is Nothing Then Return False
         If Not x Is Nothing AndAlso y Is Nothing Then Return False
         If _
-                Not x.HandlePacket.Equals(y.HandlePacket) OrElse _
-                Not x.SourceIP.Equals(y.SourceIP) OrElse _
-                Not x.SourcePort.Equals(y.SourcePort) OrElse _
-        Not x.SourceWildcard.Equals(y.SourceWildcard) OrElse _
-                Not x.DestinationIP.Equals(y.DestinationIP) OrElse _
-                Not x.DestinationPort.Equals(y.DestinationPort) OrElse _
-        Not x.DestinationWildcard.Equals(y.DestinationWildcard) OrElse _
-                Not x.Protocol.Equals(y.Protocol) OrElse _
+                Not Object.Equals(x.HandlePacket, y.HandlePacket) OrElse _
+                Not Object.Equals(x.SourceIP, y.SourceIP) OrElse _
+                Not Object.Equals(x.SourcePort, y.SourcePort) OrElse _
+        Not Object.Equals(x.SourceWildcard, y.SourceWildcard) OrElse _
+                Not Object.Equals(x.DestinationIP, y.DestinationIP) OrElse _
+                Not Object.Equals(x.DestinationPort, y.DestinationPort) OrElse _
+        Not Object.Equals(x.DestinationWildcard, y.DestinationWildcard) OrElse _
+                Not Object.Equals(x.Protocol, y.Protocol) OrElse _
                 Not x.IsLogged.Equals(y.IsLogged) Then
             Return False
         End If
