@@ -11,8 +11,8 @@ Public Class ListUpdates
     Private _nsLabUpdater As NetsimUpdater.nsLabUpdater
     Private _nsCommandUpdater As NetsimUpdater.nsCommandSetUpdater
     ''' <summary>
-    ''' Set to True by populateList when any category has updates; nothing in this class sets it
-    ''' back to False.
+    ''' Set to True by populateList when any category has updates; populateList resets it to
+    ''' False before rebuilding.
     ''' </summary>
     Private _updatesAvailable As Boolean = False
 
@@ -72,6 +72,8 @@ Public Class ListUpdates
         Dim trvwLabs As TreeNode
         Dim nFilesNode As TreeNode
         Dim nLabSize As Long = 0
+
+        _updatesAvailable = False
 
         ' retrieve the files to update from the exposed app updater
         currentFilesList = _nsAppUpdater.FilesToUpdate
@@ -138,7 +140,7 @@ Public Class ListUpdates
         ' Add the child nodes
         Try
             ' Add order fixes the indexes as command sets 0, labs 1, applications 2; the file loop
-            ' below relies on index 2.
+            ' below adds to the application node directly.
             trvwListUpdates.Nodes.Add(trvwCommandSets)
         Catch ex As Exception
             log.Info("Could not populate Command Set tree node: " + ex.ToString)
@@ -167,7 +169,7 @@ Public Class ListUpdates
                     Try
                         ' Node text such as "setup.exe (120 KB)", with FileSize shown as-is.
                         nFilesNode = New TreeNode(item.FileName & " (" & item.FileSize & " KB)")
-                        trvwListUpdates.Nodes(2).Nodes.Add(nFilesNode)
+                        trvwApplications.Nodes.Add(nFilesNode)
                     Catch ex As Exception
                         log.Info("Could not add file child node to tree. " + ex.ToString)
                     End Try
