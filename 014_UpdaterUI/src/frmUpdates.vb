@@ -427,9 +427,7 @@ Public Class frmUpdates
             Me.Proxy = Nothing
         ElseIf ctrlProxy.radManualProxy.Checked Then
             ' create a proxy object and set it to the updaters
-            If Me._proxy Is Nothing Then
-                Me.Proxy = New NetsimUpdater.nsProxy(strAddress, strUsername, strPassword, strDomain)
-            End If
+            Me.Proxy = New NetsimUpdater.nsProxy(strAddress, strUsername, strPassword, strDomain)
         End If
     End Sub
 
