@@ -20,6 +20,10 @@ Public Class GraderTests
         Dim report As String = Encoding.ASCII.GetString(New Grader().GradeLab(student, correct))
 
         Assert.AreEqual("Device 1" & vbCrLf & " ip address 10.0.0.1 255.0.0.0" & vbCrLf & EOT, report)
+
+        ' All answer lines but one are missing: the report has no blank line after them.
+        report = Encoding.ASCII.GetString(New Grader().GradeLab(Pack("hostname R1"), Pack("hostname R1" & vbCrLf & "interface fa0/0" & vbCrLf & " no shutdown")))
+        Assert.AreEqual("Device 1" & vbCrLf & "interface fa0/0" & vbCrLf & " no shutdown" & vbCrLf & EOT, report)
     End Sub
 
     <Test>
