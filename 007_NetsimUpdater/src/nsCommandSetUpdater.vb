@@ -240,6 +240,9 @@ Public Class nsCommandSetUpdater
             log.Info("Could not execute reader. " & ex.ToString)
         End Try
         If dr IsNot Nothing Then dr.Close()
+        cmd.Dispose()
+        sqlCeConn.Close()
+        sqlCeConn.Dispose()
 
         Return credentials
     End Function
