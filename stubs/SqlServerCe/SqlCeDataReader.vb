@@ -124,8 +124,13 @@ Namespace System.Data.SqlServerCe
             Return _inner.GetDataTypeName(ordinal)
         End Function
 
+        ''' <summary>Column types as GetFieldType gives them, so a DataTable loaded from this reader holds Int32 for int columns.</summary>
         Public Overrides Function GetSchemaTable() As DataTable
-            Return _inner.GetSchemaTable()
+            Dim table As DataTable = _inner.GetSchemaTable()
+            For Each row As DataRow In table.Rows
+                row("DataType") = GetFieldType(CInt(row("ColumnOrdinal")))
+            Next
+            Return table
         End Function
 
         Public Overrides Function IsDBNull(ByVal ordinal As Integer) As Boolean
