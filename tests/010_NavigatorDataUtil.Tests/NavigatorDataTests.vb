@@ -79,10 +79,11 @@ Public Class NavigatorDataTests
         dm.Import_LabPack(WriteLabPack())
         Dim lpx As LabPackX = dm.DbToLabPackX("1200000")
         Dim lpxPath As String = lpx.ToFile(_dir, "pack.lpx")
-        Dim labPath As String = lpx.Labs(1).ToFile(_dir, "lab.labx")
+        Dim labPath As String = lpx.Labs(0).ToFile(_dir, "lab.labx")
 
         Dim dm2 As New DataManagement(DatabaseType.Custom, NewDb("b"), _log)
         dm2.LabXToDb(LabX.FromFile(labPath, _log), DatabaseType.Custom, False, Nothing)
+        Assert.AreEqual(1, DataManagement.GetDbTableCounts(dm2.Linq.Connection)(NavigatorTable.Lab))
         Dim loaded As LabPackX = LabPackX.FromFile(lpxPath, _log)
         Assert.AreEqual(2, loaded.Count)
         dm2.LabPackXToDb(loaded, DatabaseType.Custom, True, Nothing)
