@@ -246,6 +246,7 @@ Partial Public Class DataManagement
                     Else
                         _logger.Error(ex.ToString)
                     End If
+                    Throw
                 End Try
 
                 If outerTrans Is Nothing Then
@@ -267,7 +268,7 @@ Partial Public Class DataManagement
             ' transaction the caller decides.
             If outerTrans Is Nothing Then
                 DataOperations.CloseReader(reader)
-                _linq.Transaction.Rollback()
+                If _linq.Transaction IsNot Nothing Then _linq.Transaction.Rollback()
                 _linq.Transaction = Nothing
             End If
             Throw ex
