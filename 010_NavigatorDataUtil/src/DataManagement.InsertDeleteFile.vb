@@ -209,6 +209,7 @@ Partial Public Class DataManagement
 
             'look up labfile
             cmd = _linq.Connection.CreateCommand()
+            cmd.Transaction = _linq.Transaction
             cmd.CommandText = "SELECT * FROM LabFiles WHERE LabID = @LabID And FileID=@FileID"
             cmd.Parameters.Add(DataOperations.CreateParameter(cmd, "@LabID", DbType.Int32, LabFile_temp.LabID, ParameterDirection.Input))
             cmd.Parameters.Add(DataOperations.CreateParameter(cmd, "@FileID", DbType.Int32, LabFile_temp.FileID, ParameterDirection.Input))
@@ -251,7 +252,7 @@ Partial Public Class DataManagement
             _logger.Error(ex.ToString())
             If outerTrans Is Nothing Then
                 DataOperations.CloseReader(rd)
-                _linq.Transaction.Rollback()
+                If _linq.Transaction IsNot Nothing Then _linq.Transaction.Rollback()
                 _linq.Transaction = Nothing
             End If
             Throw ex
@@ -325,7 +326,7 @@ Partial Public Class DataManagement
             _logger.Error(ex.ToString())
             DataOperations.CloseReader(rd)
             If outerTrans Is Nothing Then
-                _linq.Transaction.Rollback()
+                If _linq.Transaction IsNot Nothing Then _linq.Transaction.Rollback()
                 _linq.Transaction = Nothing
             End If
 
