@@ -153,7 +153,7 @@ Partial Public Class DataManagement
 
             'try to roll back if this was called inside this object
             If outerTrans Is Nothing Then
-                _linq.Transaction.Rollback()
+                If _linq.Transaction IsNot Nothing Then _linq.Transaction.Rollback()
                 _linq.Transaction = Nothing
             End If
 
