@@ -305,7 +305,7 @@ Partial Public Class DataManagement
                 'If we are using DataManagement operations on their own and not
                 'as part of a larger outerTrans (ie. a customization OutComeContext)
                 'then roll back the trans. Else it is relying on the outer to do this.
-                Me._linq.Transaction.Rollback()
+                If Me._linq.Transaction IsNot Nothing Then Me._linq.Transaction.Rollback()
                 Me._linq.Transaction = Nothing
             End If
             Throw ex
@@ -495,7 +495,7 @@ Partial Public Class DataManagement
                 'If we are using DataManagement operations on their own and not
                 'as part of a larger outerTrans (ie. a customization OutComeContext)
                 'then roll back the trans. Else it is relying on the outer to do this.
-                Me._linq.Transaction.Rollback()
+                If Me._linq.Transaction IsNot Nothing Then Me._linq.Transaction.Rollback()
                 Me._linq.Transaction = Nothing
             End If
             Throw ex
