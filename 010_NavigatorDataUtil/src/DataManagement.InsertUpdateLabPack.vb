@@ -120,7 +120,7 @@ Partial Public Class DataManagement
 								consoleTextWriter.WriteLine("            -" & IO.Path.GetFileName(aLab.loadingNwcFile.value) & " [" & contents.Length & " bytes]  - LoadingNWC")
 								lNWCCount += 1
 								lNWCPrefix = System.IO.Path.GetFileNameWithoutExtension(aLab.loadingNwcFile.value)
-								lNWCRegex = New Regex("^" & Regex.Escape(lNWCPrefix) & "[\d]+\.rtr$")
+								lNWCRegex = New Regex("^" & Regex.Escape(lNWCPrefix) & "-[a-zA-Z]-[\d]+\.rtr$")
 
 								'find all of the loadingRTR files associated with this lab
 								For Each fullFileName As String In nwcFileList
@@ -316,7 +316,7 @@ Partial Public Class DataManagement
 			_logger.Error(ex.ToString())
 			DataOperations.CloseReader(reader)
 			If outerTrans Is Nothing Then
-				_linq.Transaction.Rollback()
+				If _linq.Transaction IsNot Nothing Then _linq.Transaction.Rollback()
 				_linq.Transaction = Nothing
 			End If
 			Throw ex
@@ -385,7 +385,7 @@ Partial Public Class DataManagement
 			_logger.Error(ex.ToString())
 			DataOperations.CloseReader(reader)
 			If outerTrans Is Nothing Then
-				_linq.Transaction.Rollback()
+				If _linq.Transaction IsNot Nothing Then _linq.Transaction.Rollback()
 				_linq.Transaction = Nothing
 			End If
 			Throw ex
