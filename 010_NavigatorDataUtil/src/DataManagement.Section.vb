@@ -94,7 +94,7 @@ Partial Public Class DataManagement
             DataOperations.CloseReader(da)
 
             If IsNothing(outerTrans) Then
-                Me.Linq.Transaction.Rollback()
+                If Me.Linq.Transaction IsNot Nothing Then Me.Linq.Transaction.Rollback()
                 Me.Linq.Transaction = Nothing
             End If
             ' The exception is rethrown after the rollback, so the caller of Insert_Section always
@@ -212,7 +212,7 @@ Partial Public Class DataManagement
 
             '2. Rollback the transaction
             If IsNothing(outerTrans) Then
-                Me.Linq.Transaction.Rollback()
+                If Me.Linq.Transaction IsNot Nothing Then Me.Linq.Transaction.Rollback()
                 Me.Linq.Transaction = Nothing
             End If
             Throw
