@@ -112,6 +112,7 @@ Public Class NavigatorDataTests
 
         dm.Share_Lab("1301001", "1302000", Nothing)
         Assert.IsTrue(dm.IsLabShared("1301001"))
+        Assert.AreEqual("Other", dm.DbToLabX("1302000", "1301001", True, Nothing).SectionName)
         dm.Unshare_Lab("1301001", "1302000", Nothing)
         Assert.IsFalse(dm.IsLabShared("1301001"))
 
@@ -120,6 +121,28 @@ Public Class NavigatorDataTests
         dm.Delete_LabPack("1300000", Nothing)
         Assert.IsNull(dm.GetLabPack("1300000"))
         Assert.IsTrue(DataManagement.GetDbTableCounts(dm.Linq.Connection).Values.All(Function(v) v = 0))
+    End Sub
+
+    <Test>
+    Public Sub InsertLab_RtrListedBeforeItsNwc()
+        Dim dm As New DataManagement(DatabaseType.Custom, NewDb("a"), _log)
+        dm.Insert_LabPack("1300000", "Pack", "d", 1, Nothing)
+        dm.Insert_Section("1300000", "1301000", "Sect", 1, Nothing)
+        Dim c As NavigatorFileCollection = Files("top")
+        c.Add(New NavigatorFile("net1.rtr", New Byte() {1}, NavigatorFile.FileType.GradingRTR))
+        c.Add(New NavigatorFile("net.nwc", New Byte() {2}, NavigatorFile.FileType.GradingNWC))
+        Dim r As LabOperationResult = dm.Insert_Lab("1301000", "1301001", "Lab", "d", "None", 0, 0, 1, Date.UtcNow, c, Nothing)
+        Assert.AreEqual(dm.Linq.Labs.Single().ID, r.LabId)
+    End Sub
+
+    <Test>
+    Public Sub GetRTRFiles_GradingAndLoading()
+        For Each n As String In {"net.nwc", "net1.rtr", "net-b-1.rtr", "xnet2.rtr"}
+            File.WriteAllText(Path.Combine(_dir, n), "x")
+        Next
+        Dim nwc As String = Path.Combine(_dir, "net.nwc")
+        Assert.AreEqual({"net1.rtr"}, DataManagement.GetRTRFiles(nwc, NavigatorFile.FileType.GradingRTR).Select(Function(f) f.FileName))
+        Assert.AreEqual({"net-b-1.rtr"}, DataManagement.GetRTRFiles(nwc, NavigatorFile.FileType.LoadingRTR).Select(Function(f) f.FileName))
     End Sub
 
     <Test>
