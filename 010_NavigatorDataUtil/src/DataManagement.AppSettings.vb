@@ -70,6 +70,7 @@ Partial Public Class DataManagement
                 Else
                     _logger.Error(ex.ToString)
                 End If
+                numAffected = 0
             End Try
 
 
