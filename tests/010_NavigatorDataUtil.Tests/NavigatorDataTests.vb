@@ -199,4 +199,14 @@ Public Class NavigatorDataTests
         Assert.AreEqual({"SKU", "Name", "Ordinal"}, pack.Select(Function(l) l.Split(":"c)(0).Trim()))
         Assert.IsTrue(pack.All(Function(l) l.EndsWith("? True")), String.Join(vbLf, pack))
     End Sub
+
+    <Test>
+    Public Sub CompareData_ListsRecordsThatOnlyOneDatabaseHas()
+        Dim a As DbConnection = NewDb("a"), b As DbConnection = NewDb("b")
+        Call New DataManagement(DatabaseType.Custom, a, _log).Import_LabPack(WriteLabPack())
+        For Each report As String In {DataManagement.CompareData(a, b, _log), DataManagement.CompareData(b, a, _log)}
+            StringAssert.DoesNotContain("Exception", report)
+            Assert.AreEqual(4, Text.RegularExpressions.Regex.Matches(report, "Hash\(data arrays are equal\)\?: False").Count, report)
+        Next
+    End Sub
 End Class
