@@ -50,7 +50,7 @@ Public Class ucHttp
             End If
             chkHTTPSInspection.Checked = .HTTPSInspectionIsChecked
             chkTimeoutValue.Checked = .SetTimeoutValue_IsChecked
-            txtTimeout.Text = CStr(.SetTimeoutValue_TimeoutValue)
+            If Not txtTimeout.Focused Then txtTimeout.Text = CStr(.SetTimeoutValue_TimeoutValue)
             cmbAuditTrail.SelectedItem = .EnableAuditTrail
         End With
     End Sub
