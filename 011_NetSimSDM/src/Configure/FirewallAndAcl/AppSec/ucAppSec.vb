@@ -161,13 +161,13 @@ Public Class ucAppSec
 
     Private Sub associatePolicy(ByVal form As frmAssociate)
         For Each row As DataGridViewRow In form.dgvAssociate.Rows
-            ' Each check cell must hold a value, since Equals on a Nothing value throws. A checked
-            ' direction replaces whatever policy the interface already had for it.
-            If row.Cells("clmInbound").Value.Equals(True) Then
+            ' Each check cell must hold a value, since Equals on a Nothing value throws. A direction
+            ' that the dialog locked because it already has a policy keeps that policy.
+            If row.Cells("clmInbound").Value.Equals(True) AndAlso Not row.Cells("clmInbound").ReadOnly Then
                 m_workingRouter.GetInterface(row.Cells("clmInterface").Value.ToString).AppSecPolicyIn = form.Policy
             End If
 
-            If row.Cells("clmOutbound").Value.Equals(True) Then
+            If row.Cells("clmOutbound").Value.Equals(True) AndAlso Not row.Cells("clmOutbound").ReadOnly Then
                 m_workingRouter.GetInterface(row.Cells("clmInterface").Value.ToString).AppSecPolicyOut = form.Policy
             End If
         Next
