@@ -23,6 +23,7 @@ Public Class ucEmail
             frm.saveChanges(row)
             bindEmail.ResetBindings(False)
         End If
+        frm.Dispose()
     End Sub
 
     ''' <summary>
