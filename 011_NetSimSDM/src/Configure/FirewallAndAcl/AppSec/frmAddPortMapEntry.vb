@@ -51,12 +51,12 @@ Public Class frmAddPortMapEntry
             Throw New Exception("Invalid user-defined protocol name. The user-defined protocol name must start with user-.")
         End If
 
-        ' These checks run before CInt so the range test below only converts numeric text; for
+        ' These checks run before CDbl so the range test below only converts numeric text; for
         ' example, 0 or 70000 fails there.
         If txtPortNumber.Text = "" Or IsNumeric(txtPortNumber.Text) = False Then
             Throw New Exception("Invalid port number. Please enter a port number in the range (1 - 65535).")
         End If
-        If CInt(txtPortNumber.Text) < 1 Or CInt(txtPortNumber.Text) > 65535 Then
+        If CDbl(txtPortNumber.Text) < 1 Or CDbl(txtPortNumber.Text) > 65535 Then
             Throw New Exception("Invalid port number. Please enter a port number in the range (1 - 65535).")
         End If
 
