@@ -292,6 +292,57 @@ Public Class FirewallTests
         WaitForHost("ip inspect web in")
     End Sub
 
+    <Test>
+    Public Sub AssociatingAPolicyKeepsThePolicyOfALockedDirection()
+        For Each name As String In New String() {"other", "web"}
+            Dim policy As New SDMClasses.AppSec.Policy With {.Name = name}
+            policy.Initialize()
+            GlobalFunctions.SDMRouter.AppSecPolicies.Add(name, policy)
+        Next
+        GlobalFunctions.SDMRouter.GetInterface("FastEthernet0/1").AppSecPolicyIn = GlobalFunctions.SDMRouter.AppSecPolicies("other")
+        Dim appSec As ucAppSec = Page(New ucAppSec)
+        appSec.boxPolicies.SelectedItem = "web"
+        OnDialog(Of frmAssociate)(Sub(f)
+                                      f.dgvAssociate.Rows(0).Cells("clmInbound").Value = True
+                                      f.btnOK.PerformClick()
+                                  End Sub)
+        appSec.btnAssociate.PerformClick()
+        Assert.AreEqual("web", appSec.m_workingRouter.GetInterface("FastEthernet0/0").AppSecPolicyIn.Name)
+        Assert.AreEqual("other", appSec.m_workingRouter.GetInterface("FastEthernet0/1").AppSecPolicyIn.Name)
+    End Sub
+
+    <Test>
+    Public Sub AnImportedUrlListReplacesTheLocalList()
+        Dim file As String = Path.Combine(_dir, "urls.txt")
+        System.IO.File.WriteAllLines(file, New String() {"#Domain Name, Action", "a.com, permit", "b.com, deny", ""})
+        Dim policy As New SDMClasses.AppSec.Policy
+        policy.UrlFiltering.FilteringEnabled = True
+        policy.UrlFiltering.UrlFiltering.Add(New SDMClasses.AppSec.Application With {.Name = "old.com", .Action = "deny"})
+        Dim filtering As Edit.ucFiltering = Page(New Edit.ucFiltering With {.CurrentPolicy = policy})
+        OnDialog(Of Form)(Sub(f)
+                              Dim field As Func(Of String, Object) = Function(n) GetType(FileDialog).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(filtering.ofdImportURLList)
+                              CType(field("fileNameComboBox"), ComboBox).Text = file
+                              CType(field("openSaveButton"), Button).PerformClick()
+                          End Sub, Function(f) f.GetType().Name = "DialogForm")
+        OnDialog(Of frmImportUrlList)(Sub(f)
+                                          f.btnSelect.PerformClick()
+                                          f.btnReplace.PerformClick()
+                                      End Sub)
+        filtering.chkEnableURLFiltering.Checked = True
+        filtering.btnImportURL.PerformClick()
+        CollectionAssert.AreEqual(New String() {"a.com", "b.com"}, policy.UrlFiltering.UrlFiltering.Select(Function(u) u.Name).ToArray())
+    End Sub
+
+    <Test>
+    Public Sub EditingARouterWithOneInterfaceShowsTheWarningPage()
+        GlobalFunctions.SDMRouter.Interfaces.RemoveAt(1)
+        Dim firewall As ucMain = Page(New ucMain)
+        firewall.Button2.PerformClick()
+        Dim warning As ucEditWarning = Find(Of ucEditWarning)(firewall)
+        Assert.IsNotNull(warning)
+        Assert.IsTrue(warning.Visible)
+    End Sub
+
     ''' <summary>Clicks a context menu item; Mono's PerformClick doesn't raise the menu's ItemClicked.</summary>
     Private Shared Sub Pick(ByVal menu As ContextMenuStrip, ByVal item As String)
         GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(menu, New Object() {New ToolStripItemClickedEventArgs(menu.Items(item))})
