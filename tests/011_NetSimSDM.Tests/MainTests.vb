@@ -138,7 +138,7 @@ Public Class MainTests
         StringAssert.Contains("enable secret ********", preview)
         StringAssert.DoesNotContain("s3cret", preview)
         WaitFor(Function() _hostOutput.ToString().Contains("enable secret s3cret"))
-        StringAssert.Contains("banner login ~Welcome~", _hostOutput.ToString())
+        StringAssert.Contains("banner motd ~Welcome~", _hostOutput.ToString())
         Assert.AreEqual("R2", _main.AddTasksPage.RP.Hostname.Text)
 
         ' Without the preview the commands go at once.
