@@ -273,7 +273,6 @@ Public Class VpnTests
         SelectNode("Easy VPN Server")
         Assert.IsFalse(_page.vpnezserverUC.createezvpnUC.Button1.Enabled, "the Easy VPN wizard stays off in this build")
         Dim aaa As New vpn_aaa_enabled
-        OnForm("MessageBoxForm", Sub(f) f.Close())
         AcceptStatus()
         aaa.Show()
         aaa.Button1.PerformClick()
