@@ -5,7 +5,6 @@ Public Class addtasks_rp
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         DeviceProperties.ShowDialog()
         RefreshData()
-        RefreshFuncList.Add(New RefreshFuncType(AddressOf RefreshData))
     End Sub
 
     Sub RefreshData()
