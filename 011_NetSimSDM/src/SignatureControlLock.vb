@@ -56,9 +56,10 @@ Public Class SignatureControlLock
             Current &= CType(EventHandler, [Enum]).ToString & ","
         Next
 
-        ' Drops the trailing comma. The list must hold at least one action, or Substring
-        ' throws outside any Try.
-        Current = Current.Substring(0, (Current.Length() - 1))
+        ' Drops the trailing comma. An empty list gives an empty string.
+        If Current.Length > 0 Then
+            Current = Current.Substring(0, (Current.Length() - 1))
+        End If
 
         Try
             If (Current = currentValue) Then
