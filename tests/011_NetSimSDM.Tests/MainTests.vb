@@ -152,6 +152,8 @@ Public Class MainTests
             AcceptStatus()
             _main.AddTasksPage.RP.Button1.PerformClick()
             WaitFor(Function() _hostOutput.ToString().Contains("hostname R3"))
+            ' No password was typed, so the router keeps its secret.
+            Assert.AreEqual("s3cret", GlobalFunctions.SDMRouter.EnableSecret)
         Finally
             Global.NetSimSDM.My.MySettings.Default.Preferences_Preview = True
         End Try
