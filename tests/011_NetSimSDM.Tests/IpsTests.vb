@@ -125,6 +125,31 @@ Public Class IpsTests
     End Sub
 
     <Test>
+    Public Sub ASignatureWithoutActionsOpensForEditing()
+        Dim grid As DataGridView = ShowCategory("General UNIX")
+        Dim signature As ISignatureEngine = ClickSignature(grid, "ICMP Network Sweep")
+        _dialog = Function(f)
+                      Dim actions As CheckedListBox = CType(f, AssignActions).CheckedListBox_Actions
+                      For i As Integer = 0 To actions.Items.Count - 1
+                          actions.SetItemChecked(i, False)
+                      Next
+                      CType(f, AssignActions).Button_Ok.PerformClick()
+                      Return True
+                  End Function
+        _edit.Sig.ToolStripMenuItem1.PerformClick()
+        CollectionAssert.IsEmpty(signature.EventAction)
+        ClickSignature(grid, "ICMP Network Sweep")
+        Dim shown As Boolean
+        _dialog = Function(f)
+                      shown = TypeOf f Is Form_EditSignature
+                      CType(f, Form_EditSignature).Button_Cancel.PerformClick()
+                      Return True
+                  End Function
+        _edit.Sig.Button_Edit.PerformClick()
+        Assert.IsTrue(shown)
+    End Sub
+
+    <Test>
     Public Sub PoliciesAndGlobalSettingsShowTheRoutersDataAndTheWizardStaysShut()
         _task.Button_EditIPS.PerformClick()
         _edit.Button1.PerformClick()
