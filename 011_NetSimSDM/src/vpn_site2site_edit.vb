@@ -376,6 +376,7 @@ Public Class vpn_site2site_edit
 
             CommandList.AddRange(deleteVpn.GetCommands(TempVPNs, SDMRouter.Crypto.CryptoStaticMaps))
 
+            GlobalCommandList.Clear()
             GlobalCommandList.AddRange(aTog(CommandList))
 
             ' ChangeMyRouter runs only if the previewed configuration is applied. Until then the
