@@ -121,6 +121,16 @@ Public Class InterfacesQosRoutingTests
         Dim details As DataGridView = _qos.editpolUC.PolicyDetailsDGV
         CollectionAssert.AreEqual(New String() {"Voice", "Signaling"}, Cells(details, "Name"))
         CollectionAssert.AreEqual(New String() {"ef", "cs3"}, Cells(details, "DSCP"))
+        ' Once the router has no policy, a refresh shows no classes.
+        Dim policies As New List(Of PolicyMap)(SDMRouter.PolicyMap)
+        SDMRouter.PolicyMap.Clear()
+        Try
+            _qos.editpolUC.RefreshData()
+            Assert.AreEqual(0, details.Rows.Count)
+        Finally
+            SDMRouter.PolicyMap.AddRange(policies)
+            _qos.editpolUC.RefreshData()
+        End Try
 
         _qos.createpol.PerformClick()
         Assert.IsTrue(_qos.createpolUC.Visible)
