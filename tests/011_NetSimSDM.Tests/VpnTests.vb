@@ -199,6 +199,7 @@ Public Class VpnTests
         StringAssert.Contains("permit gre host 172.16.0.2 host 192.168.1.1", mirror)
         StringAssert.Contains("crypto isakmp key greKey address 192.168.1.1", mirror)
         StringAssert.Contains(" set transform-set TS9", mirror)
+        StringAssert.Contains("interface having IP address 172.16.0.2 that connects", mirror)
 
         Dim results As New List(Of String)
         OnForm("VPNTroubleshooting", Sub(f)
