@@ -166,7 +166,7 @@ Public Class ucFiltering
     Private Sub btnImportURL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImportURL.Click
         If ofdImportURLList.ShowDialog = Windows.Forms.DialogResult.OK Then
             Dim dr As New StreamReader(ofdImportURLList.FileName)
-            Dim line, spitLine() As String
+            Dim line, splitLine() As String
             Dim _domain, _action As New List(Of String)
             line = dr.ReadLine
             ' The first line must be exactly this header. For an empty file ReadLine returns
@@ -183,10 +183,10 @@ Public Class ucFiltering
                     line = dr.ReadLine
                     ' Each line is "domain, action". For example, "a.com , permit" gives "a.com" and
                     ' "permit" after Trim.
-                    spitLine = line.Split(",")
-                    If spitLine.Length < 2 Then Continue Do
-                    _domain.Add(spitLine(0).Trim)
-                    _action.Add(spitLine(1).Trim)
+                    splitLine = line.Split(",")
+                    If splitLine.Length < 2 Then Continue Do
+                    _domain.Add(splitLine(0).Trim)
+                    _action.Add(splitLine(1).Trim)
                 Loop
             Finally
                 dr.Close()
