@@ -663,7 +663,7 @@ Namespace AppSec
         ''' <summary>
         ''' Compares the two lists as multisets: order is ignored but repeat counts must match, so
         ''' [x, x, y] equals [y, x, x] but not [x, y, y]. Item equality comes from
-        ''' FilterServerEqualityComparer, not from ValueEquals or reference identity.
+        ''' FilterServerEqualityComparer, which compares through ValueEquals, not from reference identity.
         ''' </summary>
         Public Shared Function UnorderedEquals(ByVal listA As IList(Of FilterServer), ByVal listB As IList(Of FilterServer)) As Boolean
             ' Also returns True when both lists are Nothing. If only one is Nothing, the next

@@ -13,15 +13,7 @@ Public Class FilterServerEqualityComparer
     Public Overloads Function [Equals](ByVal x As FilterServer, ByVal y As FilterServer) As Boolean Implements System.Collections.Generic.IEqualityComparer(Of FilterServer).Equals
         If Object.ReferenceEquals(x, y) Then Return True
         If x Is Nothing Or y Is Nothing Then Return False
-        If Not String.Equals(x.Direction, y.Direction) OrElse _
-                Not String.Equals(x.IPAddress, y.IPAddress) OrElse _
-                Not x.PortNumber.Equals(y.PortNumber) OrElse _
-                Not x.RetransmissionCount.Equals(y.RetransmissionCount) OrElse _
-                Not x.RetransmissionTimeout.Equals(y.RetransmissionTimeout) OrElse _
-                Not String.Equals(x.Vendor, y.Vendor) Then
-            Return False
-        End If
-        Return True
+        Return x.ValueEquals(y)
     End Function
 
     Public Overloads Function GetHashCode(ByVal obj As FilterServer) As Integer Implements System.Collections.Generic.IEqualityComparer(Of FilterServer).GetHashCode
