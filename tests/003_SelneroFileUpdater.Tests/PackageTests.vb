@@ -52,7 +52,10 @@ Public Class PackageTests
         Dim rnd As New Random(7)
         Dim data(150000) As Byte
         rnd.NextBytes(data)
-        Dim packed As Stream = New LZWFileCompressor().compress(New MemoryStream(data))
+        Dim compressor As New LZWFileCompressor()
+        compressor.compress(New MemoryStream(data))
+        ' The same compressor packs a second stream as well as a new one does.
+        Dim packed As Stream = compressor.compress(New MemoryStream(data))
         packed.Seek(0, SeekOrigin.Begin)
         Dim unpacked As MemoryStream = CType(New LZWFileCompressor().decompress(packed), MemoryStream)
         Assert.AreEqual(data, unpacked.ToArray())

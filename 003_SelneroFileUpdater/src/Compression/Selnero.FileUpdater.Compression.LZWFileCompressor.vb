@@ -132,6 +132,7 @@ Namespace Compression
             'it is in the form of TABLE INDEX - string length
             ReDim tblLengths(0)
             tblLengths(0) = 1
+            LastTableIndex = 0
 
             For i = 0 To 65535
                 keyToAdd = Convert.ToString(i, 2)
