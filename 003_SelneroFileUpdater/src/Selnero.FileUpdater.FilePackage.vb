@@ -4,6 +4,7 @@ Imports System.Runtime.Serialization
 <Serializable()> Public Class FilePackage
     Private _formatter As Runtime.Serialization.IFormatter
     Private _manifest As FileManifest
+    Private Shared ReadOnly ManifestBinder As New AllowedTypesBinder(GetType(FileManifest), GetType(FileManifestEntry), GetType(FileManifestDirectoryEntry), GetType(UpdateFileManifestEntry), GetType(UpdateFileManifestDirectoryEntry), GetType(ArrayList))
 
     Public Overridable Sub addEntry(ByVal fileToAdd As FileInfo)
 
@@ -102,11 +103,11 @@ Imports System.Runtime.Serialization
     End Sub
     Public Sub New()
         Me.Manifest = New FileManifest
-        Me.Formatter = New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+        Me.Formatter = New Runtime.Serialization.Formatters.Binary.BinaryFormatter With {.Binder = ManifestBinder}
     End Sub
     Public Sub New(ByVal manifest As FileManifest)
         Me._manifest = manifest
-        Me.Formatter = New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+        Me.Formatter = New Runtime.Serialization.Formatters.Binary.BinaryFormatter With {.Binder = ManifestBinder}
     End Sub
 
     Public Overridable Sub loadPackage(ByVal stream As Stream)

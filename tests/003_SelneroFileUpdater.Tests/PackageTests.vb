@@ -47,6 +47,17 @@ Public Class PackageTests
     End Sub
 
     <Test>
+    Public Sub Packages_RefuseAStreamThatHoldsAnotherType()
+        Dim other As New MemoryStream()
+        Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(other, New Version(1, 2))
+        Dim dest As String = Path.Combine(_root, "dest")
+        Assert.Throws(Of Runtime.Serialization.SerializationException)(Sub() Call New FilePackage().unpack(New MemoryStream(other.ToArray()), dest))
+        Dim compressed As Stream = New LZWFileCompressor().compress(other)
+        compressed.Seek(0, SeekOrigin.Begin)
+        Assert.Throws(Of Runtime.Serialization.SerializationException)(Sub() Call New CompressedFilePackage().unpack(compressed, dest))
+    End Sub
+
+    <Test>
     Public Sub LZW_RoundTripsDataPastTheFirstCodeWidthChange()
         ' More than 65536 codes are written, so the code width grows from 17 to 18 bits.
         Dim rnd As New Random(7)
