@@ -6,6 +6,8 @@ Public Class nsDBClientSync
     Public Event ClientSyncError(ByVal pMessage As String)
     Private Shared ReadOnly log As ILog = LogManager.GetLogger(GetType(nsDBClientSync))
     Private _RecordsToDelete As New List(Of List(Of String))
+    ' A DBNull in a record travels as the runtime's UnitySerializationHolder.
+    Private Shared ReadOnly SyncBinder As New Selnero.FileUpdater.AllowedTypesBinder(GetType(List(Of )), GetType(nsDBDescriptor), GetType(Object), GetType(String), GetType(DBNull).Assembly.GetType("System.UnitySerializationHolder"))
     'Given the server's last change dates, returns whether or not there have been changes
 
     Public Function IsUpdates(ByVal pLastServerChange As DateTime()) As Boolean
@@ -306,7 +308,7 @@ Public Class nsDBClientSync
         Dim ms As IO.MemoryStream = Nothing
         Try
             ms = New IO.MemoryStream(Convert.FromBase64String(serializedObject))
-            Dim bf As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            Dim bf As New Runtime.Serialization.Formatters.Binary.BinaryFormatter With {.Binder = SyncBinder}
             Dim obj As Object
             obj = bf.Deserialize(ms)
             Return obj
@@ -329,7 +331,7 @@ Public Class nsDBClientSync
         Dim ms As IO.MemoryStream = Nothing
         Try
             ms = New IO.MemoryStream(Convert.FromBase64String(serializedObject))
-            Dim bf As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            Dim bf As New Runtime.Serialization.Formatters.Binary.BinaryFormatter With {.Binder = SyncBinder}
             Dim obj As Object()
             obj = CType(bf.Deserialize(ms), Object())
             Return obj

@@ -112,6 +112,9 @@ Public Class UpdaterTests
         lu.DownloadUpdates(updates)
         Assert.AreEqual(nsLabUpdater.LabUpdateStatusEnum.DATABASE_UPDATED, statuses.Last())
         CollectionAssert.AreEqual(New String() {"Single-area OSPF", "Multi-area OSPF"}, LabNames(db))
+        ' A reply that holds any other type is refused, not made.
+        Dim sync As New NetsimUpdaterShared.nsDBClientSync("Data Source=" & db)
+        Assert.IsNull(sync.DeserializeObject(sync.SerializeObject(New Version(1, 2))))
     End Sub
 
     <Test>
