@@ -28,6 +28,9 @@ Public Class Updater
     Private _removeUnauthorizedLabPacks As Boolean = False
 
     Private WithEvents _backgroundWorker As BackgroundWorker
+    ' The types a serialized LabPackX holds, its KeyedCollection's dictionary and key comparer included.
+    Private Shared ReadOnly LabPackBinder As New Selnero.FileUpdater.AllowedTypesBinder(GetType(LabPackX), GetType(LabX), GetType(NavigatorFile), GetType(Version), GetType(String), GetType(Date),
+        GetType(List(Of )), GetType(Dictionary(Of ,)), GetType(KeyValuePair(Of ,)), GetType(Nullable(Of )), EqualityComparer(Of String).Default.GetType().GetGenericTypeDefinition())
 
 
     Public Sub New(ByVal Username As String, ByVal Password As String, ByVal ProductSKU As String, ByVal DBConnectionParameters As NavigatorDataUtil.SqlCeConnectionStringBuilder, Optional ByRef Logger As log4net.ILog = Nothing)
@@ -383,7 +386,7 @@ Public Class Updater
     End Sub
 
     Private Function RetrieveLabPack(ByVal labPackSku As String, ByVal username As String, ByVal password As String, ByVal ecommerceSKU As String, ByVal uniqueKey As Byte()) As Boolean
-        Dim bf As System.Runtime.Serialization.Formatters.Binary.BinaryFormatter = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+        Dim bf As System.Runtime.Serialization.Formatters.Binary.BinaryFormatter = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter() With {.Binder = LabPackBinder}
         Dim labPack As LabPackX = Nothing
         Dim byteArray As Byte() = Nothing
         Dim ms As IO.MemoryStream = New IO.MemoryStream
@@ -426,7 +429,7 @@ Public Class Updater
         Dim chunkSize As Integer
         Dim totalBytes As Integer
         Dim offset As Integer
-        Dim bf As System.Runtime.Serialization.Formatters.Binary.BinaryFormatter = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+        Dim bf As System.Runtime.Serialization.Formatters.Binary.BinaryFormatter = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter() With {.Binder = LabPackBinder}
         Dim labPack As LabPackX
         Dim responseStream As IO.Stream
         Dim ms As IO.MemoryStream = New IO.MemoryStream
