@@ -81,7 +81,7 @@ Partial Public Class DataManagement
                             ID_file = (From lf In _linq.LabFiles _
                                        Join f In _linq.Files _
                                        On lf.FileID Equals f.ID _
-                                       Where (f.FileTypeValue = NavigatorFile.FileType.LabText) _
+                                       Where (f.FileTypeValue = NavigatorFile.FileType.LabText And lf.LabID = ID_lab) _
                                        Select f.ID _
                                        ).FirstOrDefault()
 
@@ -104,7 +104,7 @@ Partial Public Class DataManagement
                             ID_file = (From lf In _linq.LabFiles _
                                        Join f In _linq.Files _
                                        On lf.FileID Equals f.ID _
-                                       Where (f.FileTypeValue = NavigatorFile.FileType.Topology) _
+                                       Where (f.FileTypeValue = NavigatorFile.FileType.Topology And lf.LabID = ID_lab) _
                                        Select f.ID _
                                        ).FirstOrDefault()
 
@@ -126,7 +126,7 @@ Partial Public Class DataManagement
                             ID_file = (From lf In _linq.LabFiles _
                                        Join f In _linq.Files _
                                        On lf.FileID Equals f.ID _
-                                       Where (f.FileTypeValue = NavigatorFile.FileType.LoadingNWC) _
+                                       Where (f.FileTypeValue = NavigatorFile.FileType.LoadingNWC And lf.LabID = ID_lab) _
                                        Select f.ID _
                                        ).FirstOrDefault()
 
@@ -148,7 +148,7 @@ Partial Public Class DataManagement
                             ID_file = (From lf In _linq.LabFiles _
                                        Join f In _linq.Files _
                                        On lf.FileID Equals f.ID _
-                                       Where (f.FileTypeValue = NavigatorFile.FileType.GradingNWC) _
+                                       Where (f.FileTypeValue = NavigatorFile.FileType.GradingNWC And lf.LabID = ID_lab) _
                                        Select f.ID _
                                        ).FirstOrDefault()
 
@@ -170,7 +170,7 @@ Partial Public Class DataManagement
                             ID_file = (From lf In _linq.LabFiles _
                                        Join f In _linq.Files _
                                        On lf.FileID Equals f.ID _
-                                       Where (f.FileTypeValue = NavigatorFile.FileType.LoadingRTR) _
+                                       Where (f.FileTypeValue = NavigatorFile.FileType.LoadingRTR And lf.LabID = ID_lab) _
                                        Select f.ID _
                                        ).FirstOrDefault()
 
@@ -192,7 +192,7 @@ Partial Public Class DataManagement
                             ID_file = (From lf In _linq.LabFiles _
                                        Join f In _linq.Files _
                                        On lf.FileID Equals f.ID _
-                                       Where (f.FileTypeValue = NavigatorFile.FileType.GradingRTR) _
+                                       Where (f.FileTypeValue = NavigatorFile.FileType.GradingRTR And lf.LabID = ID_lab) _
                                        Select f.ID _
                                        ).FirstOrDefault()
 
@@ -219,6 +219,7 @@ Partial Public Class DataManagement
                                        Join f In _linq.Files _
                                        On lf.FileID Equals f.ID _
                                        Where (f.FileTypeValue = NavigatorFile.FileType.Other _
+                                              And lf.LabID = ID_lab _
                                               And f.Hash = markedFile.Hash _
                                               And f.FileName.ToLower.Trim = markedFile.FileName.ToLower.Trim) _
                                               Select f.ID _
