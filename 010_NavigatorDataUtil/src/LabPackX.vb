@@ -343,8 +343,6 @@ Public Class LabPackX
             clonedLabPackX.ClearTimestamps()
         End If
         For Each lab As LabX In Me.Items
-            ' This clears the timestamps on this pack's own labs as well, before each is copied.
-            lab.ClearTimestamps()
             clonedLabPackX.Add(lab.Copy(False, excludeTimestamps))
         Next
 

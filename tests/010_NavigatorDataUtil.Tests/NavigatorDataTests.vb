@@ -65,6 +65,10 @@ Public Class NavigatorDataTests
         Assert.AreEqual("Routing", lpx.Labs(0).SectionName)
         Assert.AreEqual("text of lab 0", Text.Encoding.UTF8.GetString(lpx.Labs(0).LabDocumentation.Data))
         Assert.AreEqual("topology 1", Text.Encoding.UTF8.GetString(lpx.Labs(1).TopologyFile.Data))
+        Dim stamped As LabPackX = dm.DbToLabPackX("1200000", False)
+        Dim labModUtc As Date = stamped.Labs(0).LabModUTC
+        Assert.AreEqual(labModUtc, stamped.Copy(False).Labs(0).LabModUTC)
+        Assert.AreEqual(labModUtc, stamped.Labs(0).LabModUTC)
     End Sub
 
     Private Shared Function Files(ByVal top As String) As NavigatorFileCollection
