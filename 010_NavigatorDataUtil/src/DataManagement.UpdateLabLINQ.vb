@@ -170,7 +170,9 @@ Partial Public Class DataManagement
                             ID_file = (From lf In _linq.LabFiles _
                                        Join f In _linq.Files _
                                        On lf.FileID Equals f.ID _
-                                       Where (f.FileTypeValue = NavigatorFile.FileType.LoadingRTR And lf.LabID = ID_lab) _
+                                       Where (f.FileTypeValue = NavigatorFile.FileType.LoadingRTR And lf.LabID = ID_lab _
+                                              And f.Hash = markedFile.Hash _
+                                              And f.FileName.ToLower.Trim = markedFile.FileName.ToLower.Trim) _
                                        Select f.ID _
                                        ).FirstOrDefault()
 
@@ -192,7 +194,9 @@ Partial Public Class DataManagement
                             ID_file = (From lf In _linq.LabFiles _
                                        Join f In _linq.Files _
                                        On lf.FileID Equals f.ID _
-                                       Where (f.FileTypeValue = NavigatorFile.FileType.GradingRTR And lf.LabID = ID_lab) _
+                                       Where (f.FileTypeValue = NavigatorFile.FileType.GradingRTR And lf.LabID = ID_lab _
+                                              And f.Hash = markedFile.Hash _
+                                              And f.FileName.ToLower.Trim = markedFile.FileName.ToLower.Trim) _
                                        Select f.ID _
                                        ).FirstOrDefault()
 
