@@ -159,8 +159,8 @@ Partial Public Class DataManagement
                         Next
                     Else
                         _logger.Error(ex.ToString)
-                        Throw
                     End If
+                    Throw
                 End Try
 
                 'commit the lab portion of the transaction if necessary
