@@ -59,8 +59,9 @@ Partial Public Class DataManagement
                 _linq.SubmitChanges()
             Catch ex As Exception
                 Dim msg As StringBuilder = New StringBuilder
-                ' Conflicts are resolved by keeping the values set here; any other submit
-                ' error is only logged.
+                ' Conflicts are resolved and any other submit error is logged, but nothing is
+                ' saved either way: the failure is rethrown, so the Catch below rolls back and
+                ' 0 is returned.
                 If _linq.ChangeConflicts.Count > 0 Then
                     For Each occ As ObjectChangeConflict In _linq.ChangeConflicts
                         msg.AppendLine(occ.IsDeleted)
@@ -71,6 +72,7 @@ Partial Public Class DataManagement
                     _logger.Error(ex.ToString)
                 End If
                 numAffected = 0
+                Throw
             End Try
 
 
@@ -82,11 +84,12 @@ Partial Public Class DataManagement
             End If
         Catch ex As Exception
             _logger.Error(ex.ToString)
-            ' Rollback is limited to a transaction started here; an outer one is left to its
-            ' caller.
+            ' Rollback, and the Reset that drops the refused change, are limited to a
+            ' transaction started here; an outer one is left to its caller.
             If outerTrans Is Nothing AndAlso _linq.Transaction IsNot Nothing Then
                 _linq.Transaction.Rollback()
                 _linq.Transaction = Nothing
+                Reset()
             End If
         End Try
         Return numAffected

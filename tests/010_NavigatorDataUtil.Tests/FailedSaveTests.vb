@@ -83,4 +83,20 @@ Public Class FailedSaveTests
         Assert.Catch(Sub() dm.Delete_Lab("1301000", "1301001", Nothing))
         Assert.AreEqual(before, Counts(dm))
     End Sub
+
+    <Test>
+    Public Sub UpsertAppSetting_RefusedOrConflictingSaveReportsZeroAndKeepsLaterSaves()
+        Dim conn As DbConnection = NewDb()
+        Dim dm As New DataManagement(DatabaseType.Custom, conn, _log)
+        Assert.AreEqual(1, dm.Upsert_AppSetting("PROXYPORT", "8080", "PROXY"))
+        ' Another instance changes the row this one has read, so the next save here conflicts.
+        Assert.AreEqual(1, New DataManagement(DatabaseType.Custom, conn, _log).Upsert_AppSetting("PROXYPORT", "3128", "PROXY"))
+        Assert.AreEqual(0, dm.Upsert_AppSetting("PROXYPORT", "80", "PROXY"))
+        Assert.AreEqual(1, dm.Upsert_AppSetting("PROXYHOST", "h", "PROXY"))
+        Assert.AreEqual("3128", dm.Get_AppSetting("PROXYPORT", "PROXY").Value)
+        ' The key alone is the table's primary key, so the same key under another category is refused.
+        Assert.AreEqual(0, dm.Upsert_AppSetting("PROXYPORT", "3128", "OTHER"))
+        Assert.AreEqual(1, dm.Upsert_AppSetting("PROXYUSER", "u", "PROXY"))
+        Assert.AreEqual("u", dm.Get_AppSetting("PROXYUSER", "PROXY").Value)
+    End Sub
 End Class
