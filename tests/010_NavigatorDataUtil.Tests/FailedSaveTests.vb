@@ -85,6 +85,39 @@ Public Class FailedSaveTests
     End Sub
 
     <Test>
+    Public Sub DeleteSectionAndLabPack_RefusedOrConflictingDeleteKeepsThem()
+        Dim dm = PackWithLab()
+        Dim before As String = Counts(dm)
+        Exec(dm.Linq.Connection, "CREATE TRIGGER refuse BEFORE DELETE ON Sections" & Refuse)
+        Assert.Catch(Sub() dm.Delete_Section("1301000", Nothing))
+        Assert.AreEqual(before, Counts(dm))
+        Exec(dm.Linq.Connection, "DROP TRIGGER refuse")
+        Exec(dm.Linq.Connection, "CREATE TRIGGER refuse BEFORE DELETE ON LabPacks" & Refuse)
+        Assert.Catch(Sub() dm.Delete_LabPack("1300000", Nothing))
+        Assert.AreEqual(before, Counts(dm))
+        Exec(dm.Linq.Connection, "DROP TRIGGER refuse")
+        ' Another user renames the pack this instance has read, so deleting it here conflicts.
+        dm.GetLabPack("1300000")
+        Exec(dm.Linq.Connection, "UPDATE LabPacks SET Name = 'Renamed'")
+        Assert.Catch(Sub() dm.Delete_LabPack("1300000", Nothing))
+        Assert.AreEqual(before, Counts(dm))
+    End Sub
+
+    <Test>
+    Public Sub InsertAndUpdate_RefusedSaveThrowsAndKeepsTheRows()
+        Dim dm = PackWithLab()
+        Exec(dm.Linq.Connection, "CREATE TRIGGER refuse BEFORE INSERT ON LabSections" & Refuse)
+        Assert.Catch(Sub() dm.Insert_Lab("1301000", "1301002", "Lab", "d", "None", 0, 0, 2, Date.UtcNow, Files(), Nothing))
+        Assert.AreEqual(1, dm.Linq.Labs.Count())
+        Exec(dm.Linq.Connection, "CREATE TRIGGER refuse2 BEFORE UPDATE ON Sections" & Refuse)
+        Assert.Catch(Sub() dm.Update_Section("1301000", "Sect2", 2, Nothing))
+        Assert.AreEqual("Sect", dm.GetSection("1301000").Name)
+        Exec(dm.Linq.Connection, "CREATE TRIGGER refuse3 BEFORE UPDATE ON LabPacks" & Refuse)
+        Assert.Catch(Sub() dm.Update_LabPack("1300000", "Pack2", "", 2, Nothing))
+        Assert.AreEqual("Pack", dm.GetLabPack("1300000").Name)
+    End Sub
+
+    <Test>
     Public Sub UpsertAppSetting_RefusedOrConflictingSaveReportsZeroAndKeepsLaterSaves()
         Dim conn As DbConnection = NewDb()
         Dim dm As New DataManagement(DatabaseType.Custom, conn, _log)
