@@ -230,8 +230,6 @@ Public Class PathManager
                     End If
                 Loop
             End If
-            ' Here the clamping follows the loop, so whole rise steps repeat until Y lands inside
-            ' the box.
             If rise <> 0 Then
                 Do Until ExtendedPoint.Y >= .LeftAndTopPerimeterForAxis.Y And _
                     ExtendedPoint.Y <= .RightAndBottomPerimeterForAxis.Y
@@ -241,13 +239,13 @@ Public Class PathManager
                         Case 2
                             ExtendedPoint.Y += rise
                     End Select
+                    If ExtendedPoint.Y < .LeftAndTopPerimeterForAxis.Y Then
+                        ExtendedPoint.Y = .LeftAndTopPerimeterForAxis.Y
+                    End If
+                    If ExtendedPoint.Y > .RightAndBottomPerimeterForAxis.Y Then
+                        ExtendedPoint.Y = .RightAndBottomPerimeterForAxis.Y
+                    End If
                 Loop
-                If ExtendedPoint.Y < .LeftAndTopPerimeterForAxis.Y Then
-                    ExtendedPoint.Y = .LeftAndTopPerimeterForAxis.Y
-                End If
-                If ExtendedPoint.Y > .RightAndBottomPerimeterForAxis.Y Then
-                    ExtendedPoint.Y = .RightAndBottomPerimeterForAxis.Y
-                End If
             End If
         End With
         Return ExtendedPoint
