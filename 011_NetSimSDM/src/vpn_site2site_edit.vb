@@ -292,7 +292,7 @@ Public Class vpn_site2site_edit
 
     Private Sub DeleteVPN()
         BuildOutput()
-        RefreshDataSource()
+        RefreshAll()
     End Sub
 
     Private Sub Delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Delete.Click
@@ -379,8 +379,8 @@ Public Class vpn_site2site_edit
             GlobalCommandList.Clear()
             GlobalCommandList.AddRange(aTog(CommandList))
 
-            ' ChangeMyRouter runs only if the previewed configuration is applied. Until then the
-            ' router still holds the deleted policy, and TempVPNs no longer does.
+            ' ChangeMyRouter runs only if the previewed configuration is applied. Otherwise the
+            ' router still holds the deleted policy, and DeleteVPN reloads it into TempVPNs.
             Delivery.ShowConfiguration(AddressOf ChangeMyRouter, GlobalCommandList)
 
         End If

@@ -183,6 +183,7 @@ Public Class VpnTests
         Dim map As New CryptoStaticMap With {.Name = "SDM_CMAP_9", .Sequence = 9, .Peer = "172.16.0.2", .TheInterface = "Tunnel0", _
             .IKEPolicy = New IKEPolicy With {.Priority = 1, .Encryption = "3DES", .Hash = "SHA_1", .Authentication = "PRE_SHARE", .DHGroup = "group2"}, _
             .TransformSet = New TransformSet With {.Name = "TS9"}, .MatchAddress = New AccessList With {.Number = 109}}
+        SDMRouter.Crypto.CryptoStaticMaps.Insert(0, New CryptoStaticMap With {.Name = "SDM_CMAP_8", .Sequence = 8, .TheInterface = "Serial0/0", .MatchAddress = New AccessList With {.Number = 108}})
         SDMRouter.Crypto.CryptoStaticMaps.Add(map)
         SDMRouter.Crypto.IKEKeys.Add(New IKEKey With {.Key = "greKey", .IPAddress = "172.16.0.2"})
         Dim edit As vpn_site2site_edit = _page.vpns2sUC.edits2svpnUC
@@ -212,12 +213,31 @@ Public Class VpnTests
         CollectionAssert.Contains(results, "Failed: Interface Tunnel0 is up")
         CollectionAssert.Contains(results, "Successful: Pre-shared key for the peer")
 
+        ' A delete whose preview is cancelled leaves the policy listed and out of later deletes.
+        NetSimSDM.My.Settings.Preferences_Preview = True
+        OnForm("Delivery", Sub(f) CType(f, Delivery).Button2.PerformClick())
+        edit.DataGridView2.CurrentCell = edit.DataGridView2.Rows(0).Cells(0)
+        edit.Button_Delete.PerformClick()
+        NetSimSDM.My.Settings.Preferences_Preview = False
+        Assert.AreEqual(SDMRouter.Crypto.CryptoStaticMaps.Count, edit.DataGridView2.Rows.Count)
+
+        Dim before As Integer = Main.DataGateway.SentCommands.Count
+        edit.DataGridView2.CurrentCell = edit.DataGridView2.Rows(edit.DataGridView2.Rows.Count - 1).Cells(0)
         AcceptStatus()
         edit.Button_Delete.PerformClick()
         StringAssert.Contains("interface FastEthernet0/0" & vbLf & " no crypto map SDM_CMAP_9" & vbLf & " exit" & vbLf & "interface Tunnel0", Sent())
         StringAssert.Contains("no crypto map SDM_CMAP_9 9", Sent())
+        StringAssert.DoesNotContain("SDM_CMAP_8", String.Join(vbLf, Main.DataGateway.SentCommands.Skip(before)))
         Assert.IsFalse(SDMRouter.Crypto.CryptoStaticMaps.Contains(map))
         Assert.AreEqual(SDMRouter.Crypto.CryptoStaticMaps.Count, edit.DataGridView2.Rows.Count)
+
+        ' A second delete sends its own commands only.
+        before = Main.DataGateway.SentCommands.Count
+        edit.DataGridView2.CurrentCell = edit.DataGridView2.Rows(SDMRouter.Crypto.CryptoStaticMaps.FindIndex(Function(m) m.Name = "SDM_CMAP_8")).Cells(0)
+        AcceptStatus()
+        edit.Button_Delete.PerformClick()
+        Assert.AreEqual(String.Join(vbLf, "interface Serial0/0", " no crypto map SDM_CMAP_8", " exit", "no crypto map SDM_CMAP_8 8"), _
+                        String.Join(vbLf, Main.DataGateway.SentCommands.Skip(before)))
     End Sub
 
     <Test>
