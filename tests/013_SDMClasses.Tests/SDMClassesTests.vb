@@ -165,6 +165,11 @@ Public Class SDMClassesTests
             " network 172.16.0.0", "exit", "no router eigrp 10"}, cmds.ToArray)
         newE.AutoSummary = True
         Assert.AreEqual(" auto-summary", newE.GetCommands(newE)(1))
+        Dim copied As New EIGRP
+        copied.Copy(newE)
+        Dim cloned As EIGRP = CType(newE.Clone, EIGRP)
+        Assert.AreEqual(" auto-summary", copied.GetCommands(copied)(1))
+        Assert.AreEqual(" auto-summary", cloned.GetCommands(cloned)(1))
     End Sub
 
     ' Address math, and an invalid address.
