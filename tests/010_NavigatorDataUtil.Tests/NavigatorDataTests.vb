@@ -129,12 +129,9 @@ Public Class NavigatorDataTests
 
     <Test>
     Public Sub UpdateLab_QueuedDeleteWithNoStoredFiles()
-        Dim dm As New DataManagement(DatabaseType.Custom, NewDb("a"), _log)
-        dm.Insert_LabPack("1300000", "Pack", "d", 1, Nothing)
-        dm.Insert_Section("1300000", "1301000", "Sect", 1, Nothing)
-        dm.Insert_Lab("1301000", "1301001", "Lab", "d", "None", 0, 0, 1, Date.UtcNow, Files("old"), Nothing)
+        Dim dm = PackWithLab()
         dm.Delete_File(dm.Linq.Labs.Single().ID, dm.Linq.Files.Single().ID, Nothing)
-        Dim gone As NavigatorFileCollection = Files("old")
+        Dim gone As NavigatorFileCollection = Files("top")
         gone(0).MarkedOperation = NavigatorFile.MarkedOperationType.Delete
         Assert.AreEqual(0, dm.Update_Lab("1301001", "Lab", "d", "None", 0, 0, 1, gone, Nothing).FileResults.Single().RowsAffected_Files)
     End Sub
