@@ -121,9 +121,9 @@ Partial Public Class DataManagement
    Catch ex As Exception
     If logger IsNot Nothing Then logger.Error(ex.ToString)
     DataOperations.CloseReader(sqlReader)
-    ' The exception is not rethrown. Rows added to dt before the failure are still returned,
-    ' although the transaction was rolled back.
+    ' The transaction is rolled back and the exception rethrown, so no partial table is returned.
     If sqlTrans IsNot Nothing Then sqlTrans.Rollback()
+    Throw
 
    Finally
     ' The connection is closed here even when the caller opened it beforehand.

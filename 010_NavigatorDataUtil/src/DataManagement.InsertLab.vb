@@ -197,8 +197,8 @@ Partial Public Class DataManagement
                 If item.FileTypeValue = NavigatorFile.FileType.None Then
                     Throw New NavigatorDataException("File '" & item.FileName & "' must have a type other than 'None'.", Nothing)
                 End If
-                ' Data must be present even when FullPath points to an existing file.
-                If item.Data Is Nothing Then
+                ' Data must be present unless FullPath points to an existing file, which Insert_File reads.
+                If item.Data Is Nothing And Not File.Exists(item.FullPath) Then
                     Throw New NavigatorDataException("File '" & item.FileName & "' has NULL file data.", Nothing)
                 End If
                 If item.Hash Is Nothing Then

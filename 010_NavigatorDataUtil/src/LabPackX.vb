@@ -254,15 +254,15 @@ Public Class LabPackX
 
             lpxSerializer.Serialize(lpxXmlWriter, Me)
         Catch ex As Exception
-            _logger.Error(ex.ToString)
+            If _logger IsNot Nothing Then _logger.Error(ex.ToString)
 
         Finally
 
-            If lpxXmlWriter.WriteState <> Xml.WriteState.Closed Then
+            If lpxXmlWriter IsNot Nothing AndAlso lpxXmlWriter.WriteState <> Xml.WriteState.Closed Then
                 lpxXmlWriter.Close()
             End If
         End Try
-        Return lpxFileInfo.FullName
+        Return If(lpxFileInfo Is Nothing, Nothing, lpxFileInfo.FullName)
     End Function
     ''' <summary>
     ''' Deserializes a LabPackX from the specified file.
@@ -395,12 +395,12 @@ Public Class LabPackX
         Return sb.ToString
     End Function
     ''' <summary>
-    ''' Keys are LabSKU alone, while Add and Contains compare LabSKU, SectionSKU and LabPackSKU;
-    ''' KeyedCollection throws ArgumentException when a second item with an existing key is added.
+    ''' Keys join LabPackSKU, SectionSKU and LabSKU, the three SKUs that Add and Contains compare,
+    ''' so a lab shared into another section of the pack is a second item.
     ''' </summary>
     Protected Overrides Function GetKeyForItem(ByVal item As LabX) As String
 
-        Return item.LabSKU
+        Return item.LabPackSKU & ";" & item.SectionSKU & ";" & item.LabSKU
 
     End Function
 

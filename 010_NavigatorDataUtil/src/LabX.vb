@@ -392,7 +392,7 @@ Public Class LabX
                     outputFileInfo = New IO.FileInfo(IO.Path.Combine(outputDirectory, filePrefix & ".labx"))
                 End If
             Else
-                Me._logger.Error("LabX.ToFile(): Directory does not exist.")
+                If Me._logger IsNot Nothing Then Me._logger.Error("LabX.ToFile(): Directory does not exist.")
             End If
             Dim labXFile As IO.FileStream = Nothing
             Dim xWriter As Xml.XmlWriter = Nothing
@@ -401,7 +401,7 @@ Public Class LabX
                 xWriter = Xml.XmlWriter.Create(outputFileInfo.FullName, xmlSettings)
                 serializer.Serialize(xWriter, Me)
             Catch ex As Exception
-                Me._logger.Error(ex.ToString)
+                If Me._logger IsNot Nothing Then Me._logger.Error(ex.ToString)
             Finally
                 If xWriter IsNot Nothing AndAlso xWriter.WriteState <> Xml.WriteState.Closed Then
                     xWriter.Close()

@@ -94,6 +94,9 @@ Public Class NavigatorDataTests
         Dim back As LabPackX = dm2.DbToLabPackX("1200000")
         Assert.AreEqual(2, back.Count)
         Assert.IsTrue(DataManagement.LabPacksAreEqual(lpx, back))
+        ' A pack or lab loaded from file has no logger; a missing folder gives Nothing.
+        Assert.IsNull(loaded.ToFile(Path.Combine(_dir, "missing")))
+        Assert.IsNull(LabX.FromFile(labPath, _log).ToFile(Path.Combine(_dir, "missing")))
     End Sub
 
     <Test>
@@ -117,6 +120,7 @@ Public Class NavigatorDataTests
         dm.Share_Lab("1301001", "1302000", Nothing)
         Assert.IsTrue(dm.IsLabShared("1301001"))
         Assert.AreEqual("Other", dm.DbToLabX("1302000", "1301001", True, Nothing).SectionName)
+        Assert.AreEqual(2, dm.DbToLabPackX("1300000").Copy().Count)
         dm.Unshare_Lab("1301001", "1302000", Nothing)
         Assert.IsFalse(dm.IsLabShared("1301001"))
 
@@ -137,15 +141,18 @@ Public Class NavigatorDataTests
     End Sub
 
     <Test>
-    Public Sub InsertLab_RtrListedBeforeItsNwc()
+    Public Sub InsertLab_RtrListedBeforeItsNwcAndAFileGivenByPathAlone()
         Dim dm As New DataManagement(DatabaseType.Custom, NewDb("a"), _log)
         dm.Insert_LabPack("1300000", "Pack", "d", 1, Nothing)
         dm.Insert_Section("1300000", "1301000", "Sect", 1, Nothing)
         Dim c As NavigatorFileCollection = Files("top")
         c.Add(New NavigatorFile("net1.rtr", New Byte() {1}, NavigatorFile.FileType.GradingRTR))
         c.Add(New NavigatorFile("net.nwc", New Byte() {2}, NavigatorFile.FileType.GradingNWC))
+        File.WriteAllText(Path.Combine(_dir, "notes.txt"), "n")
+        c.Add(New NavigatorFile() With {.FileName = "notes.txt", .FullPath = Path.Combine(_dir, "notes.txt"), .Hash = DataManagement.ComputeHash(Text.Encoding.UTF8.GetBytes("n")), .FileTypeValue = NavigatorFile.FileType.Other})
         Dim r As LabOperationResult = dm.Insert_Lab("1301000", "1301001", "Lab", "d", "None", 0, 0, 1, Date.UtcNow, c, Nothing)
         Assert.AreEqual(dm.Linq.Labs.Single().ID, r.LabId)
+        Assert.AreEqual("n", Text.Encoding.UTF8.GetString(dm.Linq.Files.Single(Function(f) f.FileName = "notes.txt").File.ToArray()))
     End Sub
 
     <Test>
